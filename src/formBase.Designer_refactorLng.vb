@@ -1,0 +1,4 @@
+Partial Class formBase
+    Inherits System.Windows.Forms.Form
+
+End Class
