@@ -70,4 +70,35 @@ Namespace myGlobal
         ReadEvent
     End Enum
 
+    ''' <summary>
+    ''' The link a frame came from or goes to. webTcp and webUdp equal the WebProtocol codes 2 and 3.
+    ''' </summary>
+    Public Enum Vector
+        none = 0
+        usb = 1
+        webTcp = 2
+        webUdp = 3
+        web = 4
+        gsm = 5
+    End Enum
+
+    Public Enum ActionCOM
+        Append
+        Setting
+        DiagWeb
+        MonitorWrite
+    End Enum
+
+    Public Enum Status
+        normal
+        active
+    End Enum
+
+    Public Enum InfoPerif
+        unknow
+        Area
+        Zona
+        Diag
+    End Enum
+
 End Namespace
