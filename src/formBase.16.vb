@@ -252,7 +252,7 @@ Partial Public Class formBase
                         [cByte](2) = CType(Val(Second(pDate)), Byte)
                         i = Weekday(pDate, FirstDayOfWeek.Sunday)
                         [cByte](3) = CByte(i)
-                        [cByte](4) = CType(Day(pDate), Byte)
+                        [cByte](4) = CType(pDate.Day, Byte)
                         [cByte](5) = CType(Val(Month(pDate)), Byte)
                         ' Example: 2031 becomes "31".
                         Dim iYear As String = Year(pDate)

@@ -61,7 +61,7 @@ Partial Public Class formBase
                 SetThreadSafeProperty(Of String)(lblDebug, Function() lblDebug.Text, "SIMULA OK BLK: " & (Me.ContaBlocchi - 1).ToString)
                 ixAddRom = nxtAddRom
                 caseStatusUpLoad = 13 ' rinizio il blocco
-                OnOffProgressBar(True) ' forzo un step progress bar avanti
+                OnOffProgressBar(True, 1) ' forzo un step progress bar avanti
             End If
             Dim saveStatus As Integer = caseStatusUpLoad
             CloseUpLoadFW()

@@ -18,7 +18,7 @@ Partial Public Class formBase
     Inherits System.Windows.Forms.Form
 
 
-    Private Delegate Sub AddEvItem(ByVal Message As Boolean, ByVal displayOnly As Boolean, ByVal locproto As Integer)
+    'Private Delegate Sub AddEvItem(ByVal Message As Boolean, ByVal displayOnly As Boolean, ByVal locproto As Integer)
     ''' <summary>
     ''' ByRef lets the called method replace the caller's string, not only read it.
     ''' </summary>
@@ -196,7 +196,7 @@ Partial Public Class formBase
 
     Public Delegate Sub SwitchHomeDelegate()
     Public Delegate Sub AvanzateDelegate()
-    Public Delegate Sub Enab()
+    'Public Delegate Sub Enab()
     Public Delegate Function DisplayDelegate(ByRef mypar As MyParam) As Boolean
     Public Delegate Sub evChangeComboSelectEventHandler(ByRef mypar As MyParam, ByVal ix As Integer)
     Public Delegate Sub evPippoPlutoEventHandler()

@@ -266,7 +266,7 @@ Partial Public Class formBase
     Public UserName As String
     Public Const Password As String = "admin"
     ' gestisce dissociaz. tra evento seriale e xml. Serve xche ho il serial$DataReceived con un suo invoke
-    Private Event WriteRequest As WriteRequestEventHandler ' dichiarato all'interno della class form
+    Friend Event WriteRequest As WriteRequestEventHandler ' dichiarato all'interno della class form
     Private sganciamento As Boolean
 
     Public WebProtocol As Integer         ' 1= provaengine  2= Easysetup  3= mysql

@@ -101,7 +101,7 @@ Public Class formSerialMonitor
 
                 Case myGlobal.ActionCOM.Setting
                     StatusStrip1.Update()
-                Case myGlobal.ActionCOM.DiagWeb
+                Case myGlobal.ActionCOM.DiagWeb, myGlobal.ActionCOM.MonitorWrite
                     mystrHex = msgdiag
                     ' myStr is still empty here, so the label column is just 10 spaces.
                     rtbMonitor.AppendText(timeStr & " " & myStr.PadRight(10) & " " & mystrHex & vbCrLf)
