@@ -1,0 +1,11 @@
+''' <summary>
+''' Note on the arming inputs, opened by formBase.btnAlert when an input is an Inseritore.
+''' </summary>
+Public Class Dialog2
+
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.Close()
+    End Sub
+
+End Class
