@@ -41,6 +41,8 @@ Partial Public Class formBase
 
     End Sub
     Public Sub New()
+        ' Objects the designer's handlers already use (ParUP in CheckedChanged).
+        CreaOggetti()
 
         ' This call is required by the designer.
         InitializeComponent()
