@@ -37,6 +37,7 @@ Public Class clsComPort
     Private m_SavedHandshake As Handshake = Handshake.None
     Private m_SavedPortName As String = ""
     Private m_SelectedPort As New SerialPort()
+    Private rxGen As Integer
 
     Public Property LockReceive() As Boolean
         Get
@@ -362,6 +363,12 @@ Public Class clsComPort
                         tick.TimeOut = False
                         tick.EnableTimer = True
                         RxLocked = False
+                        ' Mono's SerialPort never raises DataReceived: there a thread raises it
+                        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+                            rxGen += 1
+                            Dim rx As New Threading.Thread(AddressOf PollReceived) With {.IsBackground = True}
+                            rx.Start(rxGen)
+                        End If
 
                     End If
                 End If
@@ -436,6 +443,20 @@ Public Class clsComPort
             ParameterChanged = True
         End Try
     End Function
+
+    ''' <summary>
+    ''' Under Mono: while this opening of the port lasts, calls DataReceived when bytes wait.
+    ''' </summary>
+    Private Sub PollReceived(ByVal gen As Object)
+        Do While CInt(gen) = rxGen AndAlso SelectedPort.IsOpen
+            Try
+                If SelectedPort.BytesToRead > 0 Then DataReceived(SelectedPort, Nothing)
+            Catch ex As Exception
+                ' e.g. the port closed during the read
+            End Try
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
 
     ' serial event.
     Friend Sub DataReceived(ByVal sender As Object, ByVal e As SerialDataReceivedEventArgs)
