@@ -24,7 +24,12 @@ Friend Module Ui
         If err IsNot Nothing Then Throw New Exception(err.ToString(), err)
     End Sub
 
-    ''' <summary>A designer control by its Name (the fields are Friend).</summary>
+    ''' <summary>Raises Click as a user's click does, also on a control that is not shown.</summary>
+    Sub Click(c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>A designer control by its Name.</summary>
     Function Ctl(Of T As Control)(f As Form, name As String) As T
         Return CType(f.Controls.Find(name, True).Single(), T)
     End Function
