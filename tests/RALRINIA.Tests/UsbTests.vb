@@ -66,9 +66,8 @@ Public Class UsbTests
     <PtyFact>
     Public Sub FramesApartByAGapArriveAsTwoEvents()
         board.Write(sync, 0, sync.Length)
-        Thread.Sleep(400)
-        board.Write(ack, 0, ack.Length)
         Assert.Equal(sync, NextFrame())
+        board.Write(ack, 0, ack.Length)
         Assert.Equal(ack, NextFrame())
     End Sub
 
@@ -87,9 +86,8 @@ Public Class UsbTests
     Public Sub NextFrameWaitsForLockReceiveToClear()
         clearLock = False
         board.Write(sync, 0, sync.Length)
-        Thread.Sleep(400)
-        board.Write(ack, 0, ack.Length)
         Assert.Equal(sync, NextFrame())
+        board.Write(ack, 0, ack.Length)
         Assert.Null(NextFrame(600))
         usb.LockReceive = False
         Assert.Equal(ack, NextFrame())
