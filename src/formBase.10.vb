@@ -552,6 +552,7 @@ Partial Public Class formBase
         InitdgCelle()
         saveWcol3 = dgw1.Columns(3).Width
         Mask2o4G()
+        MostraTipo()
         myMix.GetLocalIpAddress(lsbIP)
         lsbIP.SelectedIndex = 0
         If txtPortDevice.Text = "" Then

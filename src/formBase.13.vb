@@ -224,6 +224,7 @@ Partial Public Class formBase
                     ' After the selection flags are switched, StrId3 is rebuilt so the target
                     ' table matches the detected radio type.
                     tmOb.InitProgStruct4G(0, StrId3)
+                    RichiediCambioTipo()
                     easyDevice = True
                 End If
                 ' This runs for every 4G device, whether or not the selection had to change. The
@@ -240,6 +241,7 @@ Partial Public Class formBase
                 Tipo2G = True
                 Tipo4G = False
                 tmOb.InitProgStruct2G(0, StrId3)
+                RichiediCambioTipo()
                 easyDevice = True
             End If
         End If

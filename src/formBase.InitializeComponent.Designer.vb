@@ -2743,7 +2743,7 @@ Partial Class formBase
         Me.Button18.Location = New System.Drawing.Point(400, 30)
         Me.Button18.Size = New System.Drawing.Size(70, 26)
         Me.Button18.Name = "Button18"
-        Me.Button18.Text = "Invia"
+        Me.Button18.Text = "Set ARMk"
         '
         'Button1
         '
