@@ -302,6 +302,7 @@ Partial Public Class formBase
                 evMonitor.BringToFront()
             Else
                 evMonitor = New formSerialMonitor
+                AddHandler evMonitor.SendToBase, AddressOf DataFromMonitor
                 evMonitor.WindowState = FormWindowState.Normal
                 evMonitor.Left = Left + Width + 2
                 evMonitor.Top = Top
