@@ -23,13 +23,13 @@ Partial Public Class formBase
             Rit += 1
             If Not evMonitor.IsDisposed Then evMonitor.Close()
             Rit += 1
-            If Not evZone.IsDisposed Then evZone.Close()
+            If evZone IsNot Nothing AndAlso Not evZone.IsDisposed Then evZone.Close()
             Rit += 1
-            If Not evWireless.IsDisposed Then evWireless.Close()
+            If evWireless IsNot Nothing AndAlso Not evWireless.IsDisposed Then evWireless.Close()
             Rit += 1
-            If Not evSmsService.IsDisposed Then evSmsService.Close()
+            If evSmsService IsNot Nothing AndAlso Not evSmsService.IsDisposed Then evSmsService.Close()
             Rit += 1
-            If Not evDB.IsDisposed Then evDB.Close()
+            If evDB IsNot Nothing AndAlso Not evDB.IsDisposed Then evDB.Close()
             Rit += 1
             MyServerDevice.StopRunning()
             Rit += 1
