@@ -29,10 +29,6 @@ Public Class clsUDPListener
     End Sub
 
     Private Sub CicleListener()
-        ' portadd must be set before StartUdpListener, because the socket is bound here on the new
-        ' thread.
-        Listener = New UdpClient(portadd)
-
         Dim remoteIPEndpoint As New IPEndPoint(IPAddress.Any, 0)
 
         Stopped = False
@@ -67,6 +63,8 @@ Public Class clsUDPListener
     End Sub
 
     Public Sub StartUdpListener()
+        ' Bound here, on the caller's thread, so a busy port throws to the caller.
+        Listener = New UdpClient(portadd)
         Dim ListenerThread = New System.Threading.Thread(AddressOf CicleListener) With {.Name = "UdpThread"}
         ListenerThread.Start()
         SendDiag("Server UDP Aperto", 0, myGlobal.info.Notifica)

@@ -561,7 +561,7 @@ Partial Public Class formBase
         SistemaTabIni(False)
         cmbCentrale.SelectedIndex = 0
         ' Fields sit at fixed 1-based positions. "U" must be first, then "p:" at 3, "c:" at 11,
-        ' "i:" at 17 and "4G" at 30. A tag not found exactly at its position is skipped and leaves
+        ' "i:" at 19 and "4G" at 30. A tag not found exactly at its position is skipped and leaves
         ' the default.
         If strParam <> vbNullString And strParam <> "" Then
             Try
@@ -588,8 +588,8 @@ Partial Public Class formBase
                         ' field, so foundcmd stays False and the normal layout is used.
                         ParUP.CodicePeriferica = CType(sVal, UInteger)
                     End If
-                    ret = InStr(17, strParam, "i:", CompareMethod.Text)
-                    If ret = 17 Then
+                    ret = InStr(19, strParam, "i:", CompareMethod.Text)
+                    If ret = 19 Then
                         ret += 2
                         sVal = Mid(strParam, ret, 8)
                         lblIdent.Text = sVal

@@ -3102,6 +3102,7 @@ Partial Class formBase
         Me.txtident.Location = New System.Drawing.Point(348, 398)
         Me.txtident.Size = New System.Drawing.Size(100, 22)
         Me.txtident.Name = "txtident"
+        Me.txtident.Text = "0"
         '
         'Label25
         '
