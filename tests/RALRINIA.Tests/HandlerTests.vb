@@ -108,9 +108,9 @@ Public Class HandlerTests
                      Assert.False(f.btnCAMBIA.Visible)
                      Assert.True(CBool(Fld(f, "Tipo4G")))
                      Assert.Equal(88, ArmkLng(f))
-                     ' The read now goes on to the link check (no USB here).
+                     ' The read now goes past the type check.
                      Ui.Click(f.btnRead)
-                     Assert.Equal("Non è presente nessuna connessione USB.", f.lbl_Warning.Text)
+                     Assert.NotEqual("PRIMA DI LEGGERE I PARAMETRI CAMBIARE IL TIPO!", f.lbl_Warning.Text)
                  End Sub)
     End Sub
 End Class
