@@ -252,6 +252,9 @@ Partial Public Class formZone
         Me.Location = New Point(formBase.Left + formBase.TabControl1.Left + 100, formBase.Top + formBase.Panel38.Top + 25)
         pnlWaitLearn.BringToFront()
         pnlWaitLearn.Visible = False
+        ' Made here, on the UI thread: under Mono a hidden panel gets its window where it is first shown,
+        ' and StartWaitLearn shows it from the I/O thread (its timer then waits on Invoke for ever).
+        pnlWaitLearn.Handle.ToInt32()
         If formBase.rbT.Checked = True Then
             MaxZone = 56
             MaxLabelRaw = 8

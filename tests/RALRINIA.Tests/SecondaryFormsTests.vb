@@ -1,0 +1,370 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Threading
+Imports System.Windows.Forms
+Imports RALRINIA
+
+''' <summary>
+''' The board's end of the web link, for the tests: a TCP client of formBase's server (Start Server)
+''' that answers the sync and reads the W frames the program sends. Frames by the project's clsMsg.
+''' </summary>
+Friend Class WebBoard
+    Implements IDisposable
+    Private ReadOnly f As formBase
+    Private ReadOnly cl As TcpClient
+    Private ReadOnly kBd As Byte() = {&HA1, &HB2, &HC3, &HD4}
+    Private ReadOnly ident As Byte() = {&H78, &H56, &H34, &H12}
+    Private kPc As Byte()
+    Private ofs As Integer
+    Private Const Code As UInteger = 12345
+
+    Sub New(f As formBase)
+        Me.f = f
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim port = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        f.lsbIP.SelectedIndex = f.lsbIP.Items.Add("127.0.0.1")
+        f.txtPortDevice.Text = port.ToString
+        f.rbT.Checked = True
+        Ui.Click(f.btnSocket)
+        cl = New TcpClient("127.0.0.1", port)
+        ' Any first bytes tell the program the session; then its sync, answered with the board's key.
+        cl.GetStream().Write(New Byte(5) {}, 0, 6)
+        Pump(300)
+        f.txtCodice.Text = Code.ToString
+        f.txtident.Text = "12345678"
+        Ui.Click(f.btnSync)
+        Dim sync = Read()
+        ofs = If(sync(0) = &HE9, 3, 0)
+        kPc = sync.Skip(7 + ofs).Take(4).ToArray()
+        Dim m(40) As Byte, n As Integer
+        Call New clsMsg().CreaMsg(m, n, "@"c, 0, Code, ident.ToArray(), kBd.ToArray(), Nothing, ofs)
+        cl.GetStream().Write(m, 0, n)
+        Pump(300)
+    End Sub
+
+    Shared Sub Pump(ms As Integer)
+        Dim until = Date.Now.AddMilliseconds(ms)
+        Do
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop While Date.Now < until
+    End Sub
+
+    ''' <summary>What the program sent until a pause, or Nothing.</summary>
+    Function Read(Optional ms As Integer = 3000) As Byte()
+        Dim s = cl.GetStream(), got As New List(Of Byte), until = Date.Now.AddMilliseconds(ms)
+        Do
+            Application.DoEvents()
+            If cl.Available > 0 Then
+                Dim b(cl.Available - 1) As Byte
+                got.AddRange(b.Take(s.Read(b, 0, b.Length)))
+                until = Date.Now.AddMilliseconds(60)
+            End If
+            Thread.Sleep(10)
+        Loop While Date.Now < until
+        Return If(got.Count = 0, Nothing, got.ToArray())
+    End Function
+
+    ''' <summary>The tag of the next W frame (Nothing if none), its value in value.</summary>
+    Function NextW(Optional ByRef value As Byte() = Nothing, Optional ms As Integer = 3000) As String
+        Dim b = Read(ms)
+        If b Is Nothing Then Return Nothing
+        Assert.True(New clsMsg().CheckHeaderAndCrc(b, kBd, kPc, ident, ofs))
+        Assert.Equal(AscW("W"c), CInt(b(6 + ofs)))
+        value = b.Skip(15 + ofs).Take(b(13 + ofs) + b(14 + ofs) * 256).ToArray()
+        Return Text.Encoding.ASCII.GetString(b, 7 + ofs, 4)
+    End Function
+
+    ''' <summary>The board's answer to a command, given time to be taken.</summary>
+    Sub Ack(tag As String)
+        Dim m(100) As Byte, n As Integer
+        Call New clsMsg().CreaMsg(m, n, "W"c, 0, Code, ident.ToArray(), kBd.ToArray(), kPc.ToArray(), ofs, 0, 0,
+                                  Text.Encoding.ASCII.GetBytes(tag), New Byte() {0}, Nothing, Nothing, 0, 1)
+        cl.GetStream().Write(m, 0, n + 4)
+        Pump(100)
+    End Sub
+
+    Sub Dispose() Implements IDisposable.Dispose
+        cl.Close()
+        f.MyServerDevice.StopRunning()
+        formBase.WebSelect = False
+    End Sub
+End Class
+
+''' <summary>Issues 9-11: formWireless, Dialog1-4 and formZone, opened from formBase.</summary>
+<Collection("UI")>
+Public Class SecondaryFormsTests
+
+    ''' <summary>
+    ''' The main form shown and past its start-up: the (thread's) default instance, as in the
+    ''' program, since the secondary forms reach it as formBase.
+    ''' </summary>
+    Private Shared Function Started() As formBase
+        Dim f = Global.RALRINIA.My.MyProject.Forms.formBase
+        f.Show()
+        Dim until = Date.Now.AddSeconds(10)
+        Do
+            Application.DoEvents()
+            Thread.Sleep(20)
+        Loop While f.startup AndAlso Date.Now < until
+        Return f
+    End Function
+
+    ''' <summary>Closes formBase and the windows it opened.</summary>
+    Private Shared Sub Done()
+        For Each x In Application.OpenForms.Cast(Of Form)().Where(Function(o) Not o.InvokeRequired).ToList()
+            x.Dispose()
+        Next
+    End Sub
+
+    ''' <summary>Runs action; each modal box or dialog that opens meanwhile is answered by answer. Returns them.</summary>
+    Private Shared Function Modal(answer As Func(Of Form, DialogResult), action As Action) As List(Of Form)
+        Dim seen As New List(Of Form)
+        Using t As New Windows.Forms.Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso Not seen.Contains(x)).ToList()
+                                       seen.Add(m)
+                                       m.DialogResult = answer(m)
+                                   Next
+                               End Sub
+            t.Start()
+            action()
+        End Using
+        Return seen
+    End Function
+
+    <Fact>
+    Public Sub WirelessDeletesClearsAndReloads()
+        Ui.Run(Sub()
+                   Dim f = Started()
+                   Try
+                       Using board As New WebBoard(f)
+                           ' After a read: slot 40 (zone 9) holds a sensor.
+                           f.ParDOWN.WirelessType(40) = CByte(f.ParDOWN.typeSensor)
+                           f.ParDOWN.IDWireless(40) = &H1234ABCDUI
+                           f.ParUP = CType(f.ParDOWN.Clone(), MyParam)
+                           Ui.Click(f.btnWireless)
+                           Dim w = Application.OpenForms.OfType(Of formWireless)().Single()
+                           Assert.Equal("1234ABCD", w.dgvWireless.Rows(40).Cells(4).Value)
+                           Dim yes = Function(m As Form) DialogResult.Yes
+
+                           ' No device chosen: a message, nothing sent.
+                           Assert.Single(Modal(Function(m) DialogResult.OK, Sub() Ui.Click(w.btnClearCode)))
+                           Assert.Null(board.Read(500))
+                           ' The chosen device: WSex with its ID, then the program reads again.
+                           w.dgvWireless.Rows(40).Selected = True
+                           Modal(yes, Sub() Ui.Click(w.btnClearCode))
+                           Dim v As Byte() = Nothing
+                           Assert.Equal("WSex", board.NextW(v))
+                           Assert.Equal(BitConverter.GetBytes(&H1234ABCDUI), v)
+                           board.Ack("WSex")
+                           Assert.Equal("MUTE", board.NextW())
+
+                           Modal(yes, Sub() Ui.Click(w.btnClearRolling))
+                           Assert.Equal("WSrs", board.NextW())
+                           board.Ack("WSrs")
+                           Modal(yes, Sub() Ui.Click(w.btnClearAll))
+                           Assert.Equal("WSID", board.NextW(v))
+                           Assert.Equal(New Byte(351) {}, v)
+                           board.Ack("WSID")
+                           Assert.Equal("WSLk", board.NextW(v))
+                           Assert.Equal(New Byte(439) {}, v)
+                           board.Ack("WSLk")
+                           Ui.Click(w.btnReload)
+                           Assert.Equal("MUTE", board.NextW())
+
+                           ' Closed, it opens anew with the data.
+                           Ui.Click(w.btnClose)
+                           Assert.True(w.IsDisposed)
+                           Ui.Click(f.btnWireless)
+                           Dim w2 = Application.OpenForms.OfType(Of formWireless)().Single()
+                           Assert.NotSame(w, w2)
+                           Assert.Equal("1234ABCD", w2.dgvWireless.Rows(40).Cells(4).Value)
+                       End Using
+                   Finally
+                       Done()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DialogsOpenFromTheirButtons()
+        Ui.Run(Sub()
+                   Dim f = Started()
+                   Try
+                       ' Contact-ID account: OK puts the typed account in txtAccountIOT.
+                       f.txtCodice.Text = "4321"
+                       f.txtAccountIOT.Text = "99"
+                       Dim typed = "1234"
+                       Dim okWith = Function(m As Form) As DialogResult
+                                        CType(m, Dialog1).TextBox2.Text = typed
+                                        Return DialogResult.OK
+                                    End Function
+                       Dim d = Modal(okWith, Sub() Ui.Click(f.btnInfoCID)).Single()
+                       Assert.IsType(Of Dialog1)(d)
+                       Assert.Equal("4321", CType(d, Dialog1).TextBox1.Text)
+                       Assert.Equal("1234", f.txtAccountIOT.Text)
+                       ' Cancel leaves it; a too long account is refused with a warning.
+                       typed = "5678"
+                       Modal(Function(m) DialogResult.Cancel, Sub() Ui.Click(f.btnInfoCID))
+                       Assert.Equal("1234", f.txtAccountIOT.Text)
+                       typed = "123456"
+                       Modal(okWith, Sub() Ui.Click(f.btnInfoCID))
+                       Assert.Equal("1234", f.txtAccountIOT.Text)
+                       Assert.Contains("SUPERA I LIMITI", f.lbl_Warning.Text)
+
+                       ' The notes: inputs (btnAlert), APN (btnInfoApn), APN menu item (shown by TextBox4's double-click).
+                       Raise(f.TextBox4, "DoubleClick", EventArgs.Empty)
+                       Dim notes = Modal(Function(m) DialogResult.OK, Sub()
+                                                                        Ui.Click(f.btnAlert)
+                                                                        Ui.Click(f.btnInfoApn)
+                                                                        f.InfoAPNToolStripMenuItem.PerformClick()
+                                                                    End Sub)
+                       Assert.Equal({GetType(Dialog2), GetType(Dialog3), GetType(Dialog4)}, notes.Select(Function(x) x.GetType()))
+                   Finally
+                       Done()
+                   End Try
+               End Sub)
+    End Sub
+
+    ''' <summary>Raises a control's event as the user's input does (On<name>).</summary>
+    Private Shared Sub Raise(c As Control, name As String, e As EventArgs)
+        GetType(Control).GetMethod("On" & name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
+    End Sub
+
+    ''' <summary>Typing in a box: its text, and the key that marks the field as changed.</summary>
+    Private Shared Sub Type(t As TextBox, text As String)
+        t.Text = text
+        Raise(t, "KeyPress", New KeyPressEventArgs(text.Last()))
+    End Sub
+
+    <Fact>
+    Public Sub ZoneShowsTheBoardZonesAndSendsTheChangedOnesOnOk()
+        Ui.Run(Sub()
+                   Dim f = Started()
+                   Try
+                       Using board As New WebBoard(f)
+                           ' After a read: zones 2-4 on, 2 in area A, 3 on 24 hours, 4 SOS; zone 1 off.
+                           With f.ParDOWN
+                               .InputMode(0) = CByte(.Disabled)
+                               For i = 1 To 3
+                                   .InputMode(i) = CByte(.NormalClose)
+                               Next
+                               .InputFunction(1) = CByte(.Classic)
+                               .maskAreaA(1) = CByte(.valInOr)
+                               .maskAreaB(1) = CByte(.valNot)
+                               .InputFunction(2) = CByte(.Hour24)
+                               .InputFunction(3) = CByte(.Panic)
+                               .timFiltraOn(1) = 7
+                           End With
+                           f.ParUP = CType(f.ParDOWN.Clone(), MyParam)
+                           Ui.Click(f.btnSynoptic)
+                           Dim z = Application.OpenForms.OfType(Of formZone)().Single()
+                           Assert.False(f.Panel38.Enabled)
+                           Dim off = z.lblZname_Array(1).BackColor
+                           Assert.NotEqual(off, z.lblZname_Array(2).BackColor)
+                           Assert.NotEqual(off, z.lblAname_Array(2).BackColor)
+                           Assert.Equal(off, z.lblBname_Array(2).BackColor)
+                           Assert.Equal(off, z.lbl24name_array(2).BackColor)
+                           Assert.NotEqual(off, z.lbl24name_array(3).BackColor)
+                           Assert.NotEqual(off, z.lblSOSname_array(4).BackColor)
+
+                           ' Zone 2 clicked: its settings; then area B, mode, function, an option, times and name.
+                           Ui.Click(z.lblZname_Array(2))
+                           Assert.Equal("2", z.txtSensorNumber.Text)
+                           Assert.Equal("7", z.txtTimeON.Text)
+                           Raise(z.lblBname_Array(2), "DoubleClick", EventArgs.Empty)
+                           z.cbxMode.SelectedIndex = 2
+                           z.cbxFunction.SelectedIndex = 2
+                           z.myClbOption.SelectedIndex = 0
+                           z.myClbOption.SetItemChecked(0, True)
+                           Type(z.txtTimeON, "25")
+                           Type(z.txtTimeOFF, "30")
+                           Type(z.txtSensorName, "Porta")
+                           Ui.Click(z.btnOk)
+                           ' The write loop: each changed target, the board answering each.
+                           Dim sent As New Dictionary(Of String, Byte()), v As Byte() = Nothing, t As String
+                           Do
+                               t = board.NextW(v, 1000)
+                               If t Is Nothing Then Exit Do
+                               sent(t) = v
+                               board.Ack(t)
+                           Loop
+                           Assert.Subset(sent.Keys.ToHashSet(), New HashSet(Of String) From {"INTn", "INTf", "INMd", "INFn", "INFg", "ARMk"})
+                           Assert.Equal(2, sent("INMd")(1))
+                           Assert.Equal(25, sent("INTn")(2))
+                           Assert.Equal("Porta", f.ParUP.ZoneName(1))
+                           Assert.Contains("COMPLETATA", f.lbl_Warning.Text)
+
+                           Ui.Click(z.btnClose)
+                           Assert.True(f.Panel38.Enabled)
+                       End Using
+                   Finally
+                       Done()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ZoneLearnsASensorAndReloads()
+        Ui.Run(Sub()
+                   Dim f = Started()
+                   Try
+                       Using board As New WebBoard(f)
+                           Ui.Click(f.btnSynoptic)
+                           Dim z = Application.OpenForms.OfType(Of formZone)().Single()
+                           ' Zones 1-8 are wired: refused with the message, nothing sent.
+                           Type(z.txtNumberDevice, "3")
+                           Assert.Single(Modal(Function(m) DialogResult.OK, Sub() Ui.Click(z.btnLearn)))
+                           Assert.Equal("", z.txtNumberDevice.Text)
+                           Assert.Null(board.Read(500))
+
+                           Type(z.txtNumberDevice, "12")
+                           Ui.Click(z.btnLearn)
+                           Dim v As Byte() = Nothing
+                           Assert.Equal("WSin", board.NextW(v))
+                           Assert.Equal(New Byte() {1, 11}, v)
+                           board.Ack("WSin")
+                           Assert.True(z.pnlWaitLearn.Visible)
+                           ' Stop: the program reads again; the read's parameters end the wait with no message.
+                           Ui.Click(z.btnStopLearn)
+                           Assert.Equal("MUTE", board.NextW())
+                           WebBoard.Pump(300)
+                           z.parChanged(f.ParUP)
+                           WebBoard.Pump(300)
+                           Assert.False(z.pnlWaitLearn.Visible)
+                           Assert.True(z.btnStopLearn.Enabled)
+                           Ui.Click(z.btnReload)
+                           Assert.Equal("MUTE", board.NextW())
+                       End Using
+                   Finally
+                       Done()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ZoneConfirmKeepsTheChangesInParUpOnly()
+        Ui.Run(Sub()
+                   Dim f = Started()
+                   Try
+                       Using board As New WebBoard(f)
+                           Ui.Click(f.btnSynoptic)
+                           Dim z = Application.OpenForms.OfType(Of formZone)().Single()
+                           Type(z.txtSensorName, "Cucina")
+                           Ui.Click(z.btnConferma)
+                           Assert.Equal("Cucina", f.ParUP.ZoneName(0))
+                           Assert.NotEqual("Cucina", f.ParDOWN.ZoneName(0))
+                           Assert.Null(board.Read(500))
+                           ' The Contact-ID codes.
+                           Ui.Click(z.Button6)
+                           Assert.Single(Application.OpenForms.OfType(Of formCODICI)())
+                       End Using
+                   Finally
+                       Done()
+                   End Try
+               End Sub)
+    End Sub
+End Class
