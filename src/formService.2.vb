@@ -80,6 +80,8 @@ Partial Public Class formService
     Private Sub formService_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         formBase.lbl_Warning.Text = ""
         RemHandler()
+        ' evIOModem is Shared: a closed window must not go on taking its events
+        RemoveHandler evIOModem, AddressOf IOModem
         formBase.Panel26.Enabled = savegpbx1
         ' Errors while closing the port are ignored so the window always closes, even if no port
         ' was ever opened.

@@ -643,6 +643,7 @@ Partial Public Class formService
                 pcbModem.BackColor = Color.Lime
                 lbl_Warning.Text &= SerialPortGsm.SelectedPort.PortName & " APERTA"
                 txtModem.Text = ""
+                SavePreferences()
             Else
                 portModem = False
                 pcbModem.BackColor = Color.Silver
@@ -673,6 +674,8 @@ Partial Public Class formService
         My.MySettings.Default.ModemBitRate = saveModemBitRate
         My.MySettings.Default.ModemHandshake = Handshake.None
         My.MySettings.Default.ModemOpenComOnStartup = savedStartupGsm
+        ' Mono's Save writes a setting not set in this run as empty: set the public-IP address too
+        My.MySettings.Default.ExternalIpUrl = My.MySettings.Default.ExternalIpUrl
         ' Save writes the current values to the user settings file, and formService_Load reads
         ' them back.
         My.MySettings.Default.Save()

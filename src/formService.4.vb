@@ -396,9 +396,9 @@ Partial Public Class formService
             Dim msg As String = "*** ATTENZIONE: PROBLEMI DURANTE L'INIZIALIZZAZIONE DEL MODEM! ***"
             WriteToMonitor(msg, True)
         End If
-        ' Neither InitGsm nor IoModemGsm has a case for 99, so both ignore events until
-        ' gCaseDriver is set again.
-        gCaseDriver = 99
+        ' Neither InitGsm nor IoModemGsm has a case for 99, so after a fault both ignore events
+        ' until gCaseDriver is set again; a registered modem stays in 500 to take incoming SMS.
+        If errini Then gCaseDriver = 99
         gMsgDaModem = ""
         RemHandler()
         SetThreadSafeProperty(btnInitModem, Function() _
