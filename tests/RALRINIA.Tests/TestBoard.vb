@@ -1,0 +1,187 @@
+Imports System.Collections.Concurrent
+Imports System.IO
+Imports System.IO.Ports
+Imports System.Threading
+Imports System.Windows.Forms
+Imports RALRINIA
+
+''' <summary>
+''' The board's side for tests, over the program's real USB path: a socat pty pair whose PC end is
+''' COMn in the working directory, and the board's line in a PNP_DEVICES file (read by the WMI
+''' stand-in). Frames are built and read with the program's clsMsg/clsCripto: '@' is answered with
+''' Code/KeyBd/Ident, 'W'/'X' with '+', 'R' with one record per item from Records.
+''' Needs MONO_CONFIG (PtyFact).
+''' </summary>
+Friend Class TestBoard
+    Implements IDisposable
+
+    ''' <summary>One request taken from the PC, decrypted ('W', 'X', 'R'; for 'R' only the first item).</summary>
+    Public Class Req
+        Public Cmd As Char, Tag As String, Index As Integer, Count As Integer, Data As Byte()
+    End Class
+
+    Public Const Port As String = "COM57"
+    Public Code As UInteger = 12345
+    Public Ident As Byte() = {&H78, &H56, &H34, &H12}
+    Public KeyBd As Byte() = {&HA1, &HB2, &HC3, &HD4}
+    Public KeyPc As Byte()
+    ''' <summary>Data of each tag for 'R' replies (a tag not here gets len 0). 'W' with index 0 replaces it.</summary>
+    Public ReadOnly Records As New ConcurrentDictionary(Of String, Byte())
+    Public ReadOnly Taken As New BlockingCollection(Of Req)
+    ''' <summary>Frames that are not board frames (text lines), as they came.</summary>
+    Public ReadOnly Lines As New BlockingCollection(Of String)
+    Public ReadOnly PnpFile As String
+
+    ReadOnly socat As Process
+    ReadOnly bd As SerialPort
+    ReadOnly pcEnd As String = Path.GetFullPath(Port)
+    Dim running As Boolean = True
+
+    Public Sub New()
+        PnpFile = Path.GetTempFileName()
+        Environment.SetEnvironmentVariable("PNP_DEVICES", PnpFile)
+        socat = Process.Start(New ProcessStartInfo("socat", $"pty,raw,echo=0,link={pcEnd} pty,raw,echo=0,link={pcEnd}.board") With {.UseShellExecute = False})
+        Dim t0 = Date.Now
+        Do Until File.Exists(pcEnd) AndAlso File.Exists(pcEnd & ".board")
+            If (Date.Now - t0).TotalSeconds > 5 Then Throw New TimeoutException("socat")
+            Thread.Sleep(20)
+        Loop
+        bd = New SerialPort(pcEnd & ".board", 57600) With {.ReadTimeout = 60}
+        bd.Open()
+        Dim th As New Thread(AddressOf Serve) With {.IsBackground = True}
+        th.Start()
+    End Sub
+
+    ''' <summary>The board's USB device appears (Plug) or goes (Unplug) for WMI.</summary>
+    Public Sub Plug()
+        File.WriteAllText(PnpFile, "Board (" & Port & ")" & vbTab & "USB\VID_0483&PID_5740" & vbLf)
+    End Sub
+
+    Public Sub Unplug()
+        File.WriteAllText(PnpFile, "")
+    End Sub
+
+    ' Bytes until a 60 ms silence make one frame (the PC writes each frame at once).
+    Sub Serve()
+        Dim b(8191) As Byte, n As Integer
+        Do While running
+            Try
+                n += bd.Read(b, n, b.Length - n)
+            Catch ex As TimeoutException
+                If n > 0 Then
+                    Try
+                        Handle(b.Take(n).ToArray())
+                    Catch e2 As Exception
+                        Lines.Add("board error: " & e2.Message)
+                    End Try
+                End If
+                n = 0
+            Catch ex As Exception
+                Exit Do
+            End Try
+        Loop
+    End Sub
+
+    Sub Handle(f As Byte())
+        Dim ofs = If(f(0) = &HE9, 3, 0)
+        If (f(0) <> &H16 AndAlso ofs = 0) OrElse f.Length < 15 + ofs Then
+            Lines.Add(Text.Encoding.ASCII.GetString(f))
+            Return
+        End If
+        If f(6 + ofs) = &H40 AndAlso f.Length = 19 + ofs Then
+            ' '@': the PC's key; the answer carries code, the board's key and ident
+            KeyPc = f.Skip(7 + ofs).Take(4).ToArray()
+            Dim m(40) As Byte, lng As Integer
+            Call New clsMsg().CreaMsg(m, lng, "@"c, 0, Code, Ident, KeyBd, Nothing, ofs)
+            Send(m.Take(lng).ToArray())
+            Return
+        End If
+        If Not New clsMsg().CheckHeaderAndCrc(f, KeyBd, KeyPc, Ident, ofs) Then
+            Lines.Add("bad frame")
+            Return
+        End If
+        Dim r As New Req With {.Cmd = ChrW(f(6 + ofs)), .Tag = Text.Encoding.ASCII.GetString(f, 7 + ofs, 4), .Index = f(11 + ofs), .Count = f(12 + ofs)}
+        If r.Cmd = "R"c Then
+            ' items of 8 bytes until a 00: one record each
+            Dim body As New List(Of Byte)
+            Dim i = 7 + ofs
+            Do While f(i) <> 0
+                Dim data As Byte() = Nothing
+                Records.TryGetValue(Text.Encoding.ASCII.GetString(f, i, 4), data)
+                If data Is Nothing Then data = {}
+                body.AddRange(f.Skip(i).Take(6))
+                body.Add(CByte(data.Length Mod 256)) : body.Add(CByte(data.Length \ 256))
+                body.AddRange(data)
+                i += 8
+            Loop
+            body.Add(0)
+            Send(Seal("R"c, body.ToArray(), ofs))
+        Else
+            Dim l = f(13 + ofs) + 256 * f(14 + ofs)
+            r.Data = f.Skip(15 + ofs).Take(l).ToArray()
+            If r.Cmd = "W"c AndAlso r.Index = 0 Then Records(r.Tag) = r.Data
+            Send(Seal("+"c, {}, ofs))
+        End If
+        Taken.Add(r)
+    End Sub
+
+    ''' <summary>An encrypted board frame: header (short or long), command, body, CRC.</summary>
+    Public Function Seal(cmd As Char, body As Byte(), ofs As Integer) As Byte()
+        Dim n = 7 + ofs + body.Length + 4
+        Dim m(n + 3) As Byte
+        m(0) = If(ofs = 3, &HE9, &H16)
+        m(1) = If(ofs = 3, &H9E, 0)
+        If ofs = 3 Then m(2) = CByte(n Mod 256) : m(3) = CByte(n \ 256)
+        BitConverter.GetBytes(Code).CopyTo(m, 2 + ofs)
+        m(6 + ofs) = CByte(AscW(cmd))
+        body.CopyTo(m, 7 + ofs)
+        Dim crc(3) As Byte, cc As New clsCripto
+        cc.CalcCRC(m, crc, n)
+        For k = 0 To 3
+            m(n - 4 + k) = crc(3 - k)
+        Next
+        cc.setKey(KeyPc, KeyBd)
+        cc.Cifra(m, n, Ident, ofs, True)
+        Return m
+    End Function
+
+    ''' <summary>One frame to the PC, in one write.</summary>
+    Public Sub Send(b As Byte())
+        bd.Write(b, 0, b.Length)
+    End Sub
+
+    ''' <summary>The next request of the PC, or Nothing after ms.</summary>
+    Public Function NextReq(Optional ms As Integer = 8000) As Req
+        Dim r As Req = Nothing
+        Taken.TryTake(r, ms)
+        Return r
+    End Function
+
+    ''' <summary>Pumps the UI thread's messages until cond holds or seconds pass; returns cond.</summary>
+    Public Shared Function WaitFor(cond As Func(Of Boolean), Optional seconds As Integer = 10) As Boolean
+        Dim until = Date.Now.AddSeconds(seconds)
+        Do Until cond()
+            If Date.Now > until Then Return False
+            Application.DoEvents()
+            Thread.Sleep(20)
+        Loop
+        Return True
+    End Function
+
+    ''' <summary>A formBase shown and past its start-up tick.</summary>
+    Public Shared Function StartForm() As formBase
+        Dim f As New formBase()
+        f.Show()
+        WaitFor(Function() Not f.startup)
+        Return f
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        running = False
+        Unplug()
+        bd.Close()
+        socat.Kill()
+        socat.WaitForExit()
+        File.Delete(pcEnd) : File.Delete(pcEnd & ".board") : File.Delete(PnpFile)
+    End Sub
+End Class
