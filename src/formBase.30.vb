@@ -693,6 +693,7 @@ Partial Public Class formBase
             Panel26.Enabled = False
         End If
         SetDefaultUscite()
+        SetDefaultIngressi()
         ' When foundcmd is set, the code is read before WriteParCollaudo(2) and written back after
         ' it, so the field keeps the entered code.
         If (cmbCentrale.SelectedIndex = 1) Or foundcmd Then

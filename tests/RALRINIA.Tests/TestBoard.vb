@@ -27,6 +27,8 @@ Friend Class TestBoard
     Public KeyPc As Byte()
     ''' <summary>Data of each tag for 'R' replies (a tag not here gets len 0). 'W' with index 0 replaces it.</summary>
     Public ReadOnly Records As New ConcurrentDictionary(Of String, Byte())
+    ''' <summary>The board's real length of a tag: a longer write is cut to it (as a board does).</summary>
+    Public ReadOnly Sizes As New ConcurrentDictionary(Of String, Integer)
     Public ReadOnly Taken As New BlockingCollection(Of Req)
     ''' <summary>Frames that are not board frames (text lines), as they came.</summary>
     Public ReadOnly Lines As New BlockingCollection(Of String)
@@ -119,7 +121,9 @@ Friend Class TestBoard
         Else
             Dim l = f(13 + ofs) + 256 * f(14 + ofs)
             r.Data = f.Skip(15 + ofs).Take(l).ToArray()
-            If r.Cmd = "W"c AndAlso r.Index = 0 Then Records(r.Tag) = r.Data
+            Dim size As Integer
+            If Not Sizes.TryGetValue(r.Tag, size) Then size = l
+            If r.Cmd = "W"c AndAlso r.Index = 0 Then Records(r.Tag) = r.Data.Take(size).ToArray()
             Send(Seal("+"c, {}, ofs))
         End If
         Taken.Add(r)

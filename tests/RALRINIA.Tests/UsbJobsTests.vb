@@ -2,6 +2,14 @@ Imports System.IO.Ports
 Imports System.Windows.Forms
 Imports RALRINIA
 
+''' <summary>A theory on a socat pty pair (see PtyFact).</summary>
+Public Class PtyTheoryAttribute
+    Inherits TheoryAttribute
+    Public Sub New()
+        If String.IsNullOrEmpty(Environment.GetEnvironmentVariable("MONO_CONFIG")) Then Skip = "MONO_CONFIG not set (see stubs/serial/monoconfig.sh)"
+    End Sub
+End Class
+
 ''' <summary>Issue 6: the USB link from the program's start, board side played by TestBoard.</summary>
 <Collection("UI")>
 Public Class UsbJobsTests
