@@ -16,8 +16,9 @@ Public Module modInvoke
     ''' member is read from the lambda: the target is always ctl.
     ''' </summary>
     Public Sub SetThreadSafeProperty(Of TResult)(ByVal ctl As Control, ByVal prop As Expression(Of Func(Of TResult)), ByVal value As TResult)
-        If ctl.InvokeRequired Then
-            ctl.Invoke(New Action(Of Control, Expression(Of Func(Of TResult)), TResult)(AddressOf SetThreadSafeProperty(Of TResult)), New Object() {ctl, prop, value})
+        Dim ui As Control = HandleOwner(ctl)
+        If ui.InvokeRequired Then
+            ui.Invoke(New Action(Of Control, Expression(Of Func(Of TResult)), TResult)(AddressOf SetThreadSafeProperty(Of TResult)), New Object() {ctl, prop, value})
             Return
         End If
         Dim body As Expression = prop.Body
@@ -32,6 +33,20 @@ Public Module modInvoke
         If v IsNot Nothing AndAlso Not pi.PropertyType.IsInstanceOfType(v) Then v = Convert.ChangeType(v, pi.PropertyType)
         pi.SetValue(ctl, v, Nothing)
     End Sub
+
+    ''' <summary>
+    ''' The control whose thread owns ctl: ctl, or while it has no handle yet its nearest parent
+    ''' that has one (as .NET's InvokeRequired does). Mono's Invoke on a control with no handle runs
+    ''' on the caller's thread, so a Visible set there would create the handle on that thread and
+    ''' a later Invoke from the UI thread would wait forever.
+    ''' </summary>
+    Private Function HandleOwner(ByVal ctl As Control) As Control
+        Dim c As Control = ctl
+        Do While c IsNot Nothing AndAlso Not c.IsHandleCreated
+            c = c.Parent
+        Loop
+        Return If(c, ctl)
+    End Function
 
     ''' <summary>
     ''' Evaluates the lambda (e.g. Function() chkLife.Checked) on ctl's thread.

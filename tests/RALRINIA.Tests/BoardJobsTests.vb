@@ -21,6 +21,7 @@ Public Class BoardJobsTests
         b.Records("WRKm") = {2}     ' modem on
         b.Records("SMSn") = {10}    ' 10 SMS to the server
         b.Records("SMSt") = {24}    ' a day
+        b.Records("ID3M") = {0}     ' not ID3: the form shows pnlStartx
         b.Records("INMd") = Enumerable.Repeat(CByte(1), If(tipo2G, 64, 16)).ToArray()
         If tipo2G Then b.Records("ARMk") = Enumerable.Repeat(CByte(1), 192).ToArray() ' no area masks: no "HOME" box at Write
         If Not tipo2G Then b.Sizes("INMd") = 16 : b.Sizes("INFg") = 64 : b.Sizes("INAc") = 32
@@ -28,11 +29,12 @@ Public Class BoardJobsTests
         Return b
     End Function
 
-    ''' <summary>The form on the board's USB link; job runs on the UI thread.</summary>
+    ''' <summary>The form, full size as a user has it, on the board's USB link; job runs on the UI thread.</summary>
     Private Shared Sub OnUsb(job As Action(Of formBase))
         Ui.Run(Sub()
                    Dim f = TestBoard.StartForm()
                    Try
+                       Ui.Click(f.btnExpand)
                        Ui.Click(f.btnUsb_Gray)
                        job(f)
                    Finally
@@ -100,8 +102,8 @@ Public Class BoardJobsTests
     Public Sub PauseSendsMuteForTheMinutesSet()
         Using b = NewBoard()
             OnUsb(Sub(f)
-                      Ui.Click(f.btnSync)
-                      Assert.True(TestBoard.WaitFor(Function() f.lbl_Warning.Text = "RX Ack a Sync"))
+                      Assert.True(Read(f), f.lbl_Warning.Text)
+                      While b.Taken.TryTake(Nothing) : End While
                       f.txtTimeMute.Text = "20"
                       Ui.Click(f.btnPause)
                       Dim r = b.NextReq()

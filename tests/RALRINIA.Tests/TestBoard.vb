@@ -154,15 +154,15 @@ Friend Class TestBoard
         bd.Write(b, 0, b.Length)
     End Sub
 
-    ''' <summary>The next request of the PC, or Nothing after ms.</summary>
+    ''' <summary>The next request of the PC, or Nothing after ms; pumps the UI thread meanwhile.</summary>
     Public Function NextReq(Optional ms As Integer = 8000) As Req
         Dim r As Req = Nothing
-        Taken.TryTake(r, ms)
+        WaitFor(Function() Taken.TryTake(r), ms / 1000)
         Return r
     End Function
 
     ''' <summary>Pumps the UI thread's messages until cond holds or seconds pass; returns cond.</summary>
-    Public Shared Function WaitFor(cond As Func(Of Boolean), Optional seconds As Integer = 10) As Boolean
+    Public Shared Function WaitFor(cond As Func(Of Boolean), Optional seconds As Double = 10) As Boolean
         Dim until = Date.Now.AddSeconds(seconds)
         Do Until cond()
             If Date.Now > until Then Return False
