@@ -89,7 +89,7 @@ Partial Public Class formBase
             dgw1.Columns("relay").Visible = True
             dgw1.Columns("sirena").Visible = False
         End If
-        dgw1.Columns("column2").Visible = True
+        dgw1.Columns("Column2").Visible = True
         For i = 0 To 15
             myStrct(i).NumInp = i + 1
             ' The default mapping is one to one, input 1 to zone 1 up to input 16 to zone 16.

@@ -85,6 +85,8 @@ Friend Class TestBoard
     Sub Handle(f As Byte())
         Dim ofs = If(f(0) = &HE9, 3, 0)
         If (f(0) <> &H16 AndAlso ofs = 0) OrElse f.Length < 15 + ofs Then
+            Dim t = OnText?.Invoke(f)
+            If t IsNot Nothing Then Send(t)
             Lines.Add(Text.Encoding.ASCII.GetString(f))
             Return
         End If
@@ -101,13 +103,13 @@ Friend Class TestBoard
             Return
         End If
         Dim r As New Req With {.Cmd = ChrW(f(6 + ofs)), .Tag = Text.Encoding.ASCII.GetString(f, 7 + ofs, 4), .Index = f(11 + ofs), .Count = f(12 + ofs)}
+        If r.Cmd = "+"c Then Taken.Add(r) : Return ' the PC's ack of a board frame: no answer
         If r.Cmd = "R"c Then
             ' items of 8 bytes until a 00: one record each
             Dim body As New List(Of Byte)
             Dim i = 7 + ofs
             Do While f(i) <> 0
-                Dim data As Byte() = Nothing
-                Records.TryGetValue(Text.Encoding.ASCII.GetString(f, i, 4), data)
+                Dim data = Record(Text.Encoding.ASCII.GetString(f, i, 4))
                 If data Is Nothing Then data = {}
                 body.AddRange(f.Skip(i).Take(6))
                 body.Add(CByte(data.Length Mod 256)) : body.Add(CByte(data.Length \ 256))
@@ -184,4 +186,16 @@ Friend Class TestBoard
         socat.WaitForExit()
         File.Delete(pcEnd) : File.Delete(pcEnd & ".board") : File.Delete(PnpFile)
     End Sub
+
+    ''' <summary>Data of a tag for 'R' replies taken in turn, one a request, before Records (e.g. blocks of events).</summary>
+    Public ReadOnly Turns As New ConcurrentDictionary(Of String, ConcurrentQueue(Of Byte()))
+    ''' <summary>The answer to a frame that is not a board frame (modem text, raw upload frames), or Nothing.</summary>
+    Public OnText As Func(Of Byte(), Byte())
+
+    Function Record(tag As String) As Byte()
+        Dim q As ConcurrentQueue(Of Byte()) = Nothing, d As Byte() = Nothing
+        If Turns.TryGetValue(tag, q) AndAlso q.TryDequeue(d) Then Return d
+        Records.TryGetValue(tag, d)
+        Return d
+    End Function
 End Class

@@ -1,0 +1,226 @@
+Imports System.Drawing
+Imports System.Windows.Forms
+Imports RALRINIA
+
+''' <summary>Issue 15: the board's live controls and service jobs from the program's start, board side played by TestBoard.</summary>
+<Collection("UI")>
+Public Class BoardJobs2Tests
+
+    Shared ReadOnly Red As Color = ColorTranslator.FromHtml("#FF0000")
+
+    ''' <summary>The form after the USB search, the board plugged in; synced first when asked.</summary>
+    Friend Shared Sub WithBoard(job As Action(Of formBase, TestBoard), Optional sync As Boolean = False, Optional read As Boolean = False, Optional g2 As Boolean = False)
+        Using b As New TestBoard()
+            b.Plug()
+            b.Records("VERS") = System.Text.Encoding.ASCII.GetBytes(If(g2, "4U20", "5U42") & vbNullChar)
+            Ui.Run(Sub()
+                       Dim f = TestBoard.StartForm()
+                       Try
+                           If g2 Then Ui.Click(f.lbl2G)
+                           Ui.Click(f.btnOkView)
+                           f.chkCentrale.Checked = True
+                           Ui.Click(f.btnUsb_Gray)
+                           If sync Then
+                               Ui.Click(f.btnSync)
+                               Assert.True(TestBoard.WaitFor(Function() f.lblIdent.Text = "12345678"), "sync: " & f.lbl_Warning.Text)
+                           End If
+                           If read Then
+                               Ui.Click(f.btnRead)
+                               Assert.True(TestBoard.WaitFor(Function() f.readDone, 20), "read: " & f.lbl_Warning.Text)
+                               While b.Taken.TryTake(Nothing) : End While
+                               TestBoard.WaitFor(Function() False, 1) ' the display after the read
+                           End If
+                           job(f, b)
+                       Finally
+                           f.Dispose()
+                       End Try
+                   End Sub)
+        End Using
+    End Sub
+
+    ''' <summary>The next request the board took, pumping the UI thread meanwhile.</summary>
+    Friend Shared Function NextReq(b As TestBoard) As TestBoard.Req
+        TestBoard.WaitFor(Function() b.Taken.Count > 0)
+        Dim r = b.NextReq(0)
+        Assert.True(r IsNot Nothing, "no request; " & String.Join(" | ", Application.OpenForms.OfType(Of formBase)().Select(Function(x) x.lbl_Warning.Text)))
+        Return r
+    End Function
+
+    Friend Shared Function Ct(r As TestBoard.Req) As String
+        Return r.Cmd & r.Tag
+    End Function
+
+    Private Shared Sub AssertW(b As TestBoard, tag As String, data As Byte())
+        Dim r = NextReq(b)
+        Assert.Equal("W" & tag, r.Cmd & r.Tag)
+        Assert.Equal(data, r.Data)
+    End Sub
+
+    ''' <summary>A live-control button: its W frame, then the ack taken.</summary>
+    Private Shared Sub Live(f As formBase, b As TestBoard, btn As Control, tag As String, data As Byte())
+        Ui.Click(btn)
+        AssertW(b, tag, data)
+        Assert.True(TestBoard.WaitFor(Function() f.lbl_Warning.Text = "Invio comando riuscito"))
+    End Sub
+
+    ''' <summary>Brings the control's tab pages to the front, as the user does to look at it.</summary>
+    Friend Shared Sub Show(c As Control)
+        Do While c IsNot Nothing
+            If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+            c = c.Parent
+        Loop
+    End Sub
+
+    ''' <summary>Whether the control is seen once its tab pages are in front.</summary>
+    Friend Shared Function Shown(c As Control) As Boolean
+        Show(c)
+        Return c.Visible
+    End Function
+
+    <PtyFact>
+    Public Sub ArmAndDisarmSendTheAreaMask()
+        WithBoard(Sub(f, b)
+                      f.chkA.Checked = True : f.chkB.Checked = False : f.chkC.Checked = True
+                      Live(f, b, f.bntInserisci, "ARin", {5})
+                      f.chkA.Checked = False : f.chkB.Checked = True : f.chkC.Checked = False
+                      Live(f, b, f.btnSpegni, "ARex", {2})
+                  End Sub)
+    End Sub
+
+    <PtyFact>
+    Public Sub ZoneIncludeExcludeTakesOnly1To56()
+        WithBoard(Sub(f, b)
+                      f.txtNumberZone.Text = "57"
+                      Ui.Click(f.btnExclude)
+                      Assert.Equal("Attenzione: Numero Zona non corretto! Range: 1 .. 56", f.lbl_Warning.Text)
+                      f.txtNumberZone.Text = "12"
+                      Live(f, b, f.btnExclude, "ZNex", {12})
+                      Live(f, b, f.btnInclude, "ZNin", {12})
+                  End Sub)
+    End Sub
+
+    <PtyFact>
+    Public Sub OutputOneThenAllAndTheStatusReadBack()
+        WithBoard(Sub(f, b)
+                      Dim st(31) As Byte
+                      st(2) = 255
+                      b.Records("OTst") = st
+                      f.cmbOutput.SelectedIndex = 2
+                      f.rbClose.Checked = True
+                      Ui.Click(f.btnWriteOutput)
+                      Dim r = NextReq(b)
+                      Assert.Equal("WOTst", r.Cmd & r.Tag)
+                      Assert.Equal({2, 1}, {r.Index, r.Count})
+                      Assert.Equal({CByte(255)}, r.Data)
+                      ' then the dynamic status read, whose OTst colours the outputs
+                      Assert.Equal("RZNst", Ct(NextReq(b)))
+                      Assert.True(TestBoard.WaitFor(Function() f.lblOutput_Array(2).BackColor = Red))
+                      Ui.Click(f.btnSetOutDispari)
+                      r = NextReq(b)
+                      Assert.Equal({0, 32}, {r.Index, r.Count})
+                      Assert.Equal(Enumerable.Range(0, 32).Select(Function(i) CByte(If(i Mod 2 = 0, 255, 0))).ToArray(), r.Data)
+                  End Sub, sync:=True)
+    End Sub
+
+    <PtyFact>
+    Public Sub SirensAndRelaySendTheirBits()
+        WithBoard(Sub(f, b)
+                      f.chkEnabSirIn.Checked = True : f.chkEnabSirExt.Checked = False : f.chkEnabRelay.Checked = True
+                      Live(f, b, f.btnEnableSir, "SRin", {5})
+                      Live(f, b, f.btnDisableSir, "SRex", {5})
+                      Live(f, b, f.btnSirOn, "SRin", {128})
+                      Live(f, b, f.btnDisRelay, "SRex", {128})
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ZoneMenuAndId3ViewSwitch()
+        Ui.Run(Sub()
+                   Dim f = TestBoard.StartForm()
+                   Try
+                       Ui.Click(f.btnOkView)
+                       f.chkCentrale.Checked = True
+                       Show(f.pnlStatusZone)
+                       Ui.Click(f.lblZone_Array(4))
+                       Dim items = f.lblZone_Array(4).ContextMenuStrip.Items.Cast(Of ToolStripItem)().Select(Function(i) i.Text).ToList()
+                       Assert.Equal({"N° Zona: 5", "Nome: ZONA 5", "Tipo: Filare", "Impiego: 24 ore"}, items)
+                       Assert.Equal(Color.Aqua, f.lblZone_Array(4).BackColor)
+                       Ui.Click(f.btnViewID3)
+                       Assert.True(f.pnlId3.Visible, Chain(f.pnlId3))
+                       Assert.False(f.pnlStatusZone.Visible)
+                       Ui.Click(f.btnCloseId3)
+                       Assert.False(f.pnlId3.Visible)
+                       Assert.True(f.pnlStatusZone.Visible)
+                   Finally
+                       f.Dispose()
+                   End Try
+               End Sub)
+    End Sub
+
+    Shared Function Chain(c As Control) As String
+        Dim s = ""
+        Do While c IsNot Nothing
+            s &= c.Name & ":" & c.Visible & " "
+            c = c.Parent
+        Loop
+        Return s
+    End Function
+
+    <PtyFact>
+    Public Sub ClockKeepAliveThenRebootReleasesThePort()
+        WithBoard(Sub(f, b)
+                      Ui.Click(f.btnSendTime)
+                      Dim r = NextReq(b)
+                      Assert.Equal("WTIME", r.Cmd & r.Tag)
+                      Dim sent As New Date(2000 + r.Data(6), r.Data(5), r.Data(4), r.Data(0), r.Data(1), r.Data(2))
+                      Assert.InRange((Date.Now - sent).TotalSeconds, -1, 10)
+                      Assert.Equal(sent.ToString(), f.lblDataTime.Text)
+                      Assert.True(TestBoard.WaitFor(Function() f.lbl_Warning.Text = "Comando Eseguito!"))
+                      f.chkLife.Checked = True
+                      r = NextReq(b)
+                      Assert.Equal("RTIME", r.Cmd & r.Tag)
+                      Assert.True(TestBoard.WaitFor(Function() f.lbl_Warning.Text = "READ OK"))
+                      Ui.Click(f.btnReset)
+                      Assert.Equal("XBOOT", Ct(NextReq(b)))
+                      Assert.True(TestBoard.WaitFor(Function() Not UsbJobsTestsPortOpen(f)))
+                  End Sub, sync:=True)
+    End Sub
+
+    Private Shared Function UsbJobsTestsPortOpen(f As formBase) As Boolean
+        Dim p = CType(GetType(formBase).GetField("SerialPortLocal", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), IO.Ports.SerialPort)
+        Return p IsNot Nothing AndAlso p.IsOpen
+    End Function
+
+    <PtyFact>
+    Public Sub UserRemoteLearnThenDelete()
+        WithBoard(Sub(f, b)
+                      Show(f.txtUt)
+                      f.txtUt.Text = "3"
+                      Ui.Click(f.btnTelecLearn)
+                      AssertW(b, "WSin", {2, 2})
+                      Assert.True(TestBoard.WaitFor(Function() Shown(f.pnlLearn)))
+                      ' "Fine Attesa": the parameters are read again for the confirmation
+                      Ui.Click(f.btnStopLearnTelec)
+                      Assert.Equal("WMUTE", Ct(NextReq(b)))
+                      Assert.True(TestBoard.WaitFor(Function() f.lbl_Warning.Text.EndsWith("LETTURA PARAMETRI COMPLETATA")))
+                      While b.Taken.TryTake(Nothing) : End While
+                      Ui.Click(f.btnClearTelecom)
+                      AssertW(b, "WSex", {0, 0, 0, 0})
+                      Assert.Equal("WMUTE", Ct(NextReq(b)))
+                  End Sub, sync:=True, read:=True, g2:=True)
+    End Sub
+
+    <PtyFact>
+    Public Sub Rs485ScanFillsTheDeviceList()
+        WithBoard(Sub(f, b)
+                      b.Records("M485") = {4, 0, 0, 0, 0, 0, 0, 0, 5, 5, 0, 0, 0, 0, 0, 0}
+                      Ui.Click(f.btnScanKeyb)
+                      Assert.Equal("WX485", Ct(NextReq(b)))
+                      Assert.Equal("X485", NextReq(b).Tag)
+                      Assert.Equal("RM485", Ct(NextReq(b)))
+                      Assert.True(TestBoard.WaitFor(Function() f.txtNumeroSchede.Text = "2"))
+                      Assert.Equal({"TASTIERA", "-", "ESPANSIONE 8 In 8 Out", "ESPANSIONE 8 In 8 Out", "-"},
+                                   {f.txtExp1.Text, f.txtExp2.Text, f.txtExp5.Text, f.txtExp6.Text, f.txtExp7.Text})
+                  End Sub, sync:=True)
+    End Sub
+End Class
