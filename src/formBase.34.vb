@@ -19,6 +19,8 @@ Partial Public Class formBase
     Private Sub CreaOggetti()
         ParUP = New MyParam()
         ParDOWN = New MyParam()
+        ' Tabelle di stato pronte per gli eventi spontanei giunti prima di una lettura di stato.
+        ParDOWN.InitDynamicStruct()
         ParDB = New MyParam()
         defaultPar = New MyParam()
         myEv = New clsEventAndSpont()

@@ -13,6 +13,7 @@ Public Class BoardJobs2Tests
         Using b As New TestBoard()
             b.Plug()
             b.Records("VERS") = System.Text.Encoding.ASCII.GetBytes(If(g2, "4U20", "5U42") & vbNullChar)
+            b.Records("PCD3") = BitConverter.GetBytes(b.Code)
             Ui.Run(Sub()
                        Dim f = TestBoard.StartForm()
                        Try
@@ -222,5 +223,70 @@ Public Class BoardJobs2Tests
                       Assert.Equal({"TASTIERA", "-", "ESPANSIONE 8 In 8 Out", "ESPANSIONE 8 In 8 Out", "-"},
                                    {f.txtExp1.Text, f.txtExp2.Text, f.txtExp5.Text, f.txtExp6.Text, f.txtExp7.Text})
                   End Sub, sync:=True)
+    End Sub
+
+    Private Shared Function Diag(f As formBase, b As TestBoard) As String
+        Return f.lbl_Warning.Text & " # " & f.txtRispAT.Text & " # " & f.lblAT.Text & " # " & String.Join("|", b.Lines) & " # " & f.txtidnb.Text & "/" & f.txtIDPACK.Text
+    End Function
+
+    ''' <summary>The modem behind the board in transparent mode: a few AT answers.</summary>
+    Private Shared Function Modem(fr As Byte()) As Byte()
+        Dim l = System.Text.Encoding.ASCII.GetString(fr).Trim()
+        Dim a As String = Nothing
+        Select Case l
+            Case "AT" : a = "AT" & vbCr & vbCrLf & "OK" & vbCrLf
+            Case "AT+CSQ" : a = vbCrLf & "+CSQ: 18,0" & vbCrLf & vbCrLf & "OK" & vbCrLf
+            Case "AT+COPS?" : a = vbCrLf & "+COPS: 0,0,""TIM""" & vbCrLf & vbCrLf & "OK" & vbCrLf
+            Case "AT$I=10" : a = "0012ABCD" & vbCrLf
+            Case "AT$I=11" : a = "5A5A00C3F1E2D3C4" & vbCrLf
+        End Select
+        If l.StartsWith("AT$SF=") Then a = vbCrLf & "OK" & vbCrLf
+        Return If(a Is Nothing, Nothing, System.Text.Encoding.ASCII.GetBytes(a))
+    End Function
+
+    <PtyFact>
+    Public Sub GsmCellTestThroughTheTransparentModem()
+        WithBoard(Sub(f, b)
+                      b.OnText = AddressOf Modem
+                      Ui.Click(f.btnCellScan)
+                      Assert.True(Shown(f.pnlScan))
+                      Ui.Click(f.btnWT)
+                      AssertW(b, "@xx@", {1})
+                      Assert.True(TestBoard.WaitFor(Function() f.GSMTRANSPARENTON), Diag(f, b))
+                      f.rbRssi.Checked = True
+                      Ui.Click(f.btnCSQ)
+                      Assert.True(TestBoard.WaitFor(Function() f.txtRispAT.Text.Contains("+CSQ: 18,0")), Diag(f, b))
+                      f.txtAT.Text = "AT+COPS?"
+                      Ui.Click(f.btnAT)
+                      Assert.True(TestBoard.WaitFor(Function() f.txtRispAT.Text.Contains("+COPS: 0,0,""TIM""")), Diag(f, b))
+                      ' the scan listens 16 s; this modem (4G) lists no cells for a plain AT
+                      Ui.Click(f.btnNewSCan)
+                      Assert.True(TestBoard.WaitFor(Function() f.lbl_Warning.Text = "Ricerca senza risultato - riprovare...", 20), Diag(f, b))
+                      Assert.Contains("AT" & vbCrLf, b.Lines)
+                      Ui.Click(f.Button12)
+                      Assert.False(f.pnlScan.Visible)
+                      Assert.StartsWith("FINE PROCEDURA DI SCANSIONE CELLE", f.lbl_Warning.Text)
+                  End Sub, sync:=True, read:=True)
+    End Sub
+
+    <PtyFact>
+    Public Sub IotCheckReadsIdAndPacThenSendsTheTestMessage()
+        WithBoard(Sub(f, b)
+                      b.OnText = AddressOf Modem
+                      Ui.Click(f.btnCheckIoT)
+                      AssertW(b, "@xx@", {2})
+                      Assert.True(TestBoard.WaitFor(Function() f.txtIDPACK.Text <> ""), Diag(f, b))
+                      Assert.Equal({"0012ABCD", "5A5A00C3F1E2D3C4"}, {f.txtidnb.Text, f.txtIDPACK.Text})
+                      Ui.Click(f.btnTxNB)
+                      Assert.True(TestBoard.WaitFor(Function() f.lblAT.Text.Contains("OK")), Diag(f, b))
+                      Assert.Contains("AT$SF=00393000025A000000000000" & vbCr, b.Lines)
+                      Ui.Click(f.btnSendIDPACK)
+                      Assert.True(TestBoard.WaitFor(Function() f.txtIDPACK.Text = "5A5A00C3F1E2D3C4"), Diag(f, b))
+                      ' the ID, and after it the PAC again
+                      Ui.Click(f.btnSendIDCODE)
+                      Assert.True(TestBoard.WaitFor(Function() f.txtidnb.Text = "0012ABCD" AndAlso b.Lines.Where(Function(l) l = "AT$I=11" & vbCrLf).Count() = 3), Diag(f, b))
+                      Ui.Click(f.btnCloseIoT)
+                      Assert.False(f.pnlTestIoT.Visible)
+                  End Sub, sync:=True, read:=True)
     End Sub
 End Class
