@@ -289,4 +289,106 @@ Public Class BoardJobs2Tests
                       Assert.False(f.pnlTestIoT.Visible)
                   End Sub, sync:=True, read:=True)
     End Sub
+
+    ''' <summary>Answers the windows a job opens: the firmware file dialog with Path; message boxes closed, their count kept.</summary>
+    Private Class Answer
+        Implements IDisposable
+        Public Path As String
+        Public Boxes As Integer
+        ReadOnly t As New Timer With {.Interval = 200}
+
+        Sub New()
+            AddHandler t.Tick, AddressOf Tick
+            t.Start()
+        End Sub
+
+        Shared Function All(c As Control) As IEnumerable(Of Control)
+            Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(All(x)))
+        End Function
+
+        Sub Tick(s As Object, e As EventArgs)
+            For Each fm In Application.OpenForms.Cast(Of Form)().ToList()
+                If fm.Text = "Scelta File per Upload Firmware" Then
+                    ' the dialog's own name box and Open button
+                    All(fm).OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = Path
+                    All(fm).OfType(Of Button)().First(Function(c) c.Text.Replace("&", "") = "Open").PerformClick()
+                ElseIf fm.GetType().Name = "MessageBoxForm" Then
+                    Boxes += 1
+                    fm.Close()
+                End If
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            t.Dispose()
+        End Sub
+    End Class
+
+    ''' <summary>A firmware file: bytes 0-3 the CRC (reversed) of the FF-padded image as the program checks it.</summary>
+    Private Shared Function Fw(dir As String, name As String, size As Integer, goodCrc As Boolean) As String
+        Dim img(128000) As Byte
+        For i = 0 To img.Length - 1
+            img(i) = &HFF
+        Next
+        Dim data(size - 1) As Byte
+        Call New Random(size).NextBytes(data)
+        Array.Copy(data, 4, img, 4, size - 4)
+        Dim crc(3) As Byte
+        Call New clsCripto().CalcCRC(img, crc, 114687, True)
+        For i = 0 To 3
+            data(i) = crc(3 - i)
+        Next
+        If Not goodCrc Then data(0) = CByte(data(0) Xor 1)
+        Dim p = IO.Path.Combine(dir, name)
+        IO.File.WriteAllBytes(p, data)
+        Return p
+    End Function
+
+    <PtyFact>
+    Public Sub FirmwareUploadOverUsbChecksTheFileThenSendsIt()
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        IO.Directory.CreateDirectory(dir)
+        Dim good = Fw(dir, "FwLteGL-a.BIN", 70000, True)
+        Dim got(69999) As Byte, blocks = 0
+        Try
+            WithBoard(Sub(f, b)
+                          ' the board's loader: request (86), block (90: count, address, data), execute (89); each answered 'O'
+                          b.OnText = Function(fr)
+                                         If fr(0) = 90 Then
+                                             Array.Copy(fr, 7, got, BitConverter.ToInt32(fr, 3), fr(1) + 256 * fr(2))
+                                             blocks += 1
+                                         End If
+                                         Return If({86, 89, 90}.Contains(fr(0)), New Byte() {fr(0), 79, 0, 0, 0, 0}, Nothing)
+                                     End Function
+                          Using ans As New Answer()
+                              Ui.Click(f.btnUpLoadFw)
+                              Assert.True(Shown(f.pnlUpLoad))
+                              ans.Path = Fw(dir, "FwLteGL-b.BIN", 70000, False)
+                              Ui.Click(f.btnSelectFIle)
+                              Assert.Equal("FILE NON VALIDO!", f.lblWarnUpLoad.Text)
+                              ' a wrong size is told in a box and leaves no length
+                              ans.Path = Fw(dir, "FwLteGL-c.BIN", 60000, True)
+                              Ui.Click(f.btnSelectFIle)
+                              Assert.Equal({1, 0}, {ans.Boxes, f.txtFileLength.Text.Length})
+                              ans.Path = good
+                              Ui.Click(f.btnSelectFIle)
+                              Assert.Contains("FILE VALIDO PRONTO PER LA PROCEDURA DI UPLOAD", f.lblWarnUpLoad.Text)
+                              Assert.Equal("70000", f.txtFileLength.Text)
+                              Ui.Click(f.btnSendU)
+                              AssertW(b, "MUTE", BitConverter.GetBytes(300))
+                              Assert.True(TestBoard.WaitFor(Function() f.lblWarnUpLoad.Text.StartsWith("PERIFERICA PRONTA.")))
+                              f.txtBlockFileUp.Text = "1024"
+                              Ui.Click(f.btnStartUpLoad)
+                              Assert.True(TestBoard.WaitFor(Function() f.lblWarnUpLoad.Text.StartsWith("UPLOAD TERMINATO CORRETTAMENTE."), 60), f.lblWarnUpLoad.Text)
+                              Assert.Equal(IO.File.ReadAllBytes(good), got)
+                              Assert.Equal(69, blocks)
+                              Ui.Click(f.btnCloseUpLoad)
+                              Assert.False(f.pnlUpLoad.Visible)
+                              Assert.Equal(1, ans.Boxes)
+                          End Using
+                      End Sub, sync:=True, read:=True)
+        Finally
+            IO.Directory.Delete(dir, True)
+        End Try
+    End Sub
 End Class
