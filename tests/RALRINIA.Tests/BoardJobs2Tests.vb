@@ -33,7 +33,7 @@ Public Class BoardJobs2Tests
                            End If
                            job(f, b)
                        Finally
-                           f.Dispose()
+                           f.Close() ' FormClosing stops the device watcher, which would see the next board
                        End Try
                    End Sub)
         End Using
@@ -43,7 +43,7 @@ Public Class BoardJobs2Tests
     Friend Shared Function NextReq(b As TestBoard) As TestBoard.Req
         TestBoard.WaitFor(Function() b.Taken.Count > 0)
         Dim r = b.NextReq(0)
-        Assert.True(r IsNot Nothing, "no request; " & String.Join(" | ", Application.OpenForms.OfType(Of formBase)().Select(Function(x) x.lbl_Warning.Text)))
+        Assert.True(r IsNot Nothing, "no request")
         Return r
     End Function
 
@@ -147,7 +147,7 @@ Public Class BoardJobs2Tests
                        Assert.Equal({"N° Zona: 5", "Nome: ZONA 5", "Tipo: Filare", "Impiego: 24 ore"}, items)
                        Assert.Equal(Color.Aqua, f.lblZone_Array(4).BackColor)
                        Ui.Click(f.btnViewID3)
-                       Assert.True(f.pnlId3.Visible, Chain(f.pnlId3))
+                       Assert.True(f.pnlId3.Visible)
                        Assert.False(f.pnlStatusZone.Visible)
                        Ui.Click(f.btnCloseId3)
                        Assert.False(f.pnlId3.Visible)
@@ -157,15 +157,6 @@ Public Class BoardJobs2Tests
                    End Try
                End Sub)
     End Sub
-
-    Shared Function Chain(c As Control) As String
-        Dim s = ""
-        Do While c IsNot Nothing
-            s &= c.Name & ":" & c.Visible & " "
-            c = c.Parent
-        Loop
-        Return s
-    End Function
 
     <PtyFact>
     Public Sub ClockKeepAliveThenRebootReleasesThePort()
@@ -183,11 +174,11 @@ Public Class BoardJobs2Tests
                       Assert.True(TestBoard.WaitFor(Function() f.lbl_Warning.Text = "READ OK"))
                       Ui.Click(f.btnReset)
                       Assert.Equal("XBOOT", Ct(NextReq(b)))
-                      Assert.True(TestBoard.WaitFor(Function() Not UsbJobsTestsPortOpen(f)))
+                      Assert.True(TestBoard.WaitFor(Function() Not PortOpen(f)))
                   End Sub, sync:=True)
     End Sub
 
-    Private Shared Function UsbJobsTestsPortOpen(f As formBase) As Boolean
+    Private Shared Function PortOpen(f As formBase) As Boolean
         Dim p = CType(GetType(formBase).GetField("SerialPortLocal", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), IO.Ports.SerialPort)
         Return p IsNot Nothing AndAlso p.IsOpen
     End Function
@@ -225,10 +216,6 @@ Public Class BoardJobs2Tests
                   End Sub, sync:=True)
     End Sub
 
-    Private Shared Function Diag(f As formBase, b As TestBoard) As String
-        Return f.lbl_Warning.Text & " # " & f.txtRispAT.Text & " # " & f.lblAT.Text & " # " & String.Join("|", b.Lines) & " # " & f.txtidnb.Text & "/" & f.txtIDPACK.Text
-    End Function
-
     ''' <summary>The modem behind the board in transparent mode: a few AT answers.</summary>
     Private Shared Function Modem(fr As Byte()) As Byte()
         Dim l = System.Text.Encoding.ASCII.GetString(fr).Trim()
@@ -252,16 +239,16 @@ Public Class BoardJobs2Tests
                       Assert.True(Shown(f.pnlScan))
                       Ui.Click(f.btnWT)
                       AssertW(b, "@xx@", {1})
-                      Assert.True(TestBoard.WaitFor(Function() f.GSMTRANSPARENTON), Diag(f, b))
+                      Assert.True(TestBoard.WaitFor(Function() f.GSMTRANSPARENTON))
                       f.rbRssi.Checked = True
                       Ui.Click(f.btnCSQ)
-                      Assert.True(TestBoard.WaitFor(Function() f.txtRispAT.Text.Contains("+CSQ: 18,0")), Diag(f, b))
+                      Assert.True(TestBoard.WaitFor(Function() f.txtRispAT.Text.Contains("+CSQ: 18,0")))
                       f.txtAT.Text = "AT+COPS?"
                       Ui.Click(f.btnAT)
-                      Assert.True(TestBoard.WaitFor(Function() f.txtRispAT.Text.Contains("+COPS: 0,0,""TIM""")), Diag(f, b))
+                      Assert.True(TestBoard.WaitFor(Function() f.txtRispAT.Text.Contains("+COPS: 0,0,""TIM""")))
                       ' the scan listens 16 s; this modem (4G) lists no cells for a plain AT
                       Ui.Click(f.btnNewSCan)
-                      Assert.True(TestBoard.WaitFor(Function() f.lbl_Warning.Text = "Ricerca senza risultato - riprovare...", 20), Diag(f, b))
+                      Assert.True(TestBoard.WaitFor(Function() f.lbl_Warning.Text = "Ricerca senza risultato - riprovare...", 20))
                       Assert.Contains("AT" & vbCrLf, b.Lines)
                       Ui.Click(f.Button12)
                       Assert.False(f.pnlScan.Visible)
@@ -275,16 +262,16 @@ Public Class BoardJobs2Tests
                       b.OnText = AddressOf Modem
                       Ui.Click(f.btnCheckIoT)
                       AssertW(b, "@xx@", {2})
-                      Assert.True(TestBoard.WaitFor(Function() f.txtIDPACK.Text <> ""), Diag(f, b))
+                      Assert.True(TestBoard.WaitFor(Function() f.txtIDPACK.Text <> ""))
                       Assert.Equal({"0012ABCD", "5A5A00C3F1E2D3C4"}, {f.txtidnb.Text, f.txtIDPACK.Text})
                       Ui.Click(f.btnTxNB)
-                      Assert.True(TestBoard.WaitFor(Function() f.lblAT.Text.Contains("OK")), Diag(f, b))
+                      Assert.True(TestBoard.WaitFor(Function() f.lblAT.Text.Contains("OK")))
                       Assert.Contains("AT$SF=00393000025A000000000000" & vbCr, b.Lines)
                       Ui.Click(f.btnSendIDPACK)
-                      Assert.True(TestBoard.WaitFor(Function() f.txtIDPACK.Text = "5A5A00C3F1E2D3C4"), Diag(f, b))
+                      Assert.True(TestBoard.WaitFor(Function() f.txtIDPACK.Text = "5A5A00C3F1E2D3C4"))
                       ' the ID, and after it the PAC again
                       Ui.Click(f.btnSendIDCODE)
-                      Assert.True(TestBoard.WaitFor(Function() f.txtidnb.Text = "0012ABCD" AndAlso b.Lines.Where(Function(l) l = "AT$I=11" & vbCrLf).Count() = 3), Diag(f, b))
+                      Assert.True(TestBoard.WaitFor(Function() f.txtidnb.Text = "0012ABCD" AndAlso b.Lines.Where(Function(l) l = "AT$I=11" & vbCrLf).Count() = 3))
                       Ui.Click(f.btnCloseIoT)
                       Assert.False(f.pnlTestIoT.Visible)
                   End Sub, sync:=True, read:=True)

@@ -24,7 +24,7 @@ Public Class UsbJobsTests
                        Ui.Click(f.btnUsb_Gray)
                        job(f)
                    Finally
-                       f.Dispose()
+                       f.Close()
                    End Try
                End Sub)
     End Sub
