@@ -50,6 +50,7 @@ Public Class ArchiveJobsTests
     End Function
 
     Private Shared Sub CloseBase()
+        Global.RALRINIA.My.MyProject.Forms.formBase.Close()
         Global.RALRINIA.My.MyProject.Forms.formBase = Nothing
     End Sub
 

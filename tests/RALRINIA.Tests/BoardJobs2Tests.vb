@@ -153,7 +153,7 @@ Public Class BoardJobs2Tests
                        Assert.False(f.pnlId3.Visible)
                        Assert.True(f.pnlStatusZone.Visible)
                    Finally
-                       f.Dispose()
+                       f.Close()
                    End Try
                End Sub)
     End Sub

@@ -30,15 +30,16 @@ Public Class BoardJobsTests
     End Function
 
     ''' <summary>The form, full size as a user has it, on the board's USB link; job runs on the UI thread.</summary>
-    Private Shared Sub OnUsb(job As Action(Of formBase))
+    Private Shared Sub OnUsb(job As Action(Of formBase), Optional tipo2G As Boolean = False)
         Ui.Run(Sub()
                    Dim f = TestBoard.StartForm()
                    Try
+                       Ui.Click(If(tipo2G, f.lbl2G, f.lbl4G)) ' the board's type, chosen on the start panel
                        Ui.Click(f.btnExpand)
                        Ui.Click(f.btnUsb_Gray)
                        job(f)
                    Finally
-                       f.Dispose()
+                       f.Close()
                    End Try
                End Sub)
     End Sub
@@ -69,7 +70,7 @@ Public Class BoardJobsTests
                       Assert.Equal("ibox.tim.it", f.txtApn.Text)
                       Assert.Equal(inmod.md1, f.dgw1.Rows(0).Cells(2).Value)
                       Assert.True(f.readDone)
-                  End Sub)
+                  End Sub, tipo2G)
         End Using
     End Sub
 
@@ -94,7 +95,7 @@ Public Class BoardJobsTests
                       Assert.Equal("+393339998888", f.txtPhone1.Text)
                       Assert.Equal("web.omnitel.it", f.txtApn.Text)
                       Assert.Equal(inmod.md2, f.dgw1.Rows(2).Cells(2).Value)
-                  End Sub)
+                  End Sub, tipo2G)
         End Using
     End Sub
 

@@ -51,7 +51,7 @@ Public Class FormBaseTests
                        Assert.Equal(0, f.Controls.GetChildIndex(start))
                        Assert.False(Ui.Ctl(Of TabControl)(f, "TabControl1").Visible)
                    Finally
-                       f.Dispose()
+                       f.Close()
                    End Try
                End Sub)
     End Sub
@@ -75,7 +75,7 @@ Public Class FormBaseTests
                        Assert.Contains("SERVICE", titles)
                        Assert.False(Ui.Ctl(Of Panel)(f, "pnlSERVER").Visible)
                    Finally
-                       f.Dispose()
+                       f.Close()
                    End Try
                End Sub)
     End Sub

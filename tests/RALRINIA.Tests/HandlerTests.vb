@@ -20,7 +20,7 @@ Public Class HandlerTests
                        Loop While f.startup AndAlso Date.Now < until
                        body(f)
                    Finally
-                       f.Dispose()
+                       f.Close()
                    End Try
                End Sub)
     End Sub

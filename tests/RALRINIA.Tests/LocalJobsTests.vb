@@ -20,7 +20,7 @@ Public Class LocalJobsTests
                        Pump(Function() Not f.startup)
                        body(f)
                    Finally
-                       f.Dispose()
+                       f.Close()
                    End Try
                End Sub)
     End Sub

@@ -60,7 +60,7 @@ Public Class RemoteJobsTests
                        body(f, CInt(f.txtPortDevice.Text))
                    Finally
                        If f.btnSocket.Text.StartsWith("Stop") Then Ui.Click(f.btnSocket)
-                       f.Dispose()
+                       f.Close()
                    End Try
                End Sub)
     End Sub

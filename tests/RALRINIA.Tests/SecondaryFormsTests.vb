@@ -115,7 +115,7 @@ Public Class SecondaryFormsTests
     ''' <summary>Closes formBase and the windows it opened.</summary>
     Private Shared Sub Done()
         For Each x In Application.OpenForms.Cast(Of Form)().Where(Function(o) Not o.InvokeRequired).ToList()
-            x.Dispose()
+            x.Close()
         Next
     End Sub
 

@@ -135,7 +135,7 @@ Public Class ServiceJobsTests
                        For Each f In Application.OpenForms.OfType(Of formService)().ToList()
                            f.Close()
                        Next
-                       fb.Dispose()
+                       fb.Close()
                    End Try
                End Sub)
     End Sub

@@ -176,6 +176,7 @@ Friend Class TestBoard
 
     ''' <summary>A formBase shown and past its start-up tick.</summary>
     Public Shared Function StartForm() As formBase
+        formBase.WebSelect = False ' Shared: a remote test before this one may have left it set
         Dim f As New formBase()
         f.Show()
         WaitFor(Function() Not f.startup)
