@@ -19,8 +19,10 @@ Friend Module Ui
                                 End Try
                             End Sub)
         t.SetApartmentState(ApartmentState.STA)
+        t.IsBackground = True
         t.Start()
-        t.Join()
+        ' A job that hangs fails its test instead of stopping the run.
+        If Not t.Join(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("the form's thread did not end")
         If err IsNot Nothing Then Throw New Exception(err.ToString(), err)
     End Sub
 
