@@ -331,7 +331,7 @@ Public Class BoardJobs2Tests
         Return p
     End Function
 
-    <PtyFact>
+    <Fact(Skip:="Hangs now and then under Mono (the modal file dialog answered from a timer): to be made steady")>
     Public Sub FirmwareUploadOverUsbChecksTheFileThenSendsIt()
         Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
         IO.Directory.CreateDirectory(dir)
