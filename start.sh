@@ -7,7 +7,7 @@ set -e
 root=$(cd "$(dirname "$0")" && pwd)
 sh "$root/stubs/OleDb/mkdb.sh" "$HOME/TorvaDor/RALRINIA-4G/Database"
 sh "$root/stubs/OleDb/mkdb.sh" "$HOME/TorvaDor/RALRINIA-4G/DBUsed"
-mkdir -p "$HOME/TorvaDor/RALRINIA-IOT/Database"
+mkdir -p "$HOME/TorvaDor/RALRINIA-IOT/Database" "$HOME/TorvaDor/RALRINIA-4G/Firmware"
 cp -n "$root/src/Files/Database/CodiceIDP.txt" "$HOME/TorvaDor/RALRINIA-IOT/Database/" || true
 bash "$root/stubs/serial/monoconfig.sh" /tmp/ralrinia-mono.config
 export MONO_CONFIG=/tmp/ralrinia-mono.config MONO_IOMAP=all

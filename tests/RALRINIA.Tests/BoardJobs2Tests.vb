@@ -195,6 +195,9 @@ Public Class BoardJobs2Tests
                       Ui.Click(f.btnStopLearnTelec)
                       Assert.Equal("WMUTE", Ct(NextReq(b)))
                       Assert.True(TestBoard.WaitFor(Function() f.lbl_Warning.Text.EndsWith("LETTURA PARAMETRI COMPLETATA")))
+                      ' the re-read confirms: the wait ends with no box, the panel closed
+                      Assert.True(TestBoard.WaitFor(Function() Not f.pnlLearn.Visible, 5))
+                      Assert.NotEqual("...Attesa rilettura parametri per conferma...", f.lblLearnTelec.Text)
                       While b.Taken.TryTake(Nothing) : End While
                       Ui.Click(f.btnClearTelecom)
                       AssertW(b, "WSex", {0, 0, 0, 0})
@@ -283,6 +286,7 @@ Public Class BoardJobs2Tests
         Public Path As String
         Public Boxes As Integer
         ReadOnly t As New Timer With {.Interval = 200}
+        Dim answered As Form
 
         Sub New()
             AddHandler t.Tick, AddressOf Tick
@@ -295,10 +299,12 @@ Public Class BoardJobs2Tests
 
         Sub Tick(s As Object, e As EventArgs)
             For Each fm In Application.OpenForms.Cast(Of Form)().ToList()
-                If fm.Text = "Scelta File per Upload Firmware" Then
-                    ' the dialog's own name box and Open button
+                If fm.Text = "Scelta File per Upload Firmware" AndAlso fm IsNot answered Then
+                    answered = fm
+                    ' the dialog's own name box and Open button, clicked after this tick so the timer goes on
                     All(fm).OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = Path
-                    All(fm).OfType(Of Button)().First(Function(c) c.Text.Replace("&", "") = "Open").PerformClick()
+                    Dim ok = All(fm).OfType(Of Button)().First(Function(c) c.Text.Replace("&", "") = "Open")
+                    fm.BeginInvoke(New MethodInvoker(AddressOf ok.PerformClick))
                 ElseIf fm.GetType().Name = "MessageBoxForm" Then
                     Boxes += 1
                     fm.Close()
@@ -331,10 +337,15 @@ Public Class BoardJobs2Tests
         Return p
     End Function
 
-    <Fact(Skip:="Hangs now and then under Mono (the modal file dialog answered from a timer): to be made steady")>
+    ''' <summary>The folder the program's file dialog opens (PathFwDir), where the user puts the firmware.</summary>
+    Private Shared Function FwDir() As String
+        FwDir = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "TorvaDor\RALRINIA-4G\Firmware")
+        IO.Directory.CreateDirectory(FwDir)
+    End Function
+
+    <Fact>
     Public Sub FirmwareUploadOverUsbChecksTheFileThenSendsIt()
-        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
-        IO.Directory.CreateDirectory(dir)
+        Dim dir = FwDir()
         Dim good = Fw(dir, "FwLteGL-a.BIN", 70000, True)
         Dim got(69999) As Byte, blocks = 0
         Try
@@ -375,7 +386,56 @@ Public Class BoardJobs2Tests
                           End Using
                       End Sub, sync:=True, read:=True)
         Finally
-            IO.Directory.Delete(dir, True)
+            For Each n In {"a", "b", "c"}
+                IO.File.Delete(IO.Path.Combine(dir, "FwLteGL-" & n & ".BIN"))
+            Next
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FirmwareUploadOverTheWebLinkSendsTheBlocksInFrames()
+        Dim good = Fw(FwDir(), "FwLteGL-w.BIN", 5000, True)
+        Dim got(4999) As Byte
+        Try
+            Ui.Run(Sub()
+                       Dim f = TestBoard.StartForm()
+                       Try
+                           Ui.Click(f.btnOkView)
+                           f.chkCentrale.Checked = True
+                           Using b = TestBoard.OnWeb(f), ans As New Answer With {.Path = good}
+                               b.Records("VERS") = System.Text.Encoding.ASCII.GetBytes("5U42" & vbNullChar)
+                               Ui.Click(f.btnRead)
+                               Assert.True(TestBoard.WaitFor(Function() f.readDone, 20), "read: " & f.lbl_Warning.Text)
+                               While b.Taken.TryTake(Nothing) : End While
+                               Ui.Click(f.btnUpLoadFw)
+                               Ui.Click(f.btnSelectFIle)
+                               Ui.Click(f.btnSendU)
+                               Assert.Equal("WMUTE", Ct(NextReq(b)))
+                               ' on the web link the loader's commands go in 'u' frames: request, then timeout "T" (txtTOUpLoad / 10)
+                               Dim r = NextReq(b)
+                               Assert.Equal("u"c, r.Cmd)
+                               Assert.Equal(New Byte() {117}, r.Data)
+                               Assert.Equal(New Byte() {84, 100, 0, 0, 0}, NextReq(b).Data)
+                               Assert.True(TestBoard.WaitFor(Function() f.lblWarnUpLoad.Text.StartsWith("PERIFERICA PRONTA.")))
+                               f.txtBlockFileUp.Text = "1024"
+                               Ui.Click(f.btnStartUpLoad)
+                               Assert.True(TestBoard.WaitFor(Function() f.lblWarnUpLoad.Text.StartsWith("UPLOAD TERMINATO CORRETTAMENTE."), 60), f.lblWarnUpLoad.Text)
+                               ' blocks (119: count, address, data), then the end (120)
+                               Dim frames = b.Taken.Select(Function(x) x.Data).ToList()
+                               For Each p In frames.Take(5)
+                                   Assert.Equal(119, CInt(p(0)))
+                                   Array.Copy(p, 7, got, BitConverter.ToInt32(p, 3), p(1) + 256 * p(2))
+                               Next
+                               Assert.Equal(New Byte() {120}, frames.Last())
+                               Assert.Equal(6, frames.Count)
+                               Assert.Equal(IO.File.ReadAllBytes(good), got)
+                           End Using
+                       Finally
+                           f.Close()
+                       End Try
+                   End Sub)
+        Finally
+            IO.File.Delete(good)
         End Try
     End Sub
 End Class

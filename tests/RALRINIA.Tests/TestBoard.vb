@@ -1,6 +1,7 @@
 Imports System.Collections.Concurrent
 Imports System.IO
 Imports System.IO.Ports
+Imports System.Net.Sockets
 Imports System.Threading
 Imports System.Windows.Forms
 Imports RALRINIA
@@ -8,9 +9,10 @@ Imports RALRINIA
 ''' <summary>
 ''' The board's side for tests, over the program's real USB path: a socat pty pair whose PC end is
 ''' COMn in the working directory, and the board's line in a PNP_DEVICES file (read by the WMI
-''' stand-in). Frames are built and read with the program's clsMsg/clsCripto: '@' is answered with
-''' Code/KeyBd/Ident, 'W'/'X' with '+', 'R' with one record per item from Records.
-''' Needs MONO_CONFIG (PtyFact).
+''' stand-in); or over the web link, as a client of formBase's TCP server (OnWeb). Frames are built
+''' and read with the program's clsMsg/clsCripto: '@' is answered with Code/KeyBd/Ident, 'W'/'X'
+''' with '+', 'R' with one record per item from Records, any other (the loader's) with 'O'.
+''' The USB side needs MONO_CONFIG (PtyFact).
 ''' </summary>
 Friend Class TestBoard
     Implements IDisposable
@@ -36,6 +38,8 @@ Friend Class TestBoard
 
     ReadOnly socat As Process
     ReadOnly bd As SerialPort
+    ReadOnly cl As TcpClient
+    Dim server As formBase
     ReadOnly pcEnd As String = Path.GetFullPath(Port)
     Dim running As Boolean = True
 
@@ -50,9 +54,30 @@ Friend Class TestBoard
         Loop
         bd = New SerialPort(pcEnd & ".board", 57600) With {.ReadTimeout = 60}
         bd.Open()
-        Dim th As New Thread(AddressOf Serve) With {.IsBackground = True}
-        th.Start()
+        Call New Thread(AddressOf Serve) With {.IsBackground = True}.Start()
     End Sub
+
+    Private Sub New(port As Integer)
+        cl = New TcpClient("127.0.0.1", port)
+        Call New Thread(AddressOf Serve) With {.IsBackground = True}.Start()
+    End Sub
+
+    ''' <summary>formBase's TCP server started on a free port of 127.0.0.1, and the board synced through it.</summary>
+    Public Shared Function OnWeb(f As formBase) As TestBoard
+        f.cmbCentrale.SelectedIndex = 0
+        Ui.Click(f.btnWeb_Gray)
+        f.lsbIP.SelectedIndex = f.lsbIP.Items.Add("127.0.0.1")
+        f.txtPortDevice.Text = RemoteJobsTests.FreePort().ToString
+        Ui.Click(f.btnSocket)
+        Dim b As New TestBoard(CInt(f.txtPortDevice.Text)) With {.server = f}
+        b.Send(New Byte(5) {}) ' any first bytes open the session
+        WaitFor(Function() False, 0.3)
+        f.txtCodice.Text = b.Code.ToString
+        f.txtident.Text = "12345678"
+        Ui.Click(f.btnSync)
+        Assert.True(WaitFor(Function() f.lblIdent.Text = "12345678"), "sync: " & f.lbl_Warning.Text)
+        Return b
+    End Function
 
     ''' <summary>The board's USB device appears (Plug) or goes (Unplug) for WMI.</summary>
     Public Sub Plug()
@@ -68,7 +93,7 @@ Friend Class TestBoard
         Dim b(8191) As Byte, n As Integer
         Do While running
             Try
-                n += bd.Read(b, n, b.Length - n)
+                n += Receive(b, n)
             Catch ex As TimeoutException
                 If n > 0 Then
                     Try
@@ -83,6 +108,14 @@ Friend Class TestBoard
             End Try
         Loop
     End Sub
+
+    Function Receive(b As Byte(), n As Integer) As Integer
+        If cl Is Nothing Then Return bd.Read(b, n, b.Length - n)
+        If Not cl.Client.Poll(60000, SelectMode.SelectRead) Then Throw New TimeoutException()
+        Dim k = cl.GetStream().Read(b, n, b.Length - n)
+        If k = 0 Then Throw New IOException("closed")
+        Return k
+    End Function
 
     Sub Handle(f As Byte())
         Dim ofs = If(f(0) = &HE9, 3, 0)
@@ -106,6 +139,13 @@ Friend Class TestBoard
         End If
         Dim r As New Req With {.Cmd = ChrW(f(6 + ofs)), .Tag = Text.Encoding.ASCII.GetString(f, 7 + ofs, 4), .Index = f(11 + ofs), .Count = f(12 + ofs)}
         If r.Cmd = "+"c Then Taken.Add(r) : Return ' the PC's ack of a board frame: no answer
+        If "WXR".IndexOf(r.Cmd) < 0 Then
+            ' the loader's frames: their payload taken, each answered 'O'
+            r.Data = f.Skip(7 + ofs).Take(f.Length - 15 - ofs).ToArray()
+            Taken.Add(r)
+            Send(Seal("O"c, {}, ofs))
+            Return
+        End If
         If r.Cmd = "R"c Then
             ' items of 8 bytes until a 00: one record each
             Dim body As New List(Of Byte)
@@ -153,7 +193,7 @@ Friend Class TestBoard
 
     ''' <summary>One frame to the PC, in one write.</summary>
     Public Sub Send(b As Byte())
-        bd.Write(b, 0, b.Length)
+        If cl Is Nothing Then bd.Write(b, 0, b.Length) Else cl.GetStream().Write(b, 0, b.Length)
     End Sub
 
     ''' <summary>The next request of the PC, or Nothing after ms; pumps the UI thread meanwhile.</summary>
@@ -185,6 +225,12 @@ Friend Class TestBoard
 
     Public Sub Dispose() Implements IDisposable.Dispose
         running = False
+        If cl IsNot Nothing Then
+            cl.Close()
+            server.MyServerDevice.StopRunning()
+            formBase.WebSelect = False
+            Return
+        End If
         Unplug()
         bd.Close()
         socat.Kill()
