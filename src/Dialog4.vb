@@ -1,11 +1,13 @@
 ''' <summary>
-''' APN documentation, opened by formBase's InfoAPN menu item.
+''' APN documentation, opened by formBase's InfoAPN menu item: Dialog2's window with its own text.
 ''' </summary>
 Public Class Dialog4
+    Inherits Dialog2
 
-    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        Me.DialogResult = System.Windows.Forms.DialogResult.OK
-        Me.Close()
+    Public Sub New()
+        Me.Label1.Text = "APN: punto di accesso del modulo GPRS." & vbCrLf & "Testo di max. 40 caratteri, scritto nella periferica con la scrittura dei parametri e riletto con la lettura dei parametri." & vbCrLf & "Username e Password del modulo GPRS seguono la stessa regola."
+        Me.Name = "Dialog4"
+        Me.Text = "DOCUMENTAZIONE SU APN"
     End Sub
 
 End Class

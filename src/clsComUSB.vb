@@ -114,20 +114,9 @@ Public Class clsComUSB
     ''' Sends text as it is: the callers put the CR/LF of AT commands in it.
     ''' </summary>
     Public Function WriteLine(ByVal port As SerialPort, ByVal text As String) As Boolean
-        Try
-            If port Is Nothing OrElse Not port.IsOpen OrElse String.IsNullOrEmpty(text) Then Return False
-            port.Write(text)
-            Return True
-        Catch ex As System.IO.IOException
-            DisplayException(ModuleName, ex)
-        Catch ex As TimeoutException
-            DisplayException(ModuleName, ex)
-        Catch ex As InvalidOperationException
-            DisplayException(ModuleName, ex)
-        Catch ex As UnauthorizedAccessException
-            DisplayException(ModuleName, ex)
-        End Try
-        Return False
+        If String.IsNullOrEmpty(text) Then Return False
+        Dim buf() As Byte = System.Text.Encoding.ASCII.GetBytes(text)
+        Return WriteToComPort(port, buf, buf.Length)
     End Function
 
     ' Wire length announced by an E9 header (LEN + 4), or 0 when rx does not start one.

@@ -1,97 +1,6 @@
-Imports System.Net
-Imports System.Net.Sockets
 Imports System.Threading
 Imports System.Windows.Forms
 Imports RALRINIA
-
-''' <summary>
-''' The board's end of the web link, for the tests: a TCP client of formBase's server (Start Server)
-''' that answers the sync and reads the W frames the program sends. Frames by the project's clsMsg.
-''' </summary>
-Friend Class WebBoard
-    Implements IDisposable
-    Private ReadOnly f As formBase
-    Private ReadOnly cl As TcpClient
-    Private ReadOnly kBd As Byte() = {&HA1, &HB2, &HC3, &HD4}
-    Private ReadOnly ident As Byte() = {&H78, &H56, &H34, &H12}
-    Private kPc As Byte()
-    Private ofs As Integer
-    Private Const Code As UInteger = 12345
-
-    Sub New(f As formBase)
-        Me.f = f
-        Dim l As New TcpListener(IPAddress.Loopback, 0)
-        l.Start()
-        Dim port = CType(l.LocalEndpoint, IPEndPoint).Port
-        l.Stop()
-        f.lsbIP.SelectedIndex = f.lsbIP.Items.Add("127.0.0.1")
-        f.txtPortDevice.Text = port.ToString
-        f.rbT.Checked = True
-        Ui.Click(f.btnSocket)
-        cl = New TcpClient("127.0.0.1", port)
-        ' Any first bytes tell the program the session; then its sync, answered with the board's key.
-        cl.GetStream().Write(New Byte(5) {}, 0, 6)
-        Pump(300)
-        f.txtCodice.Text = Code.ToString
-        f.txtident.Text = "12345678"
-        Ui.Click(f.btnSync)
-        Dim sync = Read()
-        ofs = If(sync(0) = &HE9, 3, 0)
-        kPc = sync.Skip(7 + ofs).Take(4).ToArray()
-        Dim m(40) As Byte, n As Integer
-        Call New clsMsg().CreaMsg(m, n, "@"c, 0, Code, ident.ToArray(), kBd.ToArray(), Nothing, ofs)
-        cl.GetStream().Write(m, 0, n)
-        Pump(300)
-    End Sub
-
-    Shared Sub Pump(ms As Integer)
-        Dim until = Date.Now.AddMilliseconds(ms)
-        Do
-            Application.DoEvents()
-            Thread.Sleep(10)
-        Loop While Date.Now < until
-    End Sub
-
-    ''' <summary>What the program sent until a pause, or Nothing.</summary>
-    Function Read(Optional ms As Integer = 3000) As Byte()
-        Dim s = cl.GetStream(), got As New List(Of Byte), until = Date.Now.AddMilliseconds(ms)
-        Do
-            Application.DoEvents()
-            If cl.Available > 0 Then
-                Dim b(cl.Available - 1) As Byte
-                got.AddRange(b.Take(s.Read(b, 0, b.Length)))
-                until = Date.Now.AddMilliseconds(60)
-            End If
-            Thread.Sleep(10)
-        Loop While Date.Now < until
-        Return If(got.Count = 0, Nothing, got.ToArray())
-    End Function
-
-    ''' <summary>The tag of the next W frame (Nothing if none), its value in value.</summary>
-    Function NextW(Optional ByRef value As Byte() = Nothing, Optional ms As Integer = 3000) As String
-        Dim b = Read(ms)
-        If b Is Nothing Then Return Nothing
-        Assert.True(New clsMsg().CheckHeaderAndCrc(b, kBd, kPc, ident, ofs))
-        Assert.Equal(AscW("W"c), CInt(b(6 + ofs)))
-        value = b.Skip(15 + ofs).Take(b(13 + ofs) + b(14 + ofs) * 256).ToArray()
-        Return Text.Encoding.ASCII.GetString(b, 7 + ofs, 4)
-    End Function
-
-    ''' <summary>The board's answer to a command, given time to be taken.</summary>
-    Sub Ack(tag As String)
-        Dim m(100) As Byte, n As Integer
-        Call New clsMsg().CreaMsg(m, n, "W"c, 0, Code, ident.ToArray(), kBd.ToArray(), kPc.ToArray(), ofs, 0, 0,
-                                  Text.Encoding.ASCII.GetBytes(tag), New Byte() {0}, Nothing, Nothing, 0, 1)
-        cl.GetStream().Write(m, 0, n + 4)
-        Pump(100)
-    End Sub
-
-    Sub Dispose() Implements IDisposable.Dispose
-        cl.Close()
-        f.MyServerDevice.StopRunning()
-        formBase.WebSelect = False
-    End Sub
-End Class
 
 ''' <summary>Issues 9-11: formWireless, Dialog1-4 and formZone, opened from formBase.</summary>
 <Collection("UI")>
@@ -135,12 +44,27 @@ Public Class SecondaryFormsTests
         Return seen
     End Function
 
+    ''' <summary>The next W the board took, reads between skipped: its tag (Nothing after ms), its value in v.</summary>
+    Private Shared Function NextW(b As TestBoard, Optional ByRef v As Byte() = Nothing, Optional ms As Integer = 3000) As String
+        Do
+            Dim r = b.NextReq(ms)
+            If r Is Nothing Then Return Nothing
+            If r.Cmd = "W"c Then v = r.Data : Return r.Tag
+        Loop
+    End Function
+
+    ''' <summary>The program's read of the parameters, MUTE first, taken until it asks no more.</summary>
+    Private Shared Sub Reread(b As TestBoard)
+        Assert.Equal("MUTE", NextW(b))
+        Do While b.NextReq(1000) IsNot Nothing : Loop
+    End Sub
+
     <Fact>
     Public Sub WirelessDeletesClearsAndReloads()
         Ui.Run(Sub()
                    Dim f = Started()
                    Try
-                       Using board As New WebBoard(f)
+                       Using b = TestBoard.OnWeb(f)
                            ' After a read: slot 40 (zone 9) holds a sensor.
                            f.ParDOWN.WirelessType(40) = CByte(f.ParDOWN.typeSensor)
                            f.ParDOWN.IDWireless(40) = &H1234ABCDUI
@@ -152,28 +76,25 @@ Public Class SecondaryFormsTests
 
                            ' No device chosen: a message, nothing sent.
                            Assert.Single(Modal(Function(m) DialogResult.OK, Sub() Ui.Click(w.btnClearCode)))
-                           Assert.Null(board.Read(500))
+                           Assert.Null(b.NextReq(500))
                            ' The chosen device: WSex with its ID, then the program reads again.
                            w.dgvWireless.Rows(40).Selected = True
                            Modal(yes, Sub() Ui.Click(w.btnClearCode))
                            Dim v As Byte() = Nothing
-                           Assert.Equal("WSex", board.NextW(v))
+                           Assert.Equal("WSex", NextW(b, v))
                            Assert.Equal(BitConverter.GetBytes(&H1234ABCDUI), v)
-                           board.Ack("WSex")
-                           Assert.Equal("MUTE", board.NextW())
+                           Reread(b)
 
                            Modal(yes, Sub() Ui.Click(w.btnClearRolling))
-                           Assert.Equal("WSrs", board.NextW())
-                           board.Ack("WSrs")
+                           Assert.Equal("WSrs", NextW(b))
                            Modal(yes, Sub() Ui.Click(w.btnClearAll))
-                           Assert.Equal("WSID", board.NextW(v))
+                           Assert.Equal("WSID", NextW(b, v))
                            Assert.Equal(New Byte(351) {}, v)
-                           board.Ack("WSID")
-                           Assert.Equal("WSLk", board.NextW(v))
+                           Assert.Equal("WSLk", NextW(b, v))
                            Assert.Equal(New Byte(439) {}, v)
-                           board.Ack("WSLk")
+                           TestBoard.WaitFor(Function() False, 0.3) ' the ack taken
                            Ui.Click(w.btnReload)
-                           Assert.Equal("MUTE", board.NextW())
+                           Reread(b)
 
                            ' Closed, it opens anew with the data.
                            Ui.Click(w.btnClose)
@@ -240,131 +161,117 @@ Public Class SecondaryFormsTests
         Raise(t, "KeyPress", New KeyPressEventArgs(text.Last()))
     End Sub
 
-    <Fact>
-    Public Sub ZoneShowsTheBoardZonesAndSendsTheChangedOnesOnOk()
+    ''' <summary>formZone opened from formBase (btnSynoptic), the board on the web link; before runs first.</summary>
+    Private Shared Sub WithZone(job As Action(Of formBase, TestBoard, formZone), Optional before As Action(Of formBase) = Nothing)
         Ui.Run(Sub()
                    Dim f = Started()
                    Try
-                       Using board As New WebBoard(f)
-                           ' After a read: zones 2-4 on, 2 in area A, 3 on 24 hours, 4 SOS; zone 1 off.
-                           With f.ParDOWN
-                               .InputMode(0) = CByte(.Disabled)
-                               For i = 1 To 3
-                                   .InputMode(i) = CByte(.NormalClose)
-                               Next
-                               .InputFunction(1) = CByte(.Classic)
-                               .maskAreaA(1) = CByte(.valInOr)
-                               .maskAreaB(1) = CByte(.valNot)
-                               .InputFunction(2) = CByte(.Hour24)
-                               .InputFunction(3) = CByte(.Panic)
-                               .timFiltraOn(1) = 7
-                           End With
-                           f.ParUP = CType(f.ParDOWN.Clone(), MyParam)
+                       Using b = TestBoard.OnWeb(f)
+                           before?.Invoke(f)
                            Ui.Click(f.btnSynoptic)
-                           Dim z = Application.OpenForms.OfType(Of formZone)().Single()
-                           Assert.False(f.Panel38.Enabled)
-                           Dim off = z.lblZname_Array(1).BackColor
-                           Assert.NotEqual(off, z.lblZname_Array(2).BackColor)
-                           Assert.NotEqual(off, z.lblAname_Array(2).BackColor)
-                           Assert.Equal(off, z.lblBname_Array(2).BackColor)
-                           Assert.Equal(off, z.lbl24name_array(2).BackColor)
-                           Assert.NotEqual(off, z.lbl24name_array(3).BackColor)
-                           Assert.NotEqual(off, z.lblSOSname_array(4).BackColor)
-
-                           ' Zone 2 clicked: its settings; then area B, mode, function, an option, times and name.
-                           Ui.Click(z.lblZname_Array(2))
-                           Assert.Equal("2", z.txtSensorNumber.Text)
-                           Assert.Equal("7", z.txtTimeON.Text)
-                           Raise(z.lblBname_Array(2), "DoubleClick", EventArgs.Empty)
-                           z.cbxMode.SelectedIndex = 2
-                           z.cbxFunction.SelectedIndex = 2
-                           z.myClbOption.SelectedIndex = 0
-                           z.myClbOption.SetItemChecked(0, True)
-                           Type(z.txtTimeON, "25")
-                           Type(z.txtTimeOFF, "30")
-                           Type(z.txtSensorName, "Porta")
-                           Ui.Click(z.btnOk)
-                           ' The write loop: each changed target, the board answering each.
-                           Dim sent As New Dictionary(Of String, Byte()), v As Byte() = Nothing, t As String
-                           Do
-                               t = board.NextW(v, 1000)
-                               If t Is Nothing Then Exit Do
-                               sent(t) = v
-                               board.Ack(t)
-                           Loop
-                           Assert.Subset(sent.Keys.ToHashSet(), New HashSet(Of String) From {"INTn", "INTf", "INMd", "INFn", "INFg", "ARMk"})
-                           Assert.Equal(2, sent("INMd")(1))
-                           Assert.Equal(25, sent("INTn")(2))
-                           Assert.Equal("Porta", f.ParUP.ZoneName(1))
-                           Assert.Contains("COMPLETATA", f.lbl_Warning.Text)
-
-                           Ui.Click(z.btnClose)
-                           Assert.True(f.Panel38.Enabled)
+                           job(f, b, Application.OpenForms.OfType(Of formZone)().Single())
                        End Using
                    Finally
                        Done()
                    End Try
                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ZoneShowsTheBoardZonesAndSendsTheChangedOnesOnOk()
+        WithZone(Sub(f, b, z)
+                     Assert.False(f.Panel38.Enabled)
+                     Dim off = z.lblZname_Array(1).BackColor
+                     Assert.NotEqual(off, z.lblZname_Array(2).BackColor)
+                     Assert.NotEqual(off, z.lblAname_Array(2).BackColor)
+                     Assert.Equal(off, z.lblBname_Array(2).BackColor)
+                     Assert.Equal(off, z.lbl24name_array(2).BackColor)
+                     Assert.NotEqual(off, z.lbl24name_array(3).BackColor)
+                     Assert.NotEqual(off, z.lblSOSname_array(4).BackColor)
+
+                     ' Zone 2 clicked: its settings; then area B, mode, function, an option, times and name.
+                     Ui.Click(z.lblZname_Array(2))
+                     Assert.Equal("2", z.txtSensorNumber.Text)
+                     Assert.Equal("7", z.txtTimeON.Text)
+                     Raise(z.lblBname_Array(2), "DoubleClick", EventArgs.Empty)
+                     z.cbxMode.SelectedIndex = 2
+                     z.cbxFunction.SelectedIndex = 2
+                     z.myClbOption.SelectedIndex = 0
+                     z.myClbOption.SetItemChecked(0, True)
+                     Type(z.txtTimeON, "25")
+                     Type(z.txtTimeOFF, "30")
+                     Type(z.txtSensorName, "Porta")
+                     Ui.Click(z.btnOk)
+                     ' The write loop: each changed target, the board answering each.
+                     Dim sent As New Dictionary(Of String, Byte()), v As Byte() = Nothing, t As String
+                     Do
+                         t = NextW(b, v, 1000)
+                         If t Is Nothing Then Exit Do
+                         sent(t) = v
+                     Loop
+                     Assert.Subset(sent.Keys.ToHashSet(), New HashSet(Of String) From {"INTn", "INTf", "INMd", "INFn", "INFg", "ARMk"})
+                     Assert.Equal(2, sent("INMd")(1))
+                     Assert.Equal(25, sent("INTn")(2))
+                     Assert.Equal("Porta", f.ParUP.ZoneName(1))
+                     Assert.Contains("COMPLETATA", f.lbl_Warning.Text)
+
+                     Ui.Click(z.btnClose)
+                     Assert.True(f.Panel38.Enabled)
+                 End Sub,
+                 Sub(f)
+                     ' After a read: zones 2-4 on, 2 in area A, 3 on 24 hours, 4 SOS; zone 1 off.
+                     With f.ParDOWN
+                         .InputMode(0) = CByte(.Disabled)
+                         For i = 1 To 3
+                             .InputMode(i) = CByte(.NormalClose)
+                         Next
+                         .InputFunction(1) = CByte(.Classic)
+                         .maskAreaA(1) = CByte(.valInOr)
+                         .maskAreaB(1) = CByte(.valNot)
+                         .InputFunction(2) = CByte(.Hour24)
+                         .InputFunction(3) = CByte(.Panic)
+                         .timFiltraOn(1) = 7
+                     End With
+                     f.ParUP = CType(f.ParDOWN.Clone(), MyParam)
+                 End Sub)
     End Sub
 
     <Fact>
     Public Sub ZoneLearnsASensorAndReloads()
-        Ui.Run(Sub()
-                   Dim f = Started()
-                   Try
-                       Using board As New WebBoard(f)
-                           Ui.Click(f.btnSynoptic)
-                           Dim z = Application.OpenForms.OfType(Of formZone)().Single()
-                           ' Zones 1-8 are wired: refused with the message, nothing sent.
-                           Type(z.txtNumberDevice, "3")
-                           Assert.Single(Modal(Function(m) DialogResult.OK, Sub() Ui.Click(z.btnLearn)))
-                           Assert.Equal("", z.txtNumberDevice.Text)
-                           Assert.Null(board.Read(500))
+        WithZone(Sub(f, b, z)
+                     ' Zones 1-8 are wired: refused with the message, nothing sent.
+                     Type(z.txtNumberDevice, "3")
+                     Assert.Single(Modal(Function(m) DialogResult.OK, Sub() Ui.Click(z.btnLearn)))
+                     Assert.Equal("", z.txtNumberDevice.Text)
+                     Assert.Null(b.NextReq(500))
 
-                           Type(z.txtNumberDevice, "12")
-                           Ui.Click(z.btnLearn)
-                           Dim v As Byte() = Nothing
-                           Assert.Equal("WSin", board.NextW(v))
-                           Assert.Equal(New Byte() {1, 11}, v)
-                           board.Ack("WSin")
-                           Assert.True(z.pnlWaitLearn.Visible)
-                           ' Stop: the program reads again; the read's parameters end the wait with no message.
-                           Ui.Click(z.btnStopLearn)
-                           Assert.Equal("MUTE", board.NextW())
-                           WebBoard.Pump(300)
-                           z.parChanged(f.ParUP)
-                           WebBoard.Pump(300)
-                           Assert.False(z.pnlWaitLearn.Visible)
-                           Assert.True(z.btnStopLearn.Enabled)
-                           Ui.Click(z.btnReload)
-                           Assert.Equal("MUTE", board.NextW())
-                       End Using
-                   Finally
-                       Done()
-                   End Try
-               End Sub)
+                     Type(z.txtNumberDevice, "12")
+                     Ui.Click(z.btnLearn)
+                     Dim v As Byte() = Nothing
+                     Assert.Equal("WSin", NextW(b, v))
+                     Assert.Equal(New Byte() {1, 11}, v)
+                     Assert.True(TestBoard.WaitFor(Function() z.pnlWaitLearn.Visible, 3))
+                     ' Stop: the program reads again; the read's parameters end the wait with no message.
+                     Ui.Click(z.btnStopLearn)
+                     Reread(b)
+                     Assert.True(TestBoard.WaitFor(Function() Not z.pnlWaitLearn.Visible, 3))
+                     Assert.True(z.btnStopLearn.Enabled)
+                     Ui.Click(z.btnReload)
+                     Reread(b)
+                 End Sub)
     End Sub
 
     <Fact>
     Public Sub ZoneConfirmKeepsTheChangesInParUpOnly()
-        Ui.Run(Sub()
-                   Dim f = Started()
-                   Try
-                       Using board As New WebBoard(f)
-                           Ui.Click(f.btnSynoptic)
-                           Dim z = Application.OpenForms.OfType(Of formZone)().Single()
-                           Type(z.txtSensorName, "Cucina")
-                           Ui.Click(z.btnConferma)
-                           Assert.Equal("Cucina", f.ParUP.ZoneName(0))
-                           Assert.NotEqual("Cucina", f.ParDOWN.ZoneName(0))
-                           Assert.Null(board.Read(500))
-                           ' The Contact-ID codes.
-                           Ui.Click(z.Button6)
-                           Assert.Single(Application.OpenForms.OfType(Of formCODICI)())
-                       End Using
-                   Finally
-                       Done()
-                   End Try
-               End Sub)
+        WithZone(Sub(f, b, z)
+                     Type(z.txtSensorName, "Cucina")
+                     Ui.Click(z.btnConferma)
+                     Assert.Equal("Cucina", f.ParUP.ZoneName(0))
+                     Assert.NotEqual("Cucina", f.ParDOWN.ZoneName(0))
+                     Assert.Null(b.NextReq(500))
+                     ' The Contact-ID codes.
+                     Ui.Click(z.Button6)
+                     Assert.Single(Application.OpenForms.OfType(Of formCODICI)())
+                 End Sub)
     End Sub
 End Class
