@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Reflection
-Imports System.Threading
 Imports System.Windows.Forms
 Imports RALRINIA
 
@@ -37,18 +36,6 @@ Public Class ArchiveJobsTests
         File.Delete(saved)
     End Sub
 
-    ''' <summary>The main form (the default instance, as other forms reach it), shown and past its start.</summary>
-    Private Shared Function StartBase() As formBase
-        Dim f As formBase = Global.RALRINIA.My.MyProject.Forms.formBase
-        f.Show()
-        Dim until = Date.Now.AddSeconds(10)
-        Do
-            Application.DoEvents()
-            Thread.Sleep(20)
-        Loop While f.startup AndAlso Date.Now < until
-        Return f
-    End Function
-
     Private Shared Sub CloseBase()
         Global.RALRINIA.My.MyProject.Forms.formBase.Close()
         Global.RALRINIA.My.MyProject.Forms.formBase = Nothing
@@ -83,7 +70,7 @@ Public Class ArchiveJobsTests
     <Fact>
     Public Sub SaveParamInsertsThenUpdatesTheIdentsRow()
         Ui.Run(Sub()
-                   Dim f = StartBase()
+                   Dim f = SecondaryFormsTests.Started()
                    Try
                        f.lblIdent.Text = ident
                        f.txtCodice.Text = "4711"
@@ -109,7 +96,7 @@ Public Class ArchiveJobsTests
     <Fact>
     Public Sub ReadParamShowsTheRecordUntilCloseUnlessCopied()
         Ui.Run(Sub()
-                   Dim f = StartBase()
+                   Dim f = SecondaryFormsTests.Started()
                    Try
                        f.lblIdent.Text = ident
                        f.txtCodice.Text = "4711"
@@ -151,7 +138,7 @@ Public Class ArchiveJobsTests
     <Fact>
     Public Sub SavedEventsFillTheGridUntilClose()
         Ui.Run(Sub()
-                   Dim f = StartBase()
+                   Dim f = SecondaryFormsTests.Started()
                    Try
                        f.lblIdent.Text = ident
                        f.txtCodice.Text = "4711"
@@ -175,7 +162,7 @@ Public Class ArchiveJobsTests
     <Fact>
     Public Sub SaveWithoutIdentOrCodeIsRefused()
         Ui.Run(Sub()
-                   Dim f = StartBase()
+                   Dim f = SecondaryFormsTests.Started()
                    Try
                        f.lblIdent.Text = ""
                        f.txtCodice.Text = "4711"
@@ -206,7 +193,7 @@ Public Class ArchiveJobsTests
         Environment.SetEnvironmentVariable("SIGFOX_DATA", data)
         Try
             Ui.Run(Sub()
-                       Dim f = StartBase()
+                       Dim f = SecondaryFormsTests.Started()
                        Try
                            f.lblIdent.Text = ident
                            f.txtidnb.Text = "00ABCDEF"
@@ -233,7 +220,7 @@ Public Class ArchiveJobsTests
     <Fact>
     Public Sub MonitorShowsFramesAndDiagnosticsAndSendsAlsoWhenReopened()
         Ui.Run(Sub()
-                   Dim f = StartBase()
+                   Dim f = SecondaryFormsTests.Started()
                    Try
                        For i = 1 To 2
                            Ui.Click(f.btnLogOn)

@@ -1,4 +1,3 @@
-Imports System.Threading
 Imports System.Windows.Forms
 Imports RALRINIA
 
@@ -10,14 +9,10 @@ Public Class SecondaryFormsTests
     ''' The main form shown and past its start-up: the (thread's) default instance, as in the
     ''' program, since the secondary forms reach it as formBase.
     ''' </summary>
-    Private Shared Function Started() As formBase
+    Friend Shared Function Started() As formBase
         Dim f = Global.RALRINIA.My.MyProject.Forms.formBase
         f.Show()
-        Dim until = Date.Now.AddSeconds(10)
-        Do
-            Application.DoEvents()
-            Thread.Sleep(20)
-        Loop While f.startup AndAlso Date.Now < until
+        TestBoard.WaitFor(Function() Not f.startup)
         Return f
     End Function
 
