@@ -174,14 +174,9 @@ Public Class BoardJobs2Tests
                       Assert.True(TestBoard.WaitFor(Function() f.lbl_Warning.Text = "READ OK"))
                       Ui.Click(f.btnReset)
                       Assert.Equal("XBOOT", Ct(NextReq(b)))
-                      Assert.True(TestBoard.WaitFor(Function() Not PortOpen(f)))
+                      Assert.True(TestBoard.WaitFor(Function() Not UsbJobsTests.PortOpen(f)))
                   End Sub, sync:=True)
     End Sub
-
-    Private Shared Function PortOpen(f As formBase) As Boolean
-        Dim p = CType(GetType(formBase).GetField("SerialPortLocal", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), IO.Ports.SerialPort)
-        Return p IsNot Nothing AndAlso p.IsOpen
-    End Function
 
     <PtyFact>
     Public Sub UserRemoteLearnThenDelete()
@@ -217,6 +212,46 @@ Public Class BoardJobs2Tests
                       Assert.Equal({"TASTIERA", "-", "ESPANSIONE 8 In 8 Out", "ESPANSIONE 8 In 8 Out", "-"},
                                    {f.txtExp1.Text, f.txtExp2.Text, f.txtExp5.Text, f.txtExp6.Text, f.txtExp7.Text})
                   End Sub, sync:=True)
+    End Sub
+
+    ''' <summary>
+    ''' The debug page (TabPage4), which the remote service's command-line start shows
+    ''' (SistemaTabDisplay(True)) as the debug password does: its buttons as that user clicks them.
+    ''' </summary>
+    <PtyFact>
+    Public Sub DebugPageReadsWritesAndQueriesTargetsAndBlocks()
+        WithBoard(Sub(f, b)
+                      f.txtTarget.Text = "ASTO" : f.txtix.Text = "0" : f.txtnitem.Text = "1"
+                      Ui.Click(f.btnRdTarget)
+                      Dim r = NextReq(b)
+                      Assert.Equal({"RASTO", "0", "1"}, {Ct(r), r.Index.ToString(), r.Count.ToString()})
+                      Assert.True(TestBoard.WaitFor(Function() f.lbl_Warning.Text.EndsWith("READ OK")), f.lbl_Warning.Text)
+                      f.txtV1.Text = "7" : f.txtlng.Text = "1"
+                      Ui.Click(f.btnWrTarget)
+                      AssertW(b, "ASTO", {7})
+                      Assert.True(TestBoard.WaitFor(Function() f.lbl_Warning.Text.EndsWith("WRITE OK")), f.lbl_Warning.Text)
+                      ' "?" (its frame has the long header of the ID3X protocol): the board's answer carries the signal group (6: low field)
+                      f.rbID3X.Checked = True
+                      b.Records("?") = {6}
+                      f.txtTarget.Text = "?"
+                      Ui.Click(f.btnRdTarget)
+                      Assert.Equal("?"c, NextReq(b).Cmd)
+                      Assert.True(TestBoard.WaitFor(Function() f.lblCampo.Text = "Campo" & vbCrLf & "BASSO"), f.lblCampo.Text)
+                      ' one block of the parameters each
+                      Dim tags = {"TELc", "GPRS", "INMd", "AMEn", "WSBt"}, btns = {f.btk1, f.btk2, f.btk3, f.btk4, f.btk5}
+                      For i = 0 To 4
+                          Ui.Click(btns(i))
+                          Assert.Equal("R" & tags(i), Ct(NextReq(b)))
+                          Assert.True(TestBoard.WaitFor(Function() f.lbl_Warning.Text.Contains("Blocco " & (i + 1).ToString() & " OK")), f.lbl_Warning.Text)
+                      Next
+                      ' the transparent presets, then the write that opens the modem
+                      Ui.Click(f.btnSetTranspIOT)
+                      Assert.Equal({"@xx@", "2"}, {f.txtTarget.Text, f.txtV1.Text})
+                      Ui.Click(f.btnSetTranspGsm)
+                      Ui.Click(f.btnWrTarget)
+                      AssertW(b, "@xx@", {1})
+                      Assert.True(TestBoard.WaitFor(Function() f.GSMTRANSPARENTON))
+                  End Sub, sync:=True, read:=True)
     End Sub
 
     ''' <summary>The modem behind the board in transparent mode: a few AT answers.</summary>

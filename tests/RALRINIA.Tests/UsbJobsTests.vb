@@ -14,7 +14,7 @@ End Class
 <Collection("UI")>
 Public Class UsbJobsTests
 
-    Private Shared Function PortOpen(f As formBase) As Boolean
+    Friend Shared Function PortOpen(f As formBase) As Boolean
         Dim p = CType(GetType(formBase).GetField("SerialPortLocal", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), SerialPort)
         Return p IsNot Nothing AndAlso p.IsOpen
     End Function
