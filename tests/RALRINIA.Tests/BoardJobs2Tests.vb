@@ -240,9 +240,10 @@ Public Class BoardJobs2Tests
                       ' one block of the parameters each
                       Dim tags = {"TELc", "GPRS", "INMd", "AMEn", "WSBt"}, btns = {f.btk1, f.btk2, f.btk3, f.btk4, f.btk5}
                       For i = 0 To 4
+                          Dim done = "Blocco " & (i + 1).ToString() & " OK"
                           Ui.Click(btns(i))
                           Assert.Equal("R" & tags(i), Ct(NextReq(b)))
-                          Assert.True(TestBoard.WaitFor(Function() f.lbl_Warning.Text.Contains("Blocco " & (i + 1).ToString() & " OK")), f.lbl_Warning.Text)
+                          Assert.True(TestBoard.WaitFor(Function() f.lbl_Warning.Text.Contains(done)), f.lbl_Warning.Text)
                       Next
                       ' the transparent presets, then the write that opens the modem
                       Ui.Click(f.btnSetTranspIOT)
