@@ -140,7 +140,7 @@ Friend Class TestBoard
         End If
         Dim r As New Req With {.Cmd = ChrW(f(6 + ofs)), .Tag = Text.Encoding.ASCII.GetString(f, 7 + ofs, 4), .Index = f(11 + ofs), .Count = f(12 + ofs)}
         If r.Cmd = "+"c Then Taken.Add(r) : Return ' the PC's ack of a board frame: no answer
-        If r.Cmd = "?"c Then Taken.Add(r) : Send(Seal("?"c, Record("?"), ofs)) : Return ' the signal query, answered from Records("?")
+        If r.Cmd = "?"c Then Taken.Add(r) : Send(Seal("?"c, If(Record("?"), {}), ofs)) : Return ' the signal query, answered from Records("?")
         If "WXR".IndexOf(r.Cmd) < 0 Then
             ' the loader's frames: their payload taken, each answered 'O'
             r.Data = f.Skip(7 + ofs).Take(f.Length - 15 - ofs).ToArray()
