@@ -25,18 +25,21 @@ Public Class BoardJobs2Tests
                                Ui.Click(f.btnSync)
                                Assert.True(TestBoard.WaitFor(Function() f.lblIdent.Text = "12345678"), "sync: " & f.lbl_Warning.Text)
                            End If
-                           If read Then
-                               Ui.Click(f.btnRead)
-                               Assert.True(TestBoard.WaitFor(Function() f.readDone, 20), "read: " & f.lbl_Warning.Text)
-                               While b.Taken.TryTake(Nothing) : End While
-                               TestBoard.WaitFor(Function() False, 1) ' the display after the read
-                           End If
+                           If read Then ReadAll(f, b)
                            job(f, b)
                        Finally
                            f.Close() ' FormClosing stops the device watcher, which would see the next board
                        End Try
                    End Sub)
         End Using
+    End Sub
+
+    ''' <summary>The parameters read (btnRead), the board's requests dropped, the display after it done.</summary>
+    Private Shared Sub ReadAll(f As formBase, b As TestBoard)
+        Ui.Click(f.btnRead)
+        Assert.True(TestBoard.WaitFor(Function() f.readDone, 20), "read: " & f.lbl_Warning.Text)
+        While b.Taken.TryTake(Nothing) : End While
+        TestBoard.WaitFor(Function() False, 1)
     End Sub
 
     ''' <summary>The next request the board took, pumping the UI thread meanwhile.</summary>
@@ -440,9 +443,7 @@ Public Class BoardJobs2Tests
                            f.chkCentrale.Checked = True
                            Using b = TestBoard.OnWeb(f), ans As New Answer With {.Path = good}
                                b.Records("VERS") = System.Text.Encoding.ASCII.GetBytes("5U42" & vbNullChar)
-                               Ui.Click(f.btnRead)
-                               Assert.True(TestBoard.WaitFor(Function() f.readDone, 20), "read: " & f.lbl_Warning.Text)
-                               While b.Taken.TryTake(Nothing) : End While
+                               ReadAll(f, b)
                                Ui.Click(f.btnUpLoadFw)
                                Ui.Click(f.btnSelectFIle)
                                Ui.Click(f.btnSendU)

@@ -28,7 +28,12 @@ Friend Module Ui
 
     ''' <summary>Raises Click as a user's click does, also on a control that is not shown.</summary>
     Sub Click(c As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        Raise(c, "OnClick", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Raises a control's event as the user's input does (its protected On... method).</summary>
+    Sub Raise(c As Control, onName As String, e As EventArgs)
+        c.GetType().GetMethod(onName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
     End Sub
 
     ''' <summary>A designer control by its Name.</summary>

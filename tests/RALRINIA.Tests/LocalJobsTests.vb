@@ -17,25 +17,12 @@ Public Class LocalJobsTests
                    Try
                        f.Collaudo = collaudo
                        f.Show()
-                       Pump(Function() Not f.startup)
+                       TestBoard.WaitFor(Function() Not f.startup)
                        body(f)
                    Finally
                        f.Close()
                    End Try
                End Sub)
-    End Sub
-
-    Private Shared Sub Pump(done As Func(Of Boolean))
-        Dim until = Date.Now.AddSeconds(10)
-        Do
-            Application.DoEvents()
-            Thread.Sleep(20)
-        Loop Until done() OrElse Date.Now > until
-    End Sub
-
-    ''' <summary>Raises a control's event as the user's input does (its protected On... method).</summary>
-    Private Shared Sub Raise(c As Object, onName As String, e As EventArgs)
-        c.GetType().GetMethod(onName, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
     End Sub
 
     Private Shared Function Refused(c As Control, ch As Char) As Boolean
@@ -195,7 +182,7 @@ Public Class LocalJobsTests
         Job(Sub(f)
                 Ui.Click(f.Button14)
                 Dim s = Application.OpenForms.OfType(Of SchemaIOT)().Single()
-                Pump(Function() s.TextBox2.Focused)
+                TestBoard.WaitFor(Function() s.TextBox2.Focused)
                 Ui.Click(f.Button14)
                 Assert.Same(s, Application.OpenForms.OfType(Of SchemaIOT)().Single())
                 Assert.NotEqual("", s.TextBox1.Text)

@@ -34,29 +34,21 @@ Public Class RemoteJobsTests
         l.Stop()
     End Function
 
-    ''' <summary>Pumps the UI thread until cond holds (8 s at most).</summary>
-    Shared Function Pump(cond As Func(Of Boolean)) As Boolean
-        Dim until = Date.Now.AddSeconds(8)
-        Do Until cond()
-            If Date.Now > until Then Return False
-            Application.DoEvents()
-            Thread.Sleep(10)
-        Loop
-        Return True
-    End Function
-
     ''' <summary>The default instance (the monitor reaches it so), started; the protocol, "Connessione remota",
     ''' 127.0.0.1 from the list and a free port; then the body; the server stopped at the end.</summary>
+    ''' <summary>Remote mode with the protocol chosen (TCP or UDP), 127.0.0.1 from the list and a free port.</summary>
+    Friend Shared Sub RemoteMode(f As formBase, udp As Boolean)
+        f.cmbCentrale.SelectedIndex = If(udp, 1, 0)
+        Ui.Click(f.btnWeb_Gray)
+        f.lsbIP.SelectedItem = "127.0.0.1"
+        f.txtPortDevice.Text = FreePort().ToString
+    End Sub
+
     Sub Remote(udp As Boolean, body As Action(Of formBase, Integer))
         Ui.Run(Sub()
-                   Dim f = Global.RALRINIA.My.MyProject.Forms.formBase
+                   Dim f = SecondaryFormsTests.Started()
                    Try
-                       f.Show()
-                       Pump(Function() Not f.startup)
-                       f.cmbCentrale.SelectedIndex = If(udp, 1, 0)
-                       Ui.Click(f.btnWeb_Gray)
-                       f.lsbIP.SelectedItem = "127.0.0.1"
-                       f.txtPortDevice.Text = FreePort().ToString
+                       RemoteMode(f, udp)
                        body(f, CInt(f.txtPortDevice.Text))
                    Finally
                        If f.btnSocket.Text.StartsWith("Stop") Then Ui.Click(f.btnSocket)
@@ -98,13 +90,13 @@ Public Class RemoteJobsTests
                               Dim s = cl.GetStream(), first = Frame("+"c, {9, 9, 9, 9}), sync(18) As Byte
                               s.Write(first, 0, first.Length)
                               ' RX UNKNW starts the sync: the program's '@' carries the typed code.
-                              Assert.True(Pump(Function() cl.Available >= 19), f.lbl_Warning.Text)
+                              Assert.True(TestBoard.WaitFor(Function() cl.Available >= 19, 8), f.lbl_Warning.Text)
                               s.Read(sync, 0, 19)
                               Assert.Equal(&H40, sync(6))
                               Assert.Equal(12345UI, BitConverter.ToUInt32(sync, 2))
                               Dim reply = Frame("@"c, Nothing)
                               s.Write(reply, 0, reply.Length)
-                              Assert.True(Pump(Function() f.lblIdent.Text = "12345678"), f.lbl_Warning.Text)
+                              Assert.True(TestBoard.WaitFor(Function() f.lblIdent.Text = "12345678", 8), f.lbl_Warning.Text)
                               Assert.Equal("4321", f.txtCodice.Text)
                           End Using
                           Ui.Click(f.btnSocket)
@@ -120,11 +112,11 @@ Public Class RemoteJobsTests
                           Ui.Click(f.btnSocket)
                           Using cl As New TcpClient("127.0.0.1", port)
                               cl.GetStream().Write({&HAA, 1, 2, 3, 4, &H55}, 0, 6)
-                              Assert.True(Pump(Function() cl.Available >= 6))
+                              Assert.True(TestBoard.WaitFor(Function() cl.Available >= 6, 8))
                               Dim rx(5) As Byte
                               cl.GetStream().Read(rx, 0, 6)
                               Assert.Equal(New Byte() {&HA5, 1, 2, 3, 4, &H5A}, rx)
-                              Assert.True(Pump(Function() f.lbl_Warning.Text = "RX Keep Alive (TCP)"))
+                              Assert.True(TestBoard.WaitFor(Function() f.lbl_Warning.Text = "RX Keep Alive (TCP)", 8))
                           End Using
                       End Sub)
     End Sub
@@ -136,7 +128,7 @@ Public Class RemoteJobsTests
                          Using u As New UdpClient(New IPEndPoint(IPAddress.Loopback, 0))
                              Dim ack = Function()
                                            u.Send(Perseo(), 42, New IPEndPoint(IPAddress.Loopback, port))
-                                           Assert.True(Pump(Function() u.Available > 0))
+                                           Assert.True(TestBoard.WaitFor(Function() u.Available > 0, 8))
                                            Return u.Receive(Nothing)
                                        End Function
                              Assert.True(f.btnAskSms.Enabled)
@@ -157,7 +149,7 @@ Public Class RemoteJobsTests
                           Ui.Click(f.btnSocket)
                           Using cl As New TcpClient("127.0.0.1", port)
                               cl.GetStream().Write({&HAA, 1, 2, 3, 4, &H55}, 0, 6)
-                              Assert.True(Pump(Function() mon.rtbMonitor.Text.Contains("RX TCP")))
+                              Assert.True(TestBoard.WaitFor(Function() mon.rtbMonitor.Text.Contains("RX TCP"), 8))
                           End Using
                           Assert.Contains("Server TCP Aperto su 127.0.0.1:" & port, mon.rtbMonitor.Text)
                           Assert.Contains("TCP1 client collegati: 1", mon.rtbMonitor.Text)

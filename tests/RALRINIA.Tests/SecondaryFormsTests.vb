@@ -132,7 +132,7 @@ Public Class SecondaryFormsTests
                        Assert.Contains("SUPERA I LIMITI", f.lbl_Warning.Text)
 
                        ' The notes: inputs (btnAlert), APN (btnInfoApn), APN menu item (shown by TextBox4's double-click).
-                       Raise(f.TextBox4, "DoubleClick", EventArgs.Empty)
+                       Raise(f.TextBox4, "OnDoubleClick", EventArgs.Empty)
                        Dim notes = Modal(Function(m) DialogResult.OK, Sub()
                                                                         Ui.Click(f.btnAlert)
                                                                         Ui.Click(f.btnInfoApn)
@@ -145,15 +145,10 @@ Public Class SecondaryFormsTests
                End Sub)
     End Sub
 
-    ''' <summary>Raises a control's event as the user's input does (On<name>).</summary>
-    Private Shared Sub Raise(c As Control, name As String, e As EventArgs)
-        GetType(Control).GetMethod("On" & name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
-    End Sub
-
     ''' <summary>Typing in a box: its text, and the key that marks the field as changed.</summary>
     Private Shared Sub Type(t As TextBox, text As String)
         t.Text = text
-        Raise(t, "KeyPress", New KeyPressEventArgs(text.Last()))
+        Raise(t, "OnKeyPress", New KeyPressEventArgs(text.Last()))
     End Sub
 
     ''' <summary>formZone opened from formBase (btnSynoptic), the board on the web link; before runs first.</summary>
@@ -188,7 +183,7 @@ Public Class SecondaryFormsTests
                      Ui.Click(z.lblZname_Array(2))
                      Assert.Equal("2", z.txtSensorNumber.Text)
                      Assert.Equal("7", z.txtTimeON.Text)
-                     Raise(z.lblBname_Array(2), "DoubleClick", EventArgs.Empty)
+                     Raise(z.lblBname_Array(2), "OnDoubleClick", EventArgs.Empty)
                      z.cbxMode.SelectedIndex = 2
                      z.cbxFunction.SelectedIndex = 2
                      z.myClbOption.SelectedIndex = 0

@@ -65,10 +65,7 @@ Friend Class TestBoard
 
     ''' <summary>formBase's TCP server started on a free port of 127.0.0.1, and the board synced through it.</summary>
     Public Shared Function OnWeb(f As formBase) As TestBoard
-        f.cmbCentrale.SelectedIndex = 0
-        Ui.Click(f.btnWeb_Gray)
-        f.lsbIP.SelectedIndex = f.lsbIP.Items.Add("127.0.0.1")
-        f.txtPortDevice.Text = RemoteJobsTests.FreePort().ToString
+        RemoteJobsTests.RemoteMode(f, False)
         Ui.Click(f.btnSocket)
         Dim b As New TestBoard(CInt(f.txtPortDevice.Text)) With {.server = f}
         b.Send(New Byte(5) {}) ' any first bytes open the session
