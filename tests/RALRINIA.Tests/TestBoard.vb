@@ -11,8 +11,8 @@ Imports RALRINIA
 ''' COMn in the working directory, and the board's line in a PNP_DEVICES file (read by the WMI
 ''' stand-in); or over the web link, as a client of formBase's TCP server (OnWeb). Frames are built
 ''' and read with the program's clsMsg/clsCripto: '@' is answered with Code/KeyBd/Ident, 'W'/'X'
-''' with '+', 'R' with one record per item from Records, '?' with Records("?"), any other (the
-''' loader's) with 'O'.
+''' with '+', 'R' with one record per item from Records, '?' with Records("?"), the loader's
+''' (H, U, u, V, v) with 'O'.
 ''' The USB side needs MONO_CONFIG (PtyFact).
 ''' </summary>
 Friend Class TestBoard
@@ -138,8 +138,8 @@ Friend Class TestBoard
         Dim r As New Req With {.Cmd = ChrW(f(6 + ofs)), .Tag = Text.Encoding.ASCII.GetString(f, 7 + ofs, 4), .Index = f(11 + ofs), .Count = f(12 + ofs)}
         If r.Cmd = "+"c Then Taken.Add(r) : Return ' the PC's ack of a board frame: no answer
         If r.Cmd = "?"c Then Taken.Add(r) : Send(Seal("?"c, If(Record("?"), {}), ofs)) : Return ' the signal query, answered from Records("?")
-        If "WXR".IndexOf(r.Cmd) < 0 Then
-            ' the loader's frames: their payload taken, each answered 'O'
+        If "HUuVv".IndexOf(r.Cmd) >= 0 Then
+            ' the loader's frames on the web link: their payload taken, each answered 'O'
             r.Data = f.Skip(7 + ofs).Take(f.Length - 15 - ofs).ToArray()
             Taken.Add(r)
             Send(Seal("O"c, {}, ofs))
