@@ -137,6 +137,8 @@ Public Class clsComUSB
         Do While id = runId
             Try
                 n = port.Read(chunk, 0, chunk.Length)
+                ' Mono reads 0 bytes, at once and for ever, from a line whose other end hung up.
+                If n = 0 Then Exit Do
                 For i As Integer = 0 To n - 1
                     rx.Add(chunk(i))
                 Next
