@@ -75,16 +75,6 @@ Public Class Board
         Return True
     End Function
 
-    ' CRC over all but the last 4 bytes, stored in them as CreaMsg does.
-    Shared Sub PutCrc(m As Byte(), n As Integer)
-        Dim crc(3) As Byte
-        Dim cc As New clsCripto
-        cc.CalcCRC(m, crc, n)
-        For i = 0 To 3
-            m(n - 4 + i) = crc(3 - i)
-        Next
-    End Sub
-
     ' Decrypts a PC frame with the session keys (OWN = K_bd, PEER = K_pc). Returns the plaintext
     ' (wire length - 4) and the frame's key, or Nothing when the CRC does not match.
     Function Open(f As Byte(), fOfs As Integer, ByRef rnd As Byte()) As Byte()
@@ -100,19 +90,7 @@ Public Class Board
 
     ' One encrypted frame from the board: header (form fOfs), command, body, CRC.
     Function Seal(cmd As Char, body As Byte(), fOfs As Integer, keyPeer As Byte()) As Byte()
-        Dim n = 7 + fOfs + body.Length + 4
-        Dim m(n + 3) As Byte
-        m(0) = If(fOfs = 3, &HE9, &H16)
-        m(1) = If(fOfs = 3, &H9E, chan)
-        If fOfs = 3 Then m(2) = CByte(n Mod 256) : m(3) = CByte(n \ 256)
-        Array.Copy(BitConverter.GetBytes(Store.Code), 0, m, 2 + fOfs, 4)
-        m(6 + fOfs) = CByte(AscW(cmd))
-        Array.Copy(body, 0, m, 7 + fOfs, body.Length)
-        PutCrc(m, n)
-        Dim cc As New clsCripto
-        cc.setKey(keyPeer, KeyBd)
-        cc.Cifra(m, n, Ident, fOfs, True)
-        Return m
+        Return BoardFrames.Seal(cmd, body, fOfs, Store.Code, chan, keyPeer, KeyBd, Ident)
     End Function
 
     ' Length of the first whole frame at the start of a stream buffer, or 0 while it is not complete.
@@ -230,23 +208,9 @@ Public Class Board
 
     ' 'R': one record per item (tag, index, count, len, data; unknown tag: len 0), then 00.
     Sub ReadReply(p As Byte())
-        Dim body As New List(Of Byte)
         Dim names As New List(Of String)
-        Dim i = 7 + Ofs
-        While i + 8 <= p.Length - 4 AndAlso p(i) <> 0
-            Dim tag = Encoding.ASCII.GetString(p, i, 4)
-            Dim idx = p(i + 4)
-            Dim cnt As Integer = p(i + 5)
-            Dim data = Store.Read(tag, idx, cnt)
-            Dim l = If(data Is Nothing, 0, data.Length)
-            body.AddRange(p.Skip(i).Take(4))
-            body.Add(idx) : body.Add(CByte(cnt And 255)) : body.Add(CByte(l Mod 256)) : body.Add(CByte(l \ 256))
-            If l > 0 Then body.AddRange(data)
-            names.Add(tag & "(" & l & ")")
-            i += 8
-        End While
-        body.Add(0)
-        Transmit(Seal("R"c, body.ToArray(), Ofs, KeyPc), "'R' " & String.Join(" ", names))
+        Dim body = ReadBody(p, Ofs, AddressOf Store.Read, names)
+        Transmit(Seal("R"c, body, Ofs, KeyPc), "'R' " & String.Join(" ", names))
     End Sub
 
     ' 'W' / 'X': tag, index, count, len, data. Applied, then acknowledged with '+'.

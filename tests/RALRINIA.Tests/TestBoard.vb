@@ -146,19 +146,7 @@ Friend Class TestBoard
             Return
         End If
         If r.Cmd = "R"c Then
-            ' items of 8 bytes until a 00: one record each
-            Dim body As New List(Of Byte)
-            Dim i = 7 + ofs
-            Do While f(i) <> 0
-                Dim data = Record(Text.Encoding.ASCII.GetString(f, i, 4))
-                If data Is Nothing Then data = {}
-                body.AddRange(f.Skip(i).Take(6))
-                body.Add(CByte(data.Length Mod 256)) : body.Add(CByte(data.Length \ 256))
-                body.AddRange(data)
-                i += 8
-            Loop
-            body.Add(0)
-            Send(Seal("R"c, body.ToArray(), ofs))
+            Send(Seal("R"c, ReadBody(f, ofs, Function(tag As String, i As Integer, ByRef n As Integer) Record(tag)), ofs))
         Else
             Dim l = f(13 + ofs) + 256 * f(14 + ofs)
             r.Data = f.Skip(15 + ofs).Take(l).ToArray()
@@ -172,22 +160,7 @@ Friend Class TestBoard
 
     ''' <summary>An encrypted board frame: header (short or long), command, body, CRC.</summary>
     Public Function Seal(cmd As Char, body As Byte(), ofs As Integer) As Byte()
-        Dim n = 7 + ofs + body.Length + 4
-        Dim m(n + 3) As Byte
-        m(0) = If(ofs = 3, &HE9, &H16)
-        m(1) = If(ofs = 3, &H9E, 0)
-        If ofs = 3 Then m(2) = CByte(n Mod 256) : m(3) = CByte(n \ 256)
-        BitConverter.GetBytes(Code).CopyTo(m, 2 + ofs)
-        m(6 + ofs) = CByte(AscW(cmd))
-        body.CopyTo(m, 7 + ofs)
-        Dim crc(3) As Byte, cc As New clsCripto
-        cc.CalcCRC(m, crc, n)
-        For k = 0 To 3
-            m(n - 4 + k) = crc(3 - k)
-        Next
-        cc.setKey(KeyPc, KeyBd)
-        cc.Cifra(m, n, Ident, ofs, True)
-        Return m
+        Return BoardFrames.Seal(cmd, body, ofs, Code, 0, KeyPc, KeyBd, Ident)
     End Function
 
     ''' <summary>One frame to the PC, in one write.</summary>
