@@ -44,8 +44,7 @@ Public Class BoardJobs2Tests
 
     ''' <summary>The next request the board took, pumping the UI thread meanwhile.</summary>
     Friend Shared Function NextReq(b As TestBoard) As TestBoard.Req
-        TestBoard.WaitFor(Function() b.Taken.Count > 0)
-        Dim r = b.NextReq(0)
+        Dim r = b.NextReq(10000)
         Assert.True(r IsNot Nothing, "no request")
         Return r
     End Function

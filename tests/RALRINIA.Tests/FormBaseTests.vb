@@ -66,15 +66,9 @@ Public Class FormBaseTests
     <Fact>
     Public Sub CentraleViewShowsHomeTestAndServiceTabs()
         Ui.Run(Sub()
-                   Dim f As New formBase()
+                   ' Load, then TimerStart's tick: it fills the grids and ends the start-up.
+                   Dim f = TestBoard.StartForm()
                    Try
-                       ' Load, then TimerStart's tick: it fills the grids and ends the start-up.
-                       f.Show()
-                       Dim until = Date.Now.AddSeconds(10)
-                       Do
-                           Application.DoEvents()
-                           Thread.Sleep(20)
-                       Loop While f.startup AndAlso Date.Now < until
                        Ui.Ctl(Of CheckBox)(f, "chkCentrale").Checked = True
                        Dim titles = Ui.Ctl(Of TabControl)(f, "TabControl1").TabPages.Cast(Of TabPage)().Select(Function(p) p.Text.Trim()).ToList()
                        Assert.Contains("CENTRALE HOME", titles)

@@ -1,5 +1,4 @@
 Imports System.Drawing
-Imports System.Threading
 Imports System.Windows.Forms
 Imports RALRINIA
 
@@ -7,17 +6,11 @@ Imports RALRINIA
 <Collection("UI")>
 Public Class HandlerTests
 
-    ''' <summary>Shows formBase, waits for the end of start-up, runs the body, disposes.</summary>
+    ''' <summary>Shows formBase, waits for the end of start-up, runs the body, closes.</summary>
     Private Shared Sub WithForm(body As Action(Of formBase))
         Ui.Run(Sub()
-                   Dim f As New formBase()
+                   Dim f = TestBoard.StartForm()
                    Try
-                       f.Show()
-                       Dim until = Date.Now.AddSeconds(10)
-                       Do
-                           Application.DoEvents()
-                           Thread.Sleep(20)
-                       Loop While f.startup AndAlso Date.Now < until
                        body(f)
                    Finally
                        f.Close()

@@ -34,8 +34,6 @@ Public Class RemoteJobsTests
         l.Stop()
     End Function
 
-    ''' <summary>The default instance (the monitor reaches it so), started; the protocol, "Connessione remota",
-    ''' 127.0.0.1 from the list and a free port; then the body; the server stopped at the end.</summary>
     ''' <summary>Remote mode with the protocol chosen (TCP or UDP), 127.0.0.1 from the list and a free port.</summary>
     Friend Shared Sub RemoteMode(f As formBase, udp As Boolean)
         f.cmbCentrale.SelectedIndex = If(udp, 1, 0)
@@ -44,6 +42,8 @@ Public Class RemoteJobsTests
         f.txtPortDevice.Text = FreePort().ToString
     End Sub
 
+    ''' <summary>The default instance (the monitor reaches it so), started and in remote mode; then the
+    ''' body; the server stopped at the end.</summary>
     Sub Remote(udp As Boolean, body As Action(Of formBase, Integer))
         Ui.Run(Sub()
                    Dim f = SecondaryFormsTests.Started()
