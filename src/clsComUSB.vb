@@ -48,7 +48,11 @@ Public Class clsComUSB
     End Property
 
     Private Sub DisplayException(moduleName As String, ex As System.Exception)
-        RaiseEvent UserInterfaceData(" USB- Exception: " & ex.Message)
+        Try
+            RaiseEvent UserInterfaceData(" USB- Exception: " & ex.Message)
+        Catch closed As InvalidOperationException
+            ' The form that showed it is closed: the program is ending.
+        End Try
     End Sub
 
     ''' <summary>

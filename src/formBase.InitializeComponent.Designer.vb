@@ -2103,6 +2103,16 @@ Partial Class formBase
         Me.Panel40.Size = New System.Drawing.Size(966, 50)
         Me.Panel40.Name = "Panel40"
         '
+        'btnCloseCom
+        '
+        Me.Panel40.Controls.Add(Me.btnCloseCom)
+        Me.btnCloseCom.Location = New System.Drawing.Point(2, 5)
+        '
+        'btnReset
+        '
+        Me.Panel40.Controls.Add(Me.btnReset)
+        Me.btnReset.Location = New System.Drawing.Point(318, 5)
+        '
         'chkLife
         '
         Me.Panel40.Controls.Add(Me.chkLife)
@@ -2110,7 +2120,7 @@ Partial Class formBase
         'Label11
         '
         Me.Panel40.Controls.Add(Me.Label11)
-        Me.Label11.Location = New System.Drawing.Point(330, 6)
+        Me.Label11.Location = New System.Drawing.Point(442, 6)
         Me.Label11.Size = New System.Drawing.Size(250, 16)
         Me.Label11.Name = "Label11"
         Me.Label11.AutoSize = True
@@ -2119,8 +2129,8 @@ Partial Class formBase
         '
         Me.Panel40.Controls.Add(Me.ProgressBar2)
         Me.ProgressBar2.Visible = False
-        Me.ProgressBar2.Location = New System.Drawing.Point(330, 28)
-        Me.ProgressBar2.Size = New System.Drawing.Size(380, 14)
+        Me.ProgressBar2.Location = New System.Drawing.Point(442, 28)
+        Me.ProgressBar2.Size = New System.Drawing.Size(284, 14)
         Me.ProgressBar2.Name = "ProgressBar2"
         '
         'btnSendTime
@@ -2442,14 +2452,6 @@ Partial Class formBase
         'GroupBox6
         '
         Me.TabPage4.Controls.Add(Me.GroupBox6)
-        '
-        'btnCloseCom
-        '
-        Me.TabPage4.Controls.Add(Me.btnCloseCom)
-        '
-        'btnReset
-        '
-        Me.TabPage4.Controls.Add(Me.btnReset)
         '
         'gbMODEM
         '

@@ -174,6 +174,7 @@ Public Class BoardJobs2Tests
                       r = NextReq(b)
                       Assert.Equal("RTIME", r.Cmd & r.Tag)
                       Assert.True(TestBoard.WaitFor(Function() f.lbl_Warning.Text = "READ OK"))
+                      Assert.True(Shown(f.btnReset))
                       Ui.Click(f.btnReset)
                       Assert.Equal("XBOOT", Ct(NextReq(b)))
                       Assert.True(TestBoard.WaitFor(Function() Not UsbJobsTests.PortOpen(f)))
@@ -255,6 +256,18 @@ Public Class BoardJobs2Tests
                       AssertW(b, "@xx@", {1})
                       Assert.True(TestBoard.WaitFor(Function() f.GSMTRANSPARENTON))
                   End Sub, sync:=True, read:=True)
+    End Sub
+
+    ''' <summary>In debug mode (set here as the password sets it) the DEBUG page stays, once, through a read and a view switch.</summary>
+    <PtyFact>
+    Public Sub DebugPageStaysThroughReadAndViewSwitch()
+        WithBoard(Sub(f, b)
+                      f.myDEBUG = True
+                      ReadAll(f, b)
+                      Assert.True(f.TabControl1.TabPages.Contains(f.TabPage4))
+                      f.chkCentrale.Checked = False
+                      Assert.Single(f.TabControl1.TabPages.Cast(Of TabPage)().Where(Function(p) p Is f.TabPage4))
+                  End Sub, sync:=True)
     End Sub
 
     ''' <summary>The modem behind the board in transparent mode: a few AT answers.</summary>

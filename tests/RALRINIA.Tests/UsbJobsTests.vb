@@ -84,6 +84,8 @@ Public Class UsbJobsTests
         Using b As New TestBoard()
             b.Plug()
             WithUsb(b, Sub(f)
+                           Ui.Click(f.btnOkView)
+                           Assert.True(BoardJobs2Tests.Shown(f.btnCloseCom))
                            Ui.Click(f.btnCloseCom)
                            Assert.False(PortOpen(f))
                            Assert.False(UsbIconOn(f))
