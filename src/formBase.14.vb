@@ -725,12 +725,13 @@ Partial Public Class formBase
                                 If lenValori > 0 Then
                                     Try
                                         ' Byte 6 is years after 2000, byte 5 the month, byte 4 the
-                                        ' day, byte 0 the hour and byte 1 the minute. An
+                                        ' day, byte 0 the hour, byte 1 the minute and byte 2 the
+                                        ' second. An
                                         ' impossible date, such as month 0 or 13, makes the
                                         ' constructor throw. The inner Catch then keeps
                                         ' TimeAndData empty, leaves both time labels unchanged and
                                         ' lets parsing go on.
-                                        Dim data1 As DateTime = New DateTime(.memoPar(ptrVoce + 6) + 2000, .memoPar(ptrVoce + 5), .memoPar(ptrVoce + 4), .memoPar(ptrVoce), .memoPar(ptrVoce + 1), .memoPar(ptrVoce + 4))
+                                        Dim data1 As DateTime = New DateTime(.memoPar(ptrVoce + 6) + 2000, .memoPar(ptrVoce + 5), .memoPar(ptrVoce + 4), .memoPar(ptrVoce), .memoPar(ptrVoce + 1), .memoPar(ptrVoce + 2))
                                         SetThreadSafeProperty(lblDataTime, Function() lblDataTime.Text, data1.ToString())
                                         SetThreadSafeProperty(txtTime, Function() txtTime.Text, data1.ToString())
                                         .TimeAndData = data1

@@ -391,7 +391,7 @@ Partial Public Class formBase
                     fase = ""
                     action = ""
                     If Message = False Then
-                        For ird = 0 To Idx - 1
+                        For ird = 0 To Idx
                             If Message Then
                                 ev1(0) = .memoMsg(ird)
                             Else

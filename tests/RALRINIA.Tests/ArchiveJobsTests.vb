@@ -149,6 +149,7 @@ Public Class ArchiveJobsTests
                        f.tsmLeggiEv.PerformClick()
                        Ui.Click(Ui.Ctl(Of Button)(DbWindow(), "btnCarica"))
                        Assert.True(f.pnlDB.Visible)
+                       Assert.Equal(2, f.dgrEv.Rows.Count)
                        ' The stored event, its description from IdTable.mdb
                        Assert.Equal({"130", "Evento", "Allarme furto"}, {Cell(f, "col3"), Cell(f, "col4"), Cell(f, "col5")})
                        Ui.Click(f.btnCloseDB)

@@ -22,6 +22,7 @@ Public Class BoardJobsTests
         b.Records("SMSn") = {10}    ' 10 SMS to the server
         b.Records("SMSt") = {24}    ' a day
         b.Records("ID3M") = {0}     ' not ID3: the form shows pnlStartx
+        b.Records("TIME") = {10, 20, 30, 4, 16, 12, 26} ' its clock: h, m, s, weekday, day, month, year
         b.Records("INMd") = Enumerable.Repeat(CByte(1), If(tipo2G, 64, 16)).ToArray()
         If tipo2G Then b.Records("ARMk") = Enumerable.Repeat(CByte(1), 192).ToArray() ' no area masks: no "HOME" box at Write
         If Not tipo2G Then b.Sizes("INMd") = 16 : b.Sizes("INFg") = 64 : b.Sizes("INAc") = 32
@@ -69,6 +70,7 @@ Public Class BoardJobsTests
                       Assert.Equal("+393331112222", f.txtPhone1.Text)
                       Assert.Equal("ibox.tim.it", f.txtApn.Text)
                       Assert.Equal(inmod.md1, f.dgw1.Rows(0).Cells(2).Value)
+                      Assert.Equal(New Date(2026, 12, 16, 10, 20, 30).ToString(), f.lblDataTime.Text)
                       Assert.True(f.readDone)
                   End Sub, tipo2G)
         End Using

@@ -38,18 +38,19 @@ Public Class EventJobsTests
                     Dim r = BoardJobs2Tests.NextReq(b)
                     Assert.Equal({"REVst", ix.ToString(), "6"}, {BoardJobs2Tests.Ct(r), r.Index.ToString(), r.Count.ToString()})
                 Next
-                Assert.True(TestBoard.WaitFor(Function() f.dgrEv.Rows.Count = 3))
+                Assert.True(TestBoard.WaitFor(Function() f.dgrEv.Rows.Count = 4))
                 Assert.Equal("LETTURA EVENTI COMPLETATA", f.lbl_Warning.Text)
-                ' every event but the last one read
+                ' every event read
                 Dim rows = f.dgrEv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell)().Skip(1).Select(Function(c) c.Value))).ToList()
                 Assert.Equal({t0.ToString() & "|130|Evento|Allarme furto|Si|5 (zona)|1",
                               t0.AddSeconds(1).ToString() & "|130|Ripristino|Allarme furto|No|5 (zona)|1",
-                              t0.AddSeconds(2).ToString() & "|120|Evento|Panico|-|3 (zona)|2"}, rows)
+                              t0.AddSeconds(2).ToString() & "|120|Evento|Panico|-|3 (zona)|2",
+                              t0.AddSeconds(3).ToString() & "|602|Evento|Test periodico|?|0|0"}, rows)
                 ' the grid switch: the ID3X messages (none read), then the events again
                 f.rbMessage.Checked = True
                 Assert.Equal(0, f.dgrEv.Rows.Count)
                 f.rbEvents.Checked = True
-                Assert.Equal(3, f.dgrEv.Rows.Count)
+                Assert.Equal(4, f.dgrEv.Rows.Count)
             End Sub, sync:=True)
     End Sub
 
