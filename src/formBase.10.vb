@@ -595,6 +595,7 @@ Partial Public Class formBase
                         ret += 2
                         sVal = Mid(strParam, ret, 8)
                         lblIdent.Text = sVal
+                        txtident.Text = sVal
                         ' The 8 characters are read as hex. BitConverter returns the bytes in
                         ' machine order, so "000000FF" gives FF 00 00 00 on little-endian Windows.
                         Dim u32 As UInt32 = Convert.ToUInt32(sVal, 16)

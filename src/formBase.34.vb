@@ -105,7 +105,7 @@ Partial Public Class formBase
             Else
                 SetTabPage(1)
             End If
-            If all Then TabControl1.TabPages.Add(TabPage4)
+            If all AndAlso Not TabControl1.TabPages.Contains(TabPage4) Then TabControl1.TabPages.Add(TabPage4)
             TabControl1.BringToFront()
         End If
     End Sub

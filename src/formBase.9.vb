@@ -296,6 +296,9 @@ Partial Public Class formBase
                 pnlTest.Parent = TabPage9
             End If
 
+            ' In debug mode, and after the command-line start, the DEBUG page stays.
+            If myDEBUG OrElse foundcmd Then TabControl1.TabPages.Add(TabPage4)
+
             ' InitClientSize runs after the relayout and sets btnInOut, pnlInOut and TabControl2
             ' again from chkCentrale, so its result overrides the visibility chosen earlier in
             ' this method.

@@ -200,6 +200,14 @@ Public Class RemoteJobsTests
                 Loop
                 Assert.NotNull(got)
                 Assert.Equal(&H82, got(14))
+                ' A board frame that needs a session: the program answers with its sync, which carries the command line's ident.
+                Dim hello = BoardFrames.Seal("S"c, System.Text.Encoding.ASCII.GetBytes("EVst").Concat(New Byte(11) {}).ToArray(), 0, 12345, 0, New Byte(3) {}, {1, 2, 3, 4}, {&H78, &H56, &H34, &H12})
+                u.Send(hello, hello.Length, New IPEndPoint(IPAddress.Loopback, port))
+                u.Client.ReceiveTimeout = 10000
+                Do
+                    got = u.Receive(Nothing)
+                Loop Until got(0) = &H16 AndAlso got(6) = AscW("@"c)
+                Assert.Equal(New Byte() {&H78, &H56, &H34, &H12}, got.Skip(11).Take(4).ToArray())
             Finally
                 If Not prog.HasExited Then prog.Kill()
             End Try
