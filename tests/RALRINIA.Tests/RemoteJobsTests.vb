@@ -200,8 +200,8 @@ Public Class RemoteJobsTests
                 Loop
                 Assert.NotNull(got)
                 Assert.Equal(&H82, got(14))
-                ' A board frame that needs a session: the program answers with its sync, which carries the command line's ident.
-                Dim hello = BoardFrames.Seal("S"c, System.Text.Encoding.ASCII.GetBytes("EVst").Concat(New Byte(11) {}).ToArray(), 0, 12345, 0, New Byte(3) {}, {1, 2, 3, 4}, {&H78, &H56, &H34, &H12})
+                ' RX UNKNW starts the sync: the program's '@' carries the command line's ident.
+                Dim hello = Frame("+"c, {9, 9, 9, 9})
                 u.Send(hello, hello.Length, New IPEndPoint(IPAddress.Loopback, port))
                 u.Client.ReceiveTimeout = 10000
                 Do
