@@ -40,14 +40,21 @@ Namespace SollaVo
                                 .RedirectStandardError = True, _
                                 .RedirectStandardOutput = True, _
                                 .CreateNoWindow = True})
-            If Not h.WaitForExit(timeout) Then
-                h.Kill()
-                Return &HDEAD
-            End If
-            SigFoxApi_sResultOut = h.StandardOutput.ReadToEnd
-            SigFoxApi_sResultErr = h.StandardError.ReadToEnd
-            SigFoxApi_ExitCode = h.ExitCode
-            Return SigFoxApi_ExitCode
+            Try
+                ' Both pipes are read while waiting, so large output cannot stall the tool.
+                Dim tOut As Tasks.Task(Of String) = h.StandardOutput.ReadToEndAsync()
+                Dim tErr As Tasks.Task(Of String) = h.StandardError.ReadToEndAsync()
+                If Not h.WaitForExit(timeout) Then
+                    h.Kill()
+                    Return &HDEAD
+                End If
+                SigFoxApi_sResultOut = tOut.Result
+                SigFoxApi_sResultErr = tErr.Result
+                SigFoxApi_ExitCode = h.ExitCode
+                Return SigFoxApi_ExitCode
+            Finally
+                h.Dispose()
+            End Try
         End Function
 
         Friend Function SigFoxApi_ListaClienti() As Boolean
