@@ -346,13 +346,15 @@ Public Class clsComPort
 
                     ' Set before Open. With ASCII, WriteLine sends any character above 127 as "?".
                     SelectedPort.Encoding = System.Text.Encoding.ASCII
-                    SelectedPort.Open()
+                    If Not SelectedPort.IsOpen Then SelectedPort.Open()
                     If SelectedPort.IsOpen Then
                         ' DataReceived relies on this ReadTimeout to leave its read loop.
                         SelectedPort.ReadTimeout = 200
                         SelectedPort.WriteTimeout = 200
                         ' The handlers are attached only after a successful open, so a failed open
                         ' raises no serial events.
+                        RemoveHandler SelectedPort.DataReceived, SerialDataReceivedEventHandler1
+                        RemoveHandler SelectedPort.ErrorReceived, SerialErrorReceivedEventHandler1
                         AddHandler SelectedPort.DataReceived, SerialDataReceivedEventHandler1
                         AddHandler SelectedPort.ErrorReceived, SerialErrorReceivedEventHandler1
                         result = True
@@ -395,7 +397,7 @@ Public Class clsComPort
     Friend Function WriteToComPort(ByRef lbf() As Byte, ByVal ln As Integer) As Boolean
 
         Try
-            If SelectedPort Is Nothing AndAlso Not SelectedPort.IsOpen Then Return False
+            If SelectedPort Is Nothing OrElse Not SelectedPort.IsOpen Then Return False
             If Not ln = 0 Then
 
                 SelectedPort.Write(lbf, 0, ln)
@@ -421,7 +423,7 @@ Public Class clsComPort
     End Function
     Friend Function WriteLine(ByRef msg As String) As Boolean
         Try
-            If SelectedPort Is Nothing AndAlso Not SelectedPort.IsOpen Then Return False
+            If SelectedPort Is Nothing OrElse Not SelectedPort.IsOpen Then Return False
             ' In Visual Basic, comparing to Nothing matches "" too, so empty and null messages
             ' both return False. SerialPort.NewLine is appended to what is sent.
             If Not msg = Nothing Then
@@ -485,6 +487,12 @@ Public Class clsComPort
             ' gives a 37-byte array. If nothing was read, readCounter is 0 and the array becomes
             ' empty, so msg is "".
             ReDim Preserve theMsg(readCounter - 1)
+        Catch ex As InvalidOperationException
+            DisplayException(ModuleName, ex)
+            Return
+        Catch ex As System.IO.IOException
+            DisplayException(ModuleName, ex)
+            Return
         End Try
 
         msg = System.Text.Encoding.UTF8.GetString(theMsg)
@@ -530,6 +538,15 @@ Public Class clsComPort
     ' IDisposable
     Protected Overridable Sub Dispose(ByVal disposing As Boolean)
         If Not Me.disposedValue Then
+            If disposing Then
+                If SelectedPort IsNot Nothing Then
+                    RemoveHandler SelectedPort.DataReceived, SerialDataReceivedEventHandler1
+                    RemoveHandler SelectedPort.ErrorReceived, SerialErrorReceivedEventHandler1
+                    CloseComPort(SelectedPort)
+                    SelectedPort.Dispose()
+                End If
+                tick.EnableTimer = False
+            End If
         End If
         Me.disposedValue = True
     End Sub
