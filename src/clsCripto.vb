@@ -149,8 +149,9 @@ Public Class clsCripto
                     msg(lng) = CType((keyRND(3)), Byte)
                     lng += 1S
             End Select
+            Return True
         Catch ex As Exception
-
+            Return False
         End Try
 
     End Function
@@ -174,6 +175,13 @@ PROSSIMO:
                 Case 0
                     k = ((msg1(pos) And 3) + 1)
                     pos += k
+                    If pos > (lng - 4) Then
+                        KeyRX(0) = msg1(lng - 4)
+                        KeyRX(1) = msg1(lng - 3)
+                        KeyRX(2) = msg1(lng - 2)
+                        KeyRX(3) = msg1(lng - 1)
+                        GoTo FINE
+                    End If
                     KeyRX(0) = msg1(pos)
                     pos += 1UI
                     If lng - pos > 3 Then
