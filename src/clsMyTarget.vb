@@ -172,7 +172,7 @@ Public Class clsMyTarget
         Sj(i4).field = 32
         Sj(i4).lng += 32
         Sj(i4).field = 70
-        Sj(i4).lng += 70
+        Sj(i4).lng = Lng + 70
         i4 = i4 + 1 ' 25
         Sj(i4).subject = System.Text.Encoding.ASCII.GetBytes("CMMt") ' Communication type
         Sj(i4).lng += 1
@@ -626,6 +626,7 @@ Public Class clsMyTarget
         Sj(i4).lng += 1
         i4 = i4 + 1 ' 52
         Sj(i4).subject = System.Text.Encoding.ASCII.GetBytes("TCPM")
+        Sj(i4).lng += 1
         i4 = i4 + 1 ' 53
         Sj(i4).subject = System.Text.Encoding.ASCII.GetBytes("WRKm")
         Sj(i4).lng += 1
