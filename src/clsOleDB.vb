@@ -88,6 +88,7 @@ Public Class clsOleDB
             ' After the message box the function falls through to the default Boolean value,
             ' False.
             MsgBox(ex.Message, MsgBoxStyle.Information, "1-Error")
+            oleConn.Close()
 
         End Try
 
@@ -136,6 +137,7 @@ Public Class clsOleDB
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, "1-Error")
+            oleConn.Close()
             Return False
 
         End Try
@@ -194,6 +196,7 @@ Public Class clsOleDB
         Catch ex As Exception
             ' With no Return in this path the result is the default, False.
             MsgBox(ex.Message, MsgBoxStyle.Information, "2-Error")
+            oleConn.Close()
 
         End Try
     End Function
@@ -434,6 +437,8 @@ Public Class clsOleDB
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "9-Errore nella ricerca record!")
+            If oleReader IsNot Nothing Then oleReader.Close()
+            oleConn.Close()
             ' Nothing converts to False for the Boolean result.
             Return Nothing
 
@@ -563,7 +568,7 @@ Public Class clsOleDB
 
     ''' <summary>
     ''' Counts the rows with the given Ident. For example, three rows sharing one Ident return 3.
-    ''' There is no Try block, so open and query errors reach the caller.
+    ''' Errors are not caught, so open and query errors reach the caller.
     ''' </summary>
     Public Function CheckMultiRecord(connString As String, id As UInt64, tab As String) As UInteger
 
@@ -582,18 +587,23 @@ Public Class clsOleDB
             .Connection = oleConn
         End With
 
-        If oleConn.State = ConnectionState.Closed Then
-            oleConn.Open()
-        End If
+        Try
+            If oleConn.State = ConnectionState.Closed Then
+                oleConn.Open()
+            End If
 
-        oleReader = oleCmd.ExecuteReader()
+            oleReader = oleCmd.ExecuteReader()
 
-        Dim count As Integer = 0
-        While oleReader.Read()
-            count += 1
-        End While
-        oleConn.Close()
-        Return count
+            Dim count As Integer = 0
+            While oleReader.Read()
+                count += 1
+            End While
+            oleConn.Close()
+            Return count
+        Finally
+            If oleReader IsNot Nothing Then oleReader.Close()
+            oleConn.Close()
+        End Try
 
     End Function
 
