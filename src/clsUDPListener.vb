@@ -25,7 +25,7 @@ Public Class clsUDPListener
     End Function
 
     Public Sub SendToRemote(ByRef buf As Byte(), len As Integer, ipendp As IPEndPoint)
-        Listener.Send(buf, buf.Length, ipendp)
+        Listener.Send(buf, len, ipendp)
     End Sub
 
     Private Sub CicleListener()
@@ -49,7 +49,11 @@ Public Class clsUDPListener
             ' Receive is called only when data is waiting, so it never blocks and the stop flag is
             ' checked every 20 ms.
             If (Listener.Client.Available > 0) Then
-                receivedData = Listener.Receive(remoteIPEndpoint)
+                Try
+                    receivedData = Listener.Receive(remoteIPEndpoint)
+                Catch ex As SocketException
+                    Continue While
+                End Try
                 ' Raised on the listener thread, so handlers that touch form controls must marshal
                 ' to the UI thread. Receive returns an array sized to the datagram.
                 RaiseEvent OnDataReceived(receivedData, receivedData.Length, myGlobal.Vector.webUdp, remoteIPEndpoint, 0)
