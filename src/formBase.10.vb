@@ -198,7 +198,12 @@ Partial Public Class formBase
         AddHandler myCtxMnu.Closed, AddressOf CloseCtxZone
         ' The menu is attached to the label rather than shown from here, and it is rebuilt on
         ' every click, so it always reflects the current ParDOWN.
+        Dim oldCtxMnu As ContextMenuStrip = CType(sender, System.Windows.Forms.Label).ContextMenuStrip
         CType(sender, System.Windows.Forms.Label).ContextMenuStrip = myCtxMnu
+        If oldCtxMnu IsNot Nothing AndAlso oldCtxMnu IsNot myCtxMnu Then
+            RemoveHandler oldCtxMnu.Closed, AddressOf CloseCtxZone
+            oldCtxMnu.Dispose()
+        End If
     End Sub
 
     Private Sub CloseCtxZone(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -528,7 +533,7 @@ Partial Public Class formBase
                 End If
             End If
         Catch ex As Exception
-            sret = sret
+            sret = 0
             lbl_Warning.Text = "DB NON IDENTIFICATO!!"
         End Try
 
@@ -656,6 +661,7 @@ Partial Public Class formBase
             WrWarn("ALL'AVVIO DEL PROGRAMMA CLICCARE SULL'ICONA USB PER ABILITARE" & vbCrLf &
                    "LA RICERCA DELLA PORTA DI CONNESSIONE LOCALE")
         End If
+        If sret = 0 Then WrWarn("DB NON IDENTIFICATO!!" & vbCrLf & lbl_Warning.Text)
         pnlSERVER.BringToFront()
         PictureBox6.BorderStyle = BorderStyle.None
         rbTamperOpen.Enabled = False
