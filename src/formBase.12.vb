@@ -25,13 +25,13 @@ Partial Public Class formBase
   ''' <returns>Vero se la decodifica e' andata a buon fine, Falso in caso contrario</returns>
   Private Function CaseDynamicStatus(ByRef myPar As MyParam, ByVal mgOffs As Integer) As Boolean
 
-    ' Cleared on every call, so the string only describes the last message decoded.
-    dynamicStatusString = ""
-
     ' Decodes the records of memoDynamic up to numByteDynamic bytes, updating the labels and
     ' status tables. The lock on the form serialises calls of this method on the same form, so two
     ' messages never interleave their updates.
     SyncLock Me
+
+      ' Cleared on every call, so the string only describes the last message decoded.
+      dynamicStatusString = ""
 
       Dim ret As Boolean = True
 
@@ -225,8 +225,8 @@ Partial Public Class formBase
                   Dim indexMsg As Integer = myEv.numEventMsg
                   Dim msgDyn As Byte() = New Byte(8 - 1) {}
                   ' Each event takes 8 bytes, so the count is the integer quotient: a sectionLen
-                  ' of 20 gives 2 events. memoryStart advances 8 per event rather than by
-                  ' sectionLen.
+                  ' of 20 gives 2 events. memoryStart advances 8 per event, then past the
+                  ' leftover bytes.
                   section = sectionLen \ 8
                   Dim NumEvent As Integer = section - 1
 
@@ -401,6 +401,7 @@ Partial Public Class formBase
                     End If
                     memoryStart += 8
                   Next
+                  memoryStart += sectionLen Mod 8
                 Case "ZNst"
                   dynamicStatusString &= " ZNst:???"
                   Dim i2 As Integer = 0
@@ -643,6 +644,7 @@ Partial Public Class formBase
                   memoryStart += sectionLen
 
                 Case Else
+                  memoryStart += sectionLen
               End Select
             Else
               ' A zero-length record has no body, so only its header is consumed.
