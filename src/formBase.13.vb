@@ -155,6 +155,7 @@ Partial Public Class formBase
         SetThreadSafeProperty(lblSIGNAL, Function() lblSIGNAL.Enabled, True)
         SetThreadSafeProperty(lblL, Function() lblL.BackColor, ColorTranslator.FromHtml("#9ACD32"))
         SetThreadSafeProperty(lblL, Function() lblL.Enabled, True)
+        SetThreadSafeProperty(lblJ, Function() lblJ.BackColor, ColorTranslator.FromHtml("#9ACD32"))
         SetThreadSafeProperty(lblLANN, Function() lblLANN.Visible, False)
         SetThreadSafeProperty(lblJMMY, Function() lblJMMY.Visible, False)
         SetThreadSafeProperty(lblC0, Function() lblC0.BackColor, ColorTranslator.FromHtml("#9ACD32"))
