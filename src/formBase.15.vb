@@ -230,7 +230,7 @@ Partial Public Class formBase
                     If Not IsNothing(buf) Then
                         ' A keep-alive is exactly 6 bytes framed AA..55 or 55..AA, and is handled
                         ' only in state 0.
-                        If (buf.Length = 6 And buf(0) = &HAA And buf(5) = &H55) Or (buf.Length = 6 And buf(0) = &H55 And buf(5) = &HAA) Then
+                        If (buf.Length = 6 AndAlso buf(0) = &HAA AndAlso buf(5) = &H55) Or (buf.Length = 6 AndAlso buf(0) = &H55 AndAlso buf(5) = &HAA) Then
                             DisplayForDebug(buf, vector, myGlobal.info.DatiRicevuti)
                             ' The echo keeps the four inner bytes between new A5 and 5A markers.
                             ' For example AA 01 02 03 04 55 is answered with A5 01 02 03 04 5A.
@@ -351,7 +351,7 @@ Partial Public Class formBase
                                     Dim outack(25) As Byte
                                     BuildAckUdp(buf, outack, IdMsg, IPEndPoint, sessID)
                                     DisplayForDebug(buf, vector, myGlobal.info.DatiRicevuti)
-                                    bufNoCripted = SendMsg(outack, 25, myGlobal.Vector.none, IPEndPoint, sessID)
+                                    bufNoCripted = SendMsg(outack, 26, myGlobal.Vector.none, IPEndPoint, sessID)
                                     If searchPubblicIp = False Then
                                         ' Only ids 0 and 2 get a text. Other ids log just the
                                         ' counter.
@@ -379,7 +379,7 @@ Partial Public Class formBase
                                     Dim outack(25) As Byte
                                     BuildAckUdp(buf, outack, IdMsg, IPEndPoint, sessID)
                                     DisplayForDebug(buf, vector, myGlobal.info.DatiRicevuti)
-                                    bufNoCripted = SendMsg(outack, 25, myGlobal.Vector.none, IPEndPoint, sessID)
+                                    bufNoCripted = SendMsg(outack, 26, myGlobal.Vector.none, IPEndPoint, sessID)
                                     If searchPubblicIp = False Then
                                         msg = "RX Keep Alive  -  SEND ACK  (Perseo)" & vbCrLf
                                     End If
