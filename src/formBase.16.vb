@@ -553,7 +553,10 @@ Partial Public Class formBase
                             ReDim Preserve laMEMO(huMEMO + 3)
                             bExeCmd = SendMsg(laMEMO, huMEMO + 4, myGlobal.Vector.none, IPEndpoint, sessID)
                         Catch ex As Exception
+                            WrWarn("Errore invio richiesta blocco parametri " & pParTRG & vbCrLf & ex.Message)
+                            buf = Nothing
                             RestoreIoStatus()
+                            EnableUpload()
                             myUsb.LockReceive = False
                             LockReceive = False
                             Exit Sub
@@ -648,7 +651,7 @@ Partial Public Class formBase
                                     rdb5 = True
                                     numBLK = "5"
                                 Else
-                                    rdb1 = True
+                                    numBLK = "0"
                                 End If
                                 ' READONEBLOCK stops after the block just read, except that block
                                 ' 5 still goes through the final parse below.
@@ -1053,6 +1056,7 @@ esciREad:                       buf = Nothing
                                     ' 111). Exit Sub keeps the restore below from undoing the
                                     ' state set by that chained call, and it also skips the
                                     ' LockReceive resets at the end of the method.
+                                    TextIoT = ""
                                     caseStatusIO = 109
                                     IoTTRANSPARENTON = True
                                     RaiseEvent evIOMessage(Nothing, mgOffs, 0, IPEndpoint, sessID)
@@ -1131,6 +1135,15 @@ esciREad:                       buf = Nothing
                                         ret = False
                                     End If
                                 Next
+                            End If
+                            If Not ret Then
+                                WrWarn("Errore Write Target " & ParUP.startCase.ToString & ". Procedura di scrittura parametri non completata.")
+                                buf = Nothing
+                                RestoreIoStatus()
+                                EnableUpload()
+                                LockReceive = False
+                                myUsb.LockReceive = False
+                                Exit Sub
                             End If
                             Dim myTarget As String = System.Text.Encoding.ASCII.GetString(StrId3(ParUP.startCase).subject)
                             ' A newly written PCD3 code is adopted at once, so the following
