@@ -26,8 +26,8 @@ Partial Public Class formBase
                       , Optional ByVal mgOffs As Integer = 0 _
                       , Optional ByVal IPEndpoint As IPEndPoint = Nothing _
                       , Optional ByVal sessID As Integer = 0)
-        ' Any exception raised in a step lands in the empty Catch below. Nothing is shown, and
-        ' caseStatusUpLoad keeps whatever value was set before the throw.
+        ' Any exception raised in a step lands in the Catch below. Without a packet it shows the
+        ' message and closes the upload; a packet that cannot be parsed is dropped.
         Try
             Select Case caseStatusUpLoad   ' verifica stato operazione
                 Case 7  ' Invio comando "MUTE"
@@ -241,7 +241,7 @@ Partial Public Class formBase
                     ' The field value is divided by 10 and sent as four little-endian bytes after
                     ' the "T" code. For example, "3000" gives 300, sent as bytes 44, 1, 0, 0. Text
                     ' that is empty, negative or not numeric makes CUInt throw; the Catch below
-                    ' swallows the exception and the state stays 11.
+                    ' reports the exception and closes the upload.
                     ParamB = BitConverter.GetBytes(CUInt(CUInt(txtTOUpLoad.Text) \ 10))
                     CMD(1) = ParamB(0)
                     CMD(2) = ParamB(1)
@@ -395,7 +395,7 @@ Partial Public Class formBase
                                         If myEsito = False Then
                                             If buf(6 + mgOffs) = 70 Then
                                                 If ProvaRetryPkt = True Or ProvaRetryPkt2 = True Then
-                                                    myEsito = True
+                                                    myEsito = False
                                                     ProvaRetryPkt = False
                                                     ProvaRetryPkt2 = False
                                                 Else
@@ -559,7 +559,7 @@ Partial Public Class formBase
                                         SetThreadSafeProperty(lblDebug, Function() lblDebug.Text, " Fail " + ixAddRom.ToString)
                                     End If
                                 End If
-                                If buf(6) = 79 Then
+                                If myEsito Then
                                     CloseUpLoadFW()
                                     myEsito = True
                                 End If
@@ -597,7 +597,12 @@ Partial Public Class formBase
                     End If
             End Select
         Catch ex As Exception
-
+            ' A received packet that cannot be parsed is dropped and the armed timeout still runs.
+            If IsNothing(buf) Then
+                WrWarn(ex.Message)
+                CloseUpLoadFW()
+                OnOffProgressBar(False, 1) ' ON/OFF PROGRESS BAR x IO
+            End If
         End Try
 
     End Sub

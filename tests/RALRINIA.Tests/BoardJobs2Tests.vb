@@ -478,6 +478,13 @@ Public Class BoardJobs2Tests
                                Assert.Equal(New Byte() {120}, frames.Last())
                                Assert.Equal(6, frames.Count)
                                Assert.Equal(IO.File.ReadAllBytes(good), got)
+                               ' the first block, refused again after its one resend, stops the upload
+                               b.LoaderAnswer = Function(q) If(q.Data(0) = 119 AndAlso BitConverter.ToInt32(q.Data, 3) = 0, "F"c, "O"c)
+                               Ui.Click(f.btnSelectFIle)
+                               Ui.Click(f.btnSendU)
+                               Assert.True(TestBoard.WaitFor(Function() f.lblWarnUpLoad.Text.StartsWith("PERIFERICA PRONTA.")))
+                               Ui.Click(f.btnStartUpLoad)
+                               Assert.True(TestBoard.WaitFor(Function() f.lblWarnUpLoad.Text.StartsWith("UPLOAD INTERROTTO"), 60), f.lblWarnUpLoad.Text)
                            End Using
                        Finally
                            f.Close()

@@ -142,7 +142,7 @@ Friend Class TestBoard
             ' the loader's frames on the web link: their payload taken, each answered 'O'
             r.Data = f.Skip(7 + ofs).Take(f.Length - 15 - ofs).ToArray()
             Taken.Add(r)
-            Send(Seal("O"c, {}, ofs))
+            Send(Seal(LoaderAnswer(r), {}, ofs))
             Return
         End If
         If r.Cmd = "R"c Then
@@ -214,6 +214,8 @@ Friend Class TestBoard
     Public ReadOnly Turns As New ConcurrentDictionary(Of String, ConcurrentQueue(Of Byte()))
     ''' <summary>The answer to a frame that is not a board frame (modem text, raw upload frames), or Nothing.</summary>
     Public OnText As Func(Of Byte(), Byte())
+    ''' <summary>The answer to a loader frame on the web link: 'O', unless a test refuses some ('F').</summary>
+    Public LoaderAnswer As Func(Of Req, Char) = Function(r) "O"c
 
     Function Record(tag As String) As Byte()
         Dim q As ConcurrentQueue(Of Byte()) = Nothing, d As Byte() = Nothing
