@@ -168,7 +168,7 @@ Partial Public Class formBase
                     ' name.
                     CType(SerialPortLocal, Ports.SerialPort).PortName = "?"
 
-                    ' Pulisci resets flags and the icon again. It does not touch the serial port.
+                    ' Pulisci resets flags and the icon again. Its own Close has no effect on the closed port.
                     Pulisci()
 
 
@@ -210,7 +210,7 @@ Partial Public Class formBase
     End Function
 
     ''' <summary>
-    ''' Resets the link state to "no USB" without closing the port. connected is kept when WebSelect
+    ''' Resets the link state to "no USB" and closes the port. connected is kept when WebSelect
     ''' is set.
     ''' </summary>
     Private Sub Pulisci()
@@ -226,6 +226,11 @@ Partial Public Class formBase
 
         myPort = ""
         firstCheckUsb = True
+        Try
+            CType(SerialPortLocal, Ports.SerialPort).Close()
+        Catch ex As Exception
+            WrWarn("Errore su Com USB")
+        End Try
 
     End Sub
 
@@ -380,7 +385,8 @@ Partial Public Class formBase
         End If
 
         caseStatusIO = 25
-        Dim DimArray As Integer = CType(txtnitem.Text, Integer)
+        Dim DimArray As Integer
+        Integer.TryParse(txtnitem.Text, DimArray)
         DebugTARGET = txtTarget.Text
         SetHandlerIO(1000)
 
