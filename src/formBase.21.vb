@@ -109,7 +109,7 @@ Partial Public Class formBase
                     ' counted in tens of seconds. For example, 41407 gives (41407 - 32767) * 10 =
                     ' 86400 s, so the max box shows 86400 \ 3600 = 24 and the no-data box shows
                     ' 86400. Below 3600 s, for example 32800 giving 330, both boxes fall back to
-                    ' "12".
+                    ' 12 hours ("12" and 43200).
                     If myMyParam.timMaxConnection(1) > 32767 Then
                         addPort = (myMyParam.timMaxConnection(1) - 32767) * 10
                         If addPort >= 3600 Then
@@ -117,7 +117,7 @@ Partial Public Class formBase
                             SetThreadSafeProperty(txtNoGprsData, Function() txtNoGprsData.Text, addPort.ToString)
                         Else
                             SetThreadSafeProperty(txtMaxGprsData, Function() txtMaxGprsData.Text, "12")
-                            SetThreadSafeProperty(txtNoGprsData, Function() txtNoGprsData.Text, "12")
+                            SetThreadSafeProperty(txtNoGprsData, Function() txtNoGprsData.Text, "43200")
                         End If
                     Else
                         ' At 32767 or below there is no encoded duration in permanent mode, so 24
@@ -651,7 +651,7 @@ Partial Public Class formBase
                     myClsSafeSet.SetProperty(lblTamperAperto, "Visible", False)
                 End If
                 'Lan fission
-                SetThreadSafeProperty(chkTxOnOff2, Function() chkTxOnOff2.Visible, True)
+                SetThreadSafeProperty(chkTxOnOff2, Function() chkTxOnOff2.Visible, Not GetThreadSafeProperty(chkCentrale, Function() chkCentrale.Checked))
                 chkTxOnOff2.Invoke(New dChkChk(AddressOf fdChkChk), New Object() {chkTxOnOff2, False})
                 If (myMyParam.FlagsNotify And myMyParam.mkNotifInsDis) > 0 Then
                     chkTxOnOff2.Invoke(New dChkChk(AddressOf fdChkChk), New Object() {chkTxOnOff2, True})
