@@ -175,7 +175,7 @@ Partial Public Class formBase
         If temp > 0 Then
             If temp < 300 Then
                 txtSopGprs.Text = "5"
-                temp = 600
+                temp = 300
             End If
         End If
         If temp > 0 Then
@@ -192,9 +192,9 @@ Partial Public Class formBase
                 End If
             End If
         End If
-        ' This test reads txtSopGprs again rather than temp. For example, a value raised to 5 with
-        ' a keep-alive of 350 passes the 1.5 test (600 against 525) but fails here (350 is not
-        ' below 300). A keep-alive equal to the periodic interval is also rejected.
+        ' This test reads txtSopGprs again rather than temp. For example, a value raised to 5
+        ' gives 300 in both tests, and a keep-alive of 250 already fails the 1.5 test (300 against
+        ' 375). A keep-alive equal to the periodic interval is also rejected.
         If Val(txtGprsKeepAlive.Text) > 0 And temp > 0 Then
             If Val(txtGprsKeepAlive.Text) > (Val(txtSopGprs.Text) * 60) Or Val(txtGprsKeepAlive.Text) = (Val(txtSopGprs.Text) * 60) Then
                 WrWarn("ATTENZIONE" & vbCrLf & _
@@ -287,6 +287,7 @@ Partial Public Class formBase
         If chkMOTORE.Checked = False Then
             If MsgBox("IL MODEM GSM-GPRS E' COMPLETAMENTE DISABILITATO!" & vbCrLf & vbCrLf & "Confermi la scelta?", MsgBoxStyle.YesNo, "Attenzione") <> MsgBoxResult.Yes Then
                 WrWarn("Correggere l'impostazione del MODEM GSM-GPRS.")
+                lockCheckBox = False
                 Exit Sub
             End If
         End If
