@@ -629,7 +629,7 @@ Partial Public Class formBase
                                 bufValue(j) = 0
                                 lng = buffer.Length + 1
                             Else
-                                bufValue(j) = 0
+                                bufValue(0) = 0 : bufValue(1) = 0
                                 lng = 2
                             End If
                             fUp = True
@@ -647,7 +647,7 @@ Partial Public Class formBase
                                 bufValue(j) = 0
                                 lng = buffer.Length + 1
                             Else
-                                bufValue(j) = 0
+                                bufValue(0) = 0 : bufValue(1) = 0
                                 lng = 2
                             End If
                             fUp = True
@@ -665,7 +665,7 @@ Partial Public Class formBase
                                 bufValue(j) = 0
                                 lng = buffer.Length + 1
                             Else
-                                bufValue(j) = 0
+                                bufValue(0) = 0 : bufValue(1) = 0
                                 lng = 2
                             End If
                             fUp = True
@@ -999,7 +999,7 @@ Partial Public Class formBase
                                 bufValue(j) = 0
                                 lng = buffer.Length + 1
                             Else
-                                bufValue(j) = 0
+                                bufValue(0) = 0 : bufValue(1) = 0
                                 lng = 2
                             End If
                             fUp = True
@@ -1016,7 +1016,7 @@ Partial Public Class formBase
                                 bufValue(j) = 0
                                 lng = buffer.Length + 1
                             Else
-                                bufValue(j) = 0
+                                bufValue(0) = 0 : bufValue(1) = 0
                                 lng = 2
                             End If
                             fUp = True
@@ -1033,7 +1033,7 @@ Partial Public Class formBase
                                 bufValue(j) = 0
                                 lng = buffer.Length + 1
                             Else
-                                bufValue(j) = 0
+                                bufValue(0) = 0 : bufValue(1) = 0
                                 lng = 2
                             End If
                             fUp = True
@@ -1050,7 +1050,7 @@ Partial Public Class formBase
                                 bufValue(j) = 0
                                 lng = buffer.Length + 1
                             Else
-                                bufValue(j) = 0
+                                bufValue(0) = 0 : bufValue(1) = 0
                                 lng = 2
                             End If
                             fUp = True
