@@ -100,17 +100,17 @@ Partial Public Class formBase
         ' All flags are first reset to fixed defaults and then cleared for every unchecked box.
         ' Each entry is rebuilt from scratch rather than merged.
         With ParUP
-            .enabUserPanic(i) = False
-            .enabPanicRelay(i) = False
-            .enabPanicIntSiren(i) = False
-            .enabPanicExtSiren(i) = False
+            .enabUserPanic(i) = True
+            .enabPanicRelay(i) = True
+            .enabPanicIntSiren(i) = True
+            .enabPanicExtSiren(i) = True
 
             .enabAreaA(i) = True
             .enabAreaB(i) = True
             .enabAreaC(i) = True
 
             .enabSmsCommand(i) = True
-            .enabMaster(i) = False
+            .enabMaster(i) = True
 
             If Not CBool(InvokeGet(chkUser1, Function(cb As CheckBox) cb.Checked)) Then .enabUserPanic(i) = False
             If Not CBool(InvokeGet(chkUser2, Function(cb As CheckBox) cb.Checked)) Then .enabPanicRelay(i) = False

@@ -125,12 +125,15 @@ Public Class LocalJobsTests
                                Raise(f.cboNbrUser, "OnSelectionChangeCommitted", EventArgs.Empty)
                            End Sub
                 pick(2)
-                f.txtNameUser.Text = "MARIO" : f.txtPwdUser.Text = "1234"
+                f.txtNameUser.Text = "MARIO" : f.txtPwdUser.Text = "1234" : f.chkUser1.Checked = True
                 Raise(f.txtPwdUser, "OnValidated", EventArgs.Empty)
                 pick(0)
                 Assert.NotEqual("MARIO", f.txtNameUser.Text)
+                Assert.False(f.chkUser1.Checked)
                 pick(2)
                 Assert.Equal("MARIO1234", f.txtNameUser.Text & f.txtPwdUser.Text)
+                ' a ticked panic box is stored with the user
+                Assert.True(f.chkUser1.Checked)
                 Assert.Contains("TUTTE LE PASSWORD SARANNO CANCELLATE", Box(Sub() Ui.Click(f.btnClearPwdUser), DialogResult.Yes))
                 Assert.Equal("", f.txtPwdUser.Text & f.ParUP.UsersPassword(2))
                 Assert.Equal("MARIO", f.ParUP.NameUsers(2))
