@@ -162,7 +162,7 @@ Partial Public Class formBase
 					ElseIf (Strings.InStr(1, ParUP.Versione, "5U")) Then
 						fd.Filter = "FwAEGPU-4G*.BIN|FwAEGPU-4G*.BIN"
 						If CheckNuovoMicro(ParUP) Then
-							fd.Filter = "FwLteGL*.BIN|FwLte4GL*.BIN"
+							fd.Filter = "FwLteGL*.BIN|FwLteGL*.BIN;FwLte4GL*.BIN"
 						End If
 					Else
 						If Val(mOKFW) < 11 Then
@@ -182,10 +182,11 @@ Partial Public Class formBase
 			If fd.ShowDialog = Windows.Forms.DialogResult.OK Then
 				FileName = fd.FileName
 				Dim file = My.Computer.FileSystem.GetFileInfo(FileName)
-				' A file outside 70000 to 128000 bytes is still returned, and only the length box
-				' is cleared. Start then sets the progress bar maximum from it as 0.
+				' A file outside 70000 to 128000 bytes is rejected: the length box is cleared and
+				' no file name is returned.
 				If (file.Length > 128000) Or (file.Length < 70000) Then
 					MsgBox("Lunghezza sbagliata, File non valido. Num. byte:   " & file.Length)
+					FileName = ""
 					SetThreadSafeProperty(Of String)(txtFileLength, Function() txtFileLength.Text, "")
 				Else
 					SetThreadSafeProperty(Of String)(txtFileLength, Function() txtFileLength.Text, file.Length.ToString)

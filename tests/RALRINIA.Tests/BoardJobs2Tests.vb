@@ -415,10 +415,10 @@ Public Class BoardJobs2Tests
                               ans.Path = Fw(dir, "FwLteGL-b.BIN", 70000, False)
                               Ui.Click(f.btnSelectFIle)
                               Assert.Equal("FILE NON VALIDO!", f.lblWarnUpLoad.Text)
-                              ' a wrong size is told in a box and leaves no length
+                              ' a wrong size is told in a box and leaves no length and no file
                               ans.Path = Fw(dir, "FwLteGL-c.BIN", 60000, True)
                               Ui.Click(f.btnSelectFIle)
-                              Assert.Equal({1, 0}, {ans.Boxes, f.txtFileLength.Text.Length})
+                              Assert.Equal({2, 0, 0}, {ans.Boxes, f.txtFileLength.Text.Length, f.txtFileName.Text.Length})
                               ans.Path = good
                               Ui.Click(f.btnSelectFIle)
                               Assert.Contains("FILE VALIDO PRONTO PER LA PROCEDURA DI UPLOAD", f.lblWarnUpLoad.Text)
@@ -433,7 +433,7 @@ Public Class BoardJobs2Tests
                               Assert.Equal(69, blocks)
                               Ui.Click(f.btnCloseUpLoad)
                               Assert.False(f.pnlUpLoad.Visible)
-                              Assert.Equal(1, ans.Boxes)
+                              Assert.Equal(2, ans.Boxes)
                           End Using
                       End Sub, sync:=True, read:=True)
         Finally
@@ -445,8 +445,8 @@ Public Class BoardJobs2Tests
 
     <Fact>
     Public Sub FirmwareUploadOverTheWebLinkSendsTheBlocksInFrames()
-        Dim good = Fw(FwDir(), "FwLteGL-w.BIN", 5000, True)
-        Dim got(4999) As Byte
+        Dim good = Fw(FwDir(), "FwLteGL-w.BIN", 70000, True)
+        Dim got(69999) As Byte
         Try
             Ui.Run(Sub()
                        Dim f = TestBoard.StartForm()
@@ -471,12 +471,12 @@ Public Class BoardJobs2Tests
                                Assert.True(TestBoard.WaitFor(Function() f.lblWarnUpLoad.Text.StartsWith("UPLOAD TERMINATO CORRETTAMENTE."), 60), f.lblWarnUpLoad.Text)
                                ' blocks (119: count, address, data), then the end (120)
                                Dim frames = b.Taken.Select(Function(x) x.Data).ToList()
-                               For Each p In frames.Take(5)
+                               For Each p In frames.Take(69)
                                    Assert.Equal(119, CInt(p(0)))
                                    Array.Copy(p, 7, got, BitConverter.ToInt32(p, 3), p(1) + 256 * p(2))
                                Next
                                Assert.Equal(New Byte() {120}, frames.Last())
-                               Assert.Equal(6, frames.Count)
+                               Assert.Equal(70, frames.Count)
                                Assert.Equal(IO.File.ReadAllBytes(good), got)
                                ' the first block, refused again after its one resend, stops the upload
                                b.LoaderAnswer = Function(q) If(q.Data(0) = 119 AndAlso BitConverter.ToInt32(q.Data, 3) = 0, "F"c, "O"c)
