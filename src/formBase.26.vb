@@ -81,18 +81,18 @@ Partial Public Class formBase
 
                 If rbT.Checked Then
                     WebProtocol = 2
-                    sPortDevice = CInt(txtPortDevice.Text)
-
-                    ' The endpoint uses sAddr from the list selection, not the text typed in
-                    ' txtIP.
-                    serverDeviceEndPoint = New IPEndPoint(sAddr, sPortDevice)
-
-                    MyServerDevice.cntLoop = CInt(txtCountLoop.Text)
-                    MyServerDevice.cMaxDuration = CLng(txtMaxTime.Text)
-                    MyServerDevice.cQueueTime = CLng(txtTImeQueue.Text)
-
-                    MyServerDevice.MyName = "TCP1"
                     Try
+                        sPortDevice = CInt(txtPortDevice.Text)
+
+                        ' The endpoint uses sAddr from the list selection, not the text typed in
+                        ' txtIP.
+                        serverDeviceEndPoint = New IPEndPoint(sAddr, sPortDevice)
+
+                        MyServerDevice.cntLoop = CInt(txtCountLoop.Text)
+                        MyServerDevice.cMaxDuration = CLng(txtMaxTime.Text)
+                        MyServerDevice.cQueueTime = CLng(txtTImeQueue.Text)
+
+                        MyServerDevice.MyName = "TCP1"
                         MyServerDevice.Start(serverDeviceEndPoint)
                         pcbSockOn.BringToFront()
                         WrWarn("SERVER TCP ATTIVATO" & vbCrLf & "La periferica potrà collegarsi via WEB verso l'indirizzo IP:PORTA" & vbCrLf & "impostati sul server di servizio")
@@ -113,13 +113,14 @@ Partial Public Class formBase
                     Catch ex As Exception
                         pcbSockOn.SendToBack()
                         WrWarn("PROBLEMI ALLO START DEL SERVER TCP!")
+                        Panel26.Enabled = True
                         Return
                     End Try
                 Else
                     WebProtocol = 3
-                    listenUdpPort = CInt(txtPortDevice.Text)
-                    myListenUDP.portadd = listenUdpPort
                     Try
+                        listenUdpPort = CInt(txtPortDevice.Text)
+                        myListenUDP.portadd = listenUdpPort
                         myListenUDP.StartUdpListener()
                         pcbSockOn.BringToFront()
                         WrWarn("SERVER UDP ATTIVATO" & vbCrLf & "La periferica potrà collegarsi via WEB verso l'indirizzo IP:PORTA" & vbCrLf & "impostati sul server di servizio")
@@ -136,6 +137,7 @@ Partial Public Class formBase
                         pcbSockOn.SendToBack()
                         WrWarn("PROBLEMI ALLO START DEL SERVER UDP!")
                         MyServerDevice.StopRunning()
+                        Panel26.Enabled = True
                         Return
                     End Try
                     ' Reached only when the listener started, because the Catch returns first.
@@ -271,9 +273,9 @@ Partial Public Class formBase
         If Not CheckPreliminary() Then Exit Sub
 
         Try
-            ' Val gives 0 for text that does not start with a number, so such text fails the zero
-            ' check. The accepted range is 1 to 56.
-            If Val(txtNumberZone.Text) > 56 Or Val(txtNumberZone.Text) = 0 Then
+            ' Val gives 0 for text that does not start with a number, so such text fails the lower
+            ' bound check. The accepted range is 1 to 56, whole numbers only.
+            If Val(txtNumberZone.Text) > 56 Or Val(txtNumberZone.Text) < 1 Or Val(txtNumberZone.Text) <> Int(Val(txtNumberZone.Text)) Then
                 WrWarn("Attenzione: Numero Zona non corretto! Range: 1 .. 56")
                 Exit Sub
             End If
