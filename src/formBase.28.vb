@@ -55,7 +55,7 @@ Partial Public Class formBase   '-----------------------------------------------
                         SetThreadSafeProperty(Of String)(txtNoGprsData, Function() txtNoGprsData.Text, sec.ToString)
                     Else
                         SetThreadSafeProperty(Of String)(txtMaxGprsData, Function() txtMaxGprsData.Text, "12")   'ore
-                        SetThreadSafeProperty(Of String)(txtNoGprsData, Function() txtNoGprsData.Text, "12")   'ore
+                        SetThreadSafeProperty(Of String)(txtNoGprsData, Function() txtNoGprsData.Text, "43200")   '12 ore
                     End If
                 Else
                     ' A plain seconds value does not convert to permanent mode, so the default is
@@ -224,9 +224,9 @@ Partial Public Class formBase   '-----------------------------------------------
         Dim iret As Integer = 0
         ' User numbers 1 to 32 are accepted and stored zero-based in globNumber. Non-numeric text
         ' gives Val 0 and is rejected.
-        If Val(valstr) < 33 And Val(valstr) > 0 Then
+        If Val(valstr) < 33 And Val(valstr) > 0 And Val(valstr) = Int(Val(valstr)) Then
             iret = 1
-            globNumber = CDbl(valstr) - 1
+            globNumber = Val(valstr) - 1
             globDeviceLearnCancel = 2
             globTxItem = 1
             globTxix = 0
@@ -308,8 +308,8 @@ Partial Public Class formBase   '-----------------------------------------------
         Dim valstr As String = txtUt.Text
         Dim okletto As Boolean = False
         ' Same 1 to 32 rule and zero-based numbering as in learning.
-        If Val(valstr) > 0 And Val(valstr) < 33 Then
-            globNumber = CDbl(valstr) - 1
+        If Val(valstr) > 0 And Val(valstr) < 33 And Val(valstr) = Int(Val(valstr)) Then
+            globNumber = Val(valstr) - 1
             globDeviceLearnCancel = 2
             globTxItem = 1
             globTxix = 0
@@ -364,8 +364,7 @@ Partial Public Class formBase   '-----------------------------------------------
         tmpPAR = CType(ParUP.Clone, MyParam)
 
         ' Outside debug, the four battery settings are kept from the unit and everything else
-        ' comes from the database. In debug mode this block does not run, so ParUP is not
-        ' replaced.
+        ' comes from the database. In debug mode the whole set comes from the database.
         If myDEBUG = False Then
             ' se non debug le copia solo 4 batteria
             Dim tmpsogl As Byte = ParUP.sogliaBattSCarica
@@ -377,6 +376,8 @@ Partial Public Class formBase   '-----------------------------------------------
             ParUP.sogliaBattMorta = tmpmin
             ParUP.CycleTestBatt = tmpcicll
             ParUP.DutyCicleBatt = tmpduty
+        Else
+            ParUP = CType(ParDB.Clone, MyParam)
         End If
         If myDEBUG = False Then
             ' Over a web link the loaded set is only shown on pnlDB for review, and CopiaParam is
@@ -407,9 +408,9 @@ Partial Public Class formBase   '-----------------------------------------------
                 isload = True
             End If
         Next ik
-        ' Defaults to Yes, so when no prompt is shown (4G, or no zone in mode 5), wireless zones
+        ' Defaults to No, so when no prompt is shown (4G, or no zone in mode 5), wireless zones
         ' are always taken from the unit.
-        scelta = vbYes
+        scelta = vbNo
 
         If Tipo4G = False Then
             If isload = True Then
@@ -418,9 +419,9 @@ Partial Public Class formBase   '-----------------------------------------------
                                 "Vuoi comunque vedere le zone wireless presenti nel database?", vbYesNo + vbSystemModal, "ATTENZIONE")
             End If
         End If
-        ' Only answering No keeps the database's wireless zones. Otherwise each zone marked
+        ' Only answering Yes keeps the database's wireless zones. Otherwise each zone marked
         ' ParUP.Wireless gets all its fields back from the unit snapshot.
-        If scelta <> vbNo Then
+        If scelta = vbNo Then
             For ik = 0 To 63
                 If ParUP.InputMode(ik) = ParUP.Wireless Then
                     ParUP.InputMode(ik) = tmpPAR.InputMode(ik)
