@@ -95,8 +95,8 @@ Partial Public Class formBase
         ' The copy option is only offered in debug mode.
         If myDEBUG = False Then
             rbCopia.Visible = False
-            pnlDB.Visible = True
         End If
+        pnlDB.Visible = True
         pnlDB.BringToFront()
         pnlUpLoad.Visible = False
 
@@ -300,9 +300,14 @@ Partial Public Class formBase
         Else
             br = New SolidBrush(Color.DarkGray)
             g.FillRectangle(br, ee.Bounds)
+            br.Dispose()
             br = New SolidBrush(Color.Black)
             g.DrawString(strTitle, TabCntrl.Font, br, r, sf)
+            br.Dispose()
         End If
+        BackBrushSelected.Dispose()
+        BackBrushUnSelected.Dispose()
+        sf.Dispose()
     End Sub
 
     ''' <summary>
