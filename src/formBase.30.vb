@@ -157,7 +157,7 @@ Partial Public Class formBase
             lblAT.Text = "Trasmissione messaggio test" + vbCrLf +
                         "...attendere..."
             dummy = "0"
-            myt = System.Convert.ToDecimal(txtCodice.Text)
+            If (Not Decimal.TryParse(txtCodice.Text, myt)) Then myt = 0
             ' The device code must fit 16 bits and be nonzero, because it is split into one low
             ' byte and one high byte.
             If (myt > 0) And (myt < 65536) Then
