@@ -40,19 +40,21 @@ Partial Public Class formBase
             End With
         Else
             dgc = dgwOut.Columns(2)
-            ' Later calls only add or remove us3 to us5, based on the count recorded on the first
-            ' call and the current hardware type.
+            ' Later calls only add or remove us3 to us5, based on the recorded count and the
+            ' current hardware type.
             If ixncol = 3 And Tipo2G Then
                 With dgc.Items
                     .Add(outuse.us3)
                     .Add(outuse.us4)
                     .Add(outuse.us5)
+                    ixncol = .Count
                 End With
             ElseIf ixncol = 6 And Tipo4G Then
                 With dgc.Items
                     .Remove(outuse.us3)
                     .Remove(outuse.us4)
                     .Remove(outuse.us5)
+                    ixncol = .Count
                 End With
             End If
         End If
