@@ -25,6 +25,8 @@ Public Class formSerialMonitor
 
     Private userInputIndex As Integer
 
+    Private monitorFont As Font
+
     Private Sub rtbWrite(action As myGlobal.ActionCOM, ByRef msgToDisplay() As Byte, vector As myGlobal.Vector, info As myGlobal.info, msgdiag As String)
         'aggiunto il test per Lock. Se Lock non viene considerato, lo scrollamento non è corretto
         If rtbMonitor.InvokeRequired Then
@@ -139,6 +141,7 @@ Public Class formSerialMonitor
         rtbMonitor.Clear()
         'textbox is empty copy the second half of the text back to original
         rtbMonitor.Rtf = textBoxCopy.Rtf
+        textBoxCopy.Dispose()
         textBoxCopy = Nothing
         ' Moving the caret to the end makes the next ScrollToCaret show the newest line.
         rtbMonitor.SelectionStart = rtbMonitor.TextLength
@@ -191,12 +194,15 @@ Public Class formSerialMonitor
             If Not chkLock.Checked Then
                 ' Write the userinput into the textbox
                 rtbMonitor.SelectionColor = colorTimeTransmit 'timestamp color
+                Dim oldFont As Font = monitorFont
                 If chkBold.Checked Then
                     ' CInt rounds the size, so 9.75 becomes 10 the first time Bold is toggled.
-                    rtbMonitor.Font = New Font(rtbMonitor.Font.FontFamily, CInt(rtbMonitor.Font.Size), FontStyle.Bold, rtbMonitor.Font.Unit)
+                    monitorFont = New Font(rtbMonitor.Font.FontFamily, CInt(rtbMonitor.Font.Size), FontStyle.Bold, rtbMonitor.Font.Unit)
                 Else
-                    rtbMonitor.Font = New Font(rtbMonitor.Font.FontFamily, CInt(rtbMonitor.Font.Size), FontStyle.Regular, rtbMonitor.Font.Unit)
+                    monitorFont = New Font(rtbMonitor.Font.FontFamily, CInt(rtbMonitor.Font.Size), FontStyle.Regular, rtbMonitor.Font.Unit)
                 End If
+                rtbMonitor.Font = monitorFont
+                If oldFont IsNot Nothing Then oldFont.Dispose()
 
                 rtbMonitor.AppendText(vbCrLf & "Tx: " & st & " ")
                 rtbMonitor.SelectionColor = colorTransmit 'message color
@@ -294,8 +300,8 @@ Public Class formSerialMonitor
         If txtValEncoding.Text <> "" Then
             ' Val reads only the leading number, e.g. "850abc" gives 850; text with no number
             ' gives 0, which GetEncoding takes as the system default code page.
-            Dim CodePage As Integer = CInt(Val(txtValEncoding.Text))
             Try
+                Dim CodePage As Integer = CInt(Val(txtValEncoding.Text))
                 en = System.Text.Encoding.GetEncoding(CodePage)
             Catch
                 ' On an unknown code page the previous encoding stays in use.
