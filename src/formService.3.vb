@@ -190,8 +190,7 @@ Partial Public Class formService
         txtSmsUser.Text = ""
         txtModem.Text = ""
 
-        If (txtPswUser.Text = "" Or Not IsNumeric(Val(txtPswUser.Text)) Or txtPswUser.Text.Length > 6) AndAlso _
-            (txtMyPassword.Text = "" Or Not IsNumeric(Val(txtMyPassword.Text)) Or txtMyPassword.Text.Length > 6) Then
+        If txtPswUser.Text = "" Or Not IsNumeric(txtPswUser.Text) Or txtPswUser.Text.Length > 6 Then
             txtModem.Text = vbCrLf & "*** ATTENZIONE: PASSWORD MANCANTI O NON VALIDE ***"
             Exit Sub
         End If
@@ -203,7 +202,7 @@ Partial Public Class formService
         ' costruisci il sms
         If txtOutput.Enabled Then
             ' Output numbers above 32 and zone numbers above 64 are rejected.
-            If txtOutput.Text = "" Or Not IsNumeric(Val(txtOutput.Text)) Or Val(txtOutput.Text) > 32 Then
+            If txtOutput.Text = "" Or Not IsNumeric(txtOutput.Text) Or Val(txtOutput.Text) > 32 Then
                 txtModem.Text = vbCrLf & "ATTENZIONE: PARAMETRI DI COMANDO USCITA MANCANTI o NON VALIDI"
                 Exit Sub
             End If
@@ -213,7 +212,7 @@ Partial Public Class formService
             tmpcmd = tmpcmd & " " & txtOutput.Text
         End If
         If txtZona.Enabled Then
-            If txtZona.Text = "" Or Not IsNumeric(Val(txtZona.Text)) Or Val(txtZona.Text) > 64 Then
+            If txtZona.Text = "" Or Not IsNumeric(txtZona.Text) Or Val(txtZona.Text) > 64 Then
                 txtModem.Text = vbCrLf & "ATTENZIONE: PARAMETRI DI COMANDO ZONA MANCANTI o NON VALIDI"
                 Exit Sub
             End If
@@ -672,7 +671,7 @@ Partial Public Class formService
     Private Sub SavePreferences()
         My.MySettings.Default.ModemComPort = saveModemPortName
         My.MySettings.Default.ModemBitRate = saveModemBitRate
-        My.MySettings.Default.ModemHandshake = Handshake.None
+        My.MySettings.Default.ModemHandshake = saveModemdHandshake
         My.MySettings.Default.ModemOpenComOnStartup = savedStartupGsm
         ' Mono's Save writes a setting not set in this run as empty: set the public-IP address too
         My.MySettings.Default.ExternalIpUrl = My.MySettings.Default.ExternalIpUrl
