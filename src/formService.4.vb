@@ -456,7 +456,7 @@ Partial Public Class formService
                                 msg = """+"
                                 n1 = InStr(pos, gMsgDaModem, msg, vbTextCompare)
                                 If n1 > 0 Then
-                                    pos = pos + (n1 + 7)
+                                    pos = n1 + 1
                                     msg = ""","""
                                     n2 = InStr(pos, gMsgDaModem, msg, vbTextCompare)
                                     If n2 > 0 Then
