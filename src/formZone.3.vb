@@ -82,6 +82,7 @@ Partial Public Class formZone
             End Try
             ' The labels are indexed from 1 and the parameters from 0, so idxPar is always k - 1.
             idxPar = 0
+            lockCheckBox = True
             For k = 1 To MaxZone
                 If .InputMode(idxPar) <> .Disabled Then
                     lblZname_Array(k).BackColor = ZoneOnColor
@@ -93,6 +94,8 @@ Partial Public Class formZone
                 lblAname_Array(k).BackColor = nullAreaColor
                 lblBname_Array(k).BackColor = nullAreaColor
                 lblCname_Array(k).BackColor = nullAreaColor
+                lbl24name_array(k).BackColor = nullAreaColor
+                lblSOSname_array(k).BackColor = nullAreaColor
                 ' Function 1 colours the 24 ORE label and function 4 colours the SOS label. Both
                 ' skip the area A/B/C colouring.
                 If .InputFunction(idxPar) = 1 Then
