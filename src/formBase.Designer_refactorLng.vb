@@ -1,4 +1,0 @@
-Partial Class formBase
-    Inherits System.Windows.Forms.Form
-
-End Class
