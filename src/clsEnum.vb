@@ -1,5 +1,5 @@
 ''' <summary>
-''' Codes of the device session read by formBase.16.vb (Imports RALRINIA.clsEnum).
+''' Codes of the device session read by formBase.IOMessage.vb (Imports RALRINIA.clsEnum).
 ''' </summary>
 Public Class clsEnum
 

@@ -9,7 +9,7 @@ Public Module modRalriniaCommon
     Public PerBellalin As Boolean = False
 
     ''' <summary>
-    ''' caseStatusIO values that DataFromLocal routes by name (formBase.11.vb).
+    ''' caseStatusIO values that DataFromLocal routes by name (formBase.DataFromLocal.vb).
     ''' </summary>
     Public Enum evIO As Integer
         ComWaitNothing = 0              ' idle, spontanee

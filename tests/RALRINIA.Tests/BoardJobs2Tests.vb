@@ -2,7 +2,7 @@ Imports System.Drawing
 Imports System.Windows.Forms
 Imports RALRINIA
 
-''' <summary>Issue 15: the board's live controls and service jobs from the program's start, board side played by TestBoard.</summary>
+''' <summary>The board's live controls and service jobs from the program's start, board side played by TestBoard.</summary>
 <Collection("UI")>
 Public Class BoardJobs2Tests
 

@@ -3,7 +3,7 @@ Imports System.Text
 Imports System.Windows.Forms
 Imports RALRINIA
 
-''' <summary>Issue 15, first jobs over USB from the program's start: read all, write, pause, status.</summary>
+''' <summary>The first jobs over USB from the program's start: read all, write, pause, status.</summary>
 <Collection("UI")>
 Public Class BoardJobsTests
 

@@ -2,7 +2,7 @@ Imports System.Drawing
 Imports System.Windows.Forms
 Imports RALRINIA
 
-''' <summary>Issue 4: the event log read and the spontaneous events, board side played by TestBoard.</summary>
+''' <summary>The event log read and the spontaneous events, board side played by TestBoard.</summary>
 <Collection("UI")>
 Public Class EventJobsTests
 

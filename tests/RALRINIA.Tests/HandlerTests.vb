@@ -86,7 +86,7 @@ Public Class HandlerTests
     Public Sub ReadOfTheOtherTypeAsksForChangeThenAllowsRead()
         WithForm(Sub(f)
                      Ui.Click(f.lbl2G)
-                     ' Block 0 of a 4G board: the record VERS "5U42\0" (PROTOCOL.md 3b).
+                     ' Block 0 of a 4G board: the record VERS "5U42\0".
                      Dim rec() As Byte = {&H56, &H45, &H52, &H53, 0, 1, 5, 0, &H35, &H55, &H34, &H32, 0}
                      ReDim f.ParDOWN.memoPar(6000)
                      rec.CopyTo(f.ParDOWN.memoPar, 0)

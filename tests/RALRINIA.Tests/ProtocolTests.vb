@@ -1,6 +1,6 @@
 Imports RALRINIA
 
-''' <summary>The rules the board link rests on: framing, CRC and encryption (PROTOCOL.md 1).</summary>
+''' <summary>The rules the board link rests on: framing, CRC and encryption.</summary>
 Public Class ProtocolTests
 
     Private Shared Function Hex(s As String) As Byte()

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports RALRINIA
 
-''' <summary>Issues 9-11: formWireless, Dialog1-4 and formZone, opened from formBase.</summary>
+''' <summary>formWireless, Dialog1-4 and formZone, opened from formBase.</summary>
 <Collection("UI")>
 Public Class SecondaryFormsTests
 

@@ -10,7 +10,7 @@ Public Class PtyTheoryAttribute
     End Sub
 End Class
 
-''' <summary>Issue 6: the USB link from the program's start, board side played by TestBoard.</summary>
+''' <summary>The USB link from the program's start, board side played by TestBoard.</summary>
 <Collection("UI")>
 Public Class UsbJobsTests
 

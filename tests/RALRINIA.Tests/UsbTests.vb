@@ -17,7 +17,7 @@ Public Class PtyFactAttribute
     End Sub
 End Class
 
-''' <summary>The USB link's framing and writes (PROTOCOL.md 1.6), board side on the other pty.</summary>
+''' <summary>The USB link's framing and writes, board side on the other pty.</summary>
 Public Class UsbTests
     Implements IDisposable
 
@@ -33,7 +33,7 @@ Public Class UsbTests
         Return s.Split(" "c).Select(Function(x) Convert.ToByte(x, 16)).ToArray()
     End Function
 
-    ' Board '+' and '@' replies and a spontaneous E9 frame (PROTOCOL.md 5).
+    ' Board '+' and '@' replies and a spontaneous E9 frame.
     Private ReadOnly ack As Byte() = Hex("16 00 39 30 00 00 8D 7F 1E 47 B7 BF 03 70 12")
     Private ReadOnly sync As Byte() = Hex("16 00 39 30 00 00 40 A1 B2 C3 D4 78 56 34 12 47 F5 2E 73")
     Private ReadOnly evst As Byte() = Hex("E9 9E 1E 00 00 39 30 00 00 B5 DD 1E BC 03 1A E2 95 70 64 12 EF BA 11 A3 65 48 BB 4E F6 85 14 1C 66 47")
