@@ -402,25 +402,25 @@ Partial Public Class formBase
             If sequenza = 2 Then
                 erres = myrq.SigFoxApi_RegistraDispositivo(lblIdent.Text, txtidnb.Text, txtIDPACK.Text, IdCliente)
                 Select Case erres
-                    Case 0
+                    Case IotErr.OK
                         lblAT.Text = "OK! IDENT IoT BATTEZZATO!"
-                    Case 1
+                    Case IotErr.ARG_ERR
                         lblAT.Text = "ARGOMENTI NON VALIDI" & vbCrLf & "NON BATTEZZATO!!"
-                    Case 2
+                    Case IotErr.FILE_ERR
                         lblAT.Text = "FILE NON VALIDO" & vbCrLf & "NON BATTEZZATO!!"
-                    Case 4
+                    Case IotErr.EXCP_ERR
                         lblAT.Text = "ECCEZIONE!" & vbCrLf & "NON BATTEZZATO!!"
-                    Case 3
+                    Case IotErr.HTTP_ERR
                         lblAT.Text = "HTTP ERROR" & vbCrLf & "NON BATTEZZATO!!"
-                    Case 6
+                    Case IotErr.GIA_REG
                         lblAT.Text = "ATTENZIONE" & vbCrLf & "IDENT IoT GIA' REGISTRATO E BATTEZZATO!"
-                    Case 5
+                    Case IotErr.UNKNOW
                         lblAT.Text = "SCONOSCIUTO!" & vbCrLf & "NON BATTEZZATO!!"
-                    Case 7
+                    Case IotErr.REG_OTHER
                         lblAT.Text = "ATTENZIONE:" & vbCrLf & "IDENT IoT GIA' REGISTRATO PER UN ALTRO CLIENTE!"
                     ' The API reports a timeout with this code. The user is told to retry rather
                     ' than shown a failure.
-                    Case 57005
+                    Case IotErr.TIMEOUT
                         lblAT.Text = "TIME OUT.  RIPROVARE..."
                     Case Else
                         lblAT.Text = "ESITO SCONOSCIUTO- Segnale a R&D"

@@ -109,7 +109,7 @@ Partial Public Class formBase
                     my_com_port = CInt(Mid(chiave, my_offset, EndPort - my_offset))
 
                     ' Se Modem già aperto lo chiude
-                    If Not (CType(SerialPortLocal, Ports.SerialPort).IsOpen) Then
+                    If Not (SerialPortLocal.IsOpen) Then
 
                         ' This runs only when the port is closed. On later polls with the port
                         ' already open, nothing is reopened and no warning is repeated.
@@ -162,11 +162,11 @@ Partial Public Class formBase
                     myPort = ""
                     firstCheckUsb = True
                     ' Assicuro la chiusura della connessione
-                    CType(SerialPortLocal, Ports.SerialPort).Close()
+                    SerialPortLocal.Close()
                     ' The port is closed before the name is changed, because SerialPort refuses a
                     ' PortName change while open. "?" stays until the next open sets the real
                     ' name.
-                    CType(SerialPortLocal, Ports.SerialPort).PortName = "?"
+                    SerialPortLocal.PortName = "?"
 
                     ' Pulisci resets flags and the icon again. Its own Close has no effect on the closed port.
                     Pulisci()
@@ -227,7 +227,7 @@ Partial Public Class formBase
         myPort = ""
         firstCheckUsb = True
         Try
-            CType(SerialPortLocal, Ports.SerialPort).Close()
+            SerialPortLocal.Close()
         Catch ex As Exception
             WrWarn("Errore su Com USB")
         End Try
@@ -246,8 +246,8 @@ Partial Public Class formBase
 
 
             If Not WebSelect Then
-                CType(SerialPortLocal, Ports.SerialPort).Close()
-                CType(SerialPortLocal, Ports.SerialPort).PortName = "?"
+                SerialPortLocal.Close()
+                SerialPortLocal.PortName = "?"
                 myPort = ""
                 firstCheckUsb = True
                 If sgancia Then

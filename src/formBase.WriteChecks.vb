@@ -649,7 +649,7 @@ Partial Public Class formBase
         Return False
 
     End Function
-    Private Sub Pippo(ByVal myobj As System.Windows.Forms.TextBox, ByVal msg As String)
+    Private Sub SetTextBoxText(ByVal myobj As System.Windows.Forms.TextBox, ByVal msg As String)
         myobj.Text = msg
     End Sub
 End Class
