@@ -130,7 +130,7 @@ Public Class MyParam
     ''' Two-bit field, &amp;H3 &lt;&lt; 8 = &amp;H300, covering bits 8 and 9. Mask FlagsNotify with
     ''' it and compare the result to mkNormal (0), mkOff (&amp;H100) or mkSlow (&amp;H200).
     ''' </summary>
-    Public mkModeSiren = CInt(&H3 << 8)
+    Public mkModeSiren = &H3 << 8
     Public mkNormal = 0
     Public mkSlow = CInt(2 ^ 9)
     Public mkOff = CInt(2 ^ 8)
@@ -232,7 +232,7 @@ Public Class MyParam
     ''' These are codes stored in TypeDeviceOn485, one per bus slot. The values 1 to 3 are not
     ''' assigned here.
     ''' </summary>
-    Public mkNoDevice = CInt(0)
+    Public mkNoDevice = 0
     Public mkKeyboard = CInt(4)
     Public mkExpOutput = CInt(5)
     Public mkExpInput = CInt(6)
@@ -289,7 +289,7 @@ Public Class MyParam
     ''' <summary>
     ''' These are codes stored in InputMode, one per input, not bit masks.
     ''' </summary>
-    Public Disabled = CInt(0)
+    Public Disabled = 0
     Public NormalClose = CInt(1)
     Public NormalOpen = CInt(2)
     Public Balanced = CInt(3)
@@ -302,7 +302,7 @@ Public Class MyParam
     ''' <summary>
     ''' These are codes stored in InputFunction, one per input, not bit masks.
     ''' </summary>
-    Public Classic = CInt(0)
+    Public Classic = 0
     Public Hour24 = CInt(1)
     Public KeyToggle = CInt(2)
     Public KeyStatic = CInt(3)
@@ -365,7 +365,7 @@ Public Class MyParam
     ''' <summary>
     ''' These are codes stored per input in maskAreaA, maskAreaB and maskAreaC, not bit masks.
     ''' </summary>
-    Public valNot = CInt(0)
+    Public valNot = 0
     Public valInOr = CInt(1)
     Public valInAnd = CInt(2)
 
@@ -387,7 +387,7 @@ Public Class MyParam
     ''' slots 64 to 87 have no entry there.
     ''' </summary>
     Public Property WirelessType() As Byte() = New Byte(0 To 87) {}
-    Public typeNothing = CInt(0)
+    Public typeNothing = 0
     Public typeSensor = CInt(1)
     Public typeTelecom = CInt(2)
 
@@ -397,8 +397,8 @@ Public Class MyParam
     Public CM400 = CInt(2)
     Public IF400 = CInt(3)
     Public TC5 = CInt(4)
-    Public SensSilentron = CInt(&HC0)
-    Public ContactSilentron = CInt(&HD0)
+    Public SensSilentron = &HC0
+    Public ContactSilentron = &HD0
     ''' <summary>
     ''' Needs Serializable because WirelessLink holds this structure and Clone serializes the whole
     ''' object.

@@ -96,7 +96,7 @@ Public Class clsCripto
                 ShiftDx(KeyUSE)
             Next
             For i = 0 To 3
-                keyRND(i) = CType(keyRND(i) Xor ident(i), Byte)
+                keyRND(i) = keyRND(i) Xor ident(i)
             Next
             Dim cnt As Integer = 0
             Dim ptr As Integer = 0
@@ -125,28 +125,28 @@ Public Class clsCripto
             Loop
             Select Case (cnt)
                 Case 0
-                    msg(lng) = CType((keyRND(0)), Byte)
+                    msg(lng) = keyRND(0)
                     lng += 1S
-                    msg(lng) = CType((keyRND(1)), Byte)
+                    msg(lng) = keyRND(1)
                     lng += 1S
-                    msg(lng) = CType((keyRND(2)), Byte)
+                    msg(lng) = keyRND(2)
                     lng += 1S
-                    msg(lng) = CType((keyRND(3)), Byte)
+                    msg(lng) = keyRND(3)
                     lng += 1S
                 Case 1
-                    msg(lng) = CType((keyRND(1)), Byte)
+                    msg(lng) = keyRND(1)
                     lng += 1S
-                    msg(lng) = CType((keyRND(2)), Byte)
+                    msg(lng) = keyRND(2)
                     lng += 1S
-                    msg(lng) = CType((keyRND(3)), Byte)
+                    msg(lng) = keyRND(3)
                     lng += 1S
                 Case 2
-                    msg(lng) = CType((keyRND(2)), Byte)
+                    msg(lng) = keyRND(2)
                     lng += 1S
-                    msg(lng) = CType((keyRND(3)), Byte)
+                    msg(lng) = keyRND(3)
                     lng += 1S
                 Case 3
-                    msg(lng) = CType((keyRND(3)), Byte)
+                    msg(lng) = keyRND(3)
                     lng += 1S
             End Select
             Return True
@@ -197,12 +197,12 @@ PROSSIMO:
                     k = ((msg1(pos) And 3) + 1)
                     pos += k
                     For j = CInt(inizio) To CInt(pos - 1UI)
-                        msg(j - nKey) = CType((msg1(j)), Byte)
+                        msg(j - nKey) = msg1(j)
                     Next j
                     Select Case (nKey)
                         Case 1
                             If (pos <= (lng - 3)) Then
-                                KeyRX(nKey) = CType((msg1(pos)), Byte)
+                                KeyRX(nKey) = msg1(pos)
                             Else
                                 KeyRX(3) = msg1(lng - 1)
                                 KeyRX(2) = msg1(lng - 2)
@@ -212,7 +212,7 @@ PROSSIMO:
                             Exit Select
                         Case 2
                             If (pos <= (lng - 2)) Then
-                                KeyRX(nKey) = CType((msg1(pos)), Byte)
+                                KeyRX(nKey) = msg1(pos)
                             Else
                                 KeyRX(3) = msg1(lng - 1)
                                 KeyRX(2) = msg1(lng - 2)
@@ -221,7 +221,7 @@ PROSSIMO:
                             Exit Select
                         Case 3
                             If (pos <= (lng - 1)) Then
-                                KeyRX(nKey) = CType((msg1(pos)), Byte)
+                                KeyRX(nKey) = msg1(pos)
                             Else
                                 KeyRX(3) = msg1(lng - 1)
                                 GoTo FINE
@@ -239,7 +239,7 @@ PROSSIMO:
                     Exit Select
                 Case Else
                     For j = CInt(pos) To lng - 1
-                        msg(j - nKey) = CType((msg1(j)), Byte)
+                        msg(j - nKey) = msg1(j)
                     Next
             End Select
 
@@ -333,10 +333,10 @@ FINE:
             tmp = KeyArr(1)
             KeyRes(1) = KeyArr(3)
             KeyRes(3) = tmp
-            KeyRes(2) = CType((KeyRes(2) Xor KeyRes(3)), Byte)
-            KeyRes(1) = CType((KeyRes(1) Xor KeyRes(2)), Byte)
-            KeyRes(0) = CType((KeyRes(0) Xor KeyRes(1)), Byte)
-            KeyRes(3) = CType((KeyRes(3) Xor KeyRes(0)), Byte)
+            KeyRes(2) = KeyRes(2) Xor KeyRes(3)
+            KeyRes(1) = KeyRes(1) Xor KeyRes(2)
+            KeyRes(0) = KeyRes(0) Xor KeyRes(1)
+            KeyRes(3) = KeyRes(3) Xor KeyRes(0)
 
             Dim A As [Byte]() = Nothing
             A = New [Byte](3) {}

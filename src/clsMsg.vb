@@ -154,8 +154,8 @@ Public Class clsMsg
                                 msg(inn_msg + 1) = target(it).subject(1)
                                 msg(inn_msg + 2) = target(it).subject(2)
                                 msg(inn_msg + 3) = target(it).subject(3)
-                                msg(inn_msg + 4) = CByte(target(it).index)
-                                msg(inn_msg + 5) = CByte(target(it).field)
+                                msg(inn_msg + 4) = target(it).index
+                                msg(inn_msg + 5) = target(it).field
                                 msg(inn_msg + 6) = &HFF
                                 msg(inn_msg + 7) = &H3
                                 inn_msg += 8

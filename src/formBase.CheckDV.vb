@@ -63,7 +63,7 @@ Partial Public Class formBase
                                 ' which is the slot right after the text where the terminator
                                 ' goes. With an empty string the body never runs and j stays at
                                 ' i1.
-                                For j = i1 To CInt(i1 + .TelefoniCentrale(k).Length - 1)
+                                For j = i1 To i1 + .TelefoniCentrale(k).Length - 1
                                     bufValue(j) = buffer(j1)
                                     j1 += 1
                                 Next
@@ -359,7 +359,7 @@ Partial Public Class formBase
                             For i = 0 To .maxUsers - 1
                                 j1 = 0
                                 buffer = System.Text.Encoding.ASCII.GetBytes(.NameUsers(i))
-                                For j = i1 To CInt(i1 + .NameUsers(i).Length - 1)
+                                For j = i1 To i1 + .NameUsers(i).Length - 1
                                     bufValue(j) = buffer(j1)
                                     j1 += 1
                                 Next
@@ -391,7 +391,7 @@ Partial Public Class formBase
                                 ' Passwords are cut to 6 bytes, so each user takes 1 to 7 bytes.
                                 ' For example, "1234567" is sent as "123456" plus a zero.
                                 length = buffer.Length : If length > 6 Then length = 6
-                                For j = i1 To CInt(i1 + length - 1)
+                                For j = i1 To i1 + length - 1
                                     bufValue(j) = buffer(j1)
                                     j1 += 1
                                 Next
@@ -555,7 +555,7 @@ Partial Public Class formBase
                             For i = 0 To 31
                                 bufValue(i) = .TipoUscite(i)
                             Next
-                            lng = CInt(nlblOut)
+                            lng = nlblOut
                         End If
                     Case "OUTT"
                         For i = 0 To 31
@@ -569,7 +569,7 @@ Partial Public Class formBase
                             For i = 0 To 31
                                 bufValue(i) = .timOutImpulse(i)
                             Next
-                            lng = CInt(nlblOut)
+                            lng = nlblOut
                         End If
                     Case "OUTx"
                         For i = 0 To 95
@@ -697,7 +697,7 @@ Partial Public Class formBase
 
                                     j1 = 0
                                     buffer = System.Text.Encoding.ASCII.GetBytes(.IpServer(k))
-                                    For j = i1 To CInt(i1 + .IpServer(k).Length - 1)
+                                    For j = i1 To i1 + .IpServer(k).Length - 1
                                         bufValue(j) = buffer(j1)
                                         j1 += 1
                                     Next
@@ -731,7 +731,7 @@ Partial Public Class formBase
                                 For k = 0 To 1
                                     j1 = 0
                                     buffer = System.Text.Encoding.ASCII.GetBytes(.PortServer(k))
-                                    For j = i1 To CInt(i1 + .PortServer(k).Length - 1)
+                                    For j = i1 To i1 + .PortServer(k).Length - 1
                                         bufValue(j) = buffer(j1)
                                         j1 += 1
                                     Next
@@ -836,7 +836,7 @@ Partial Public Class formBase
                             For i = 0 To 31
                                 bufValue(i) = .outputFunction(i)
                             Next
-                            lng = CInt(nlblOut)
+                            lng = nlblOut
                         End If
                     Case "BTPW"
                         .DutyCicleBatt = CByte(GetThreadSafeProperty(txtDutyRicar, Function() txtDutyRicar.Text))
@@ -963,7 +963,7 @@ Partial Public Class formBase
                                 For k = 0 To 1
                                     j1 = 0
                                     buffer = System.Text.Encoding.ASCII.GetBytes(.ListenPort(k))
-                                    For j = i1 To CInt(i1 + .ListenPort(k).Length - 1)
+                                    For j = i1 To i1 + .ListenPort(k).Length - 1
                                         bufValue(j) = buffer(j1)
                                         j1 += 1
                                     Next
@@ -1230,7 +1230,7 @@ Partial Public Class formBase
                                 ' Zone names are cut to 16 bytes plus a zero, so each takes 1 to
                                 ' 17 bytes and 64 names take up to 1088.
                                 length = buffer.Length : If buffer.Length > 16 Then length = 16
-                                For j = i1 To CInt(i1 + length - 1)
+                                For j = i1 To i1 + length - 1
                                     bufValue(j) = buffer(j1)
                                     j1 += 1
                                 Next
@@ -1444,7 +1444,7 @@ Partial Public Class formBase
                                 ' Phone numbers are cut to 24 bytes plus a zero, so each takes 1
                                 ' to 25 bytes and eight take up to 200.
                                 length = buffer.Length : If buffer.Length > 24 Then length = 24
-                                For j = i1 To CInt(i1 + length - 1)
+                                For j = i1 To i1 + length - 1
                                     bufValue(j) = buffer(j1)
                                     j1 += 1
                                 Next
@@ -1585,7 +1585,7 @@ Partial Public Class formBase
                                 j1 = 0
                                 buffer = System.Text.Encoding.ASCII.GetBytes(.UserVoicePhone(i))
                                 length = buffer.Length : If buffer.Length > 24 Then length = 24
-                                For j = i1 To CInt(i1 + length - 1)
+                                For j = i1 To i1 + length - 1
                                     bufValue(j) = buffer(j1)
                                     j1 += 1
                                 Next
@@ -1671,7 +1671,7 @@ Partial Public Class formBase
                                 ' Each message is cut to 39 bytes plus a zero byte, so it takes at
                                 ' most 40 bytes and a block of 32 takes at most 1280.
                                 length1 = buffer.Length : If buffer.Length > 39 Then length1 = 39
-                                For j = i1 To CInt(i1 + length1 - 1)
+                                For j = i1 To i1 + length1 - 1
                                     bufValue(j) = buffer(j1)
                                     j1 += 1
                                 Next
