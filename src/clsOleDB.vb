@@ -562,8 +562,7 @@ Public Class clsOleDB
         Dim mypath As String = PathMyGprs(dbname)
         ' Jet 4.0 has only a 32-bit provider, so the process must run as 32-bit to open this
         ' connection.
-        Dim s As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & mypath & ";"
-        Return s
+        Return "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & mypath & ";"
     End Function
 
     ''' <summary>

@@ -342,8 +342,7 @@ Partial Public Class formBase   '-----------------------------------------------
         ' The serializer type comes from the existing ParDB instance, so ParDB must not be Nothing
         ' here.
         Dim reader As XmlSerializer = New XmlSerializer(ParDB.GetType)
-        Dim input = myPar
-        Dim textr As TextReader = New StringReader(input)
+        Dim textr As TextReader = New StringReader(myPar)
         ParDB = CType(reader.Deserialize(textr), MyParam)
 
         WrWarn("")

@@ -754,9 +754,7 @@ Partial Public Class formBase
 
     Private Function StrToByteArray(ByVal text As String) As Byte()
         Dim encoding As New System.Text.UTF8Encoding()
-        Dim asciiveFa As Byte()
-        asciiveFa = encoding.GetBytes(text)
-        Return asciiveFa
+        Return encoding.GetBytes(text)
     End Function
 
     Private Sub DataFromUDP(ByVal Sender As Object, _

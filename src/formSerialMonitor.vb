@@ -92,8 +92,7 @@ Public Class formSerialMonitor
                             Next
                             ' Decoding after the replacement makes NUL bytes show as '.' instead
                             ' of an invisible character.
-                            Dim myS As String = en.GetChars(msgTHex)
-                            mystrHex = myS
+                            mystrHex = en.GetChars(msgTHex)
                         End If
                     End If
 

@@ -432,8 +432,7 @@ Partial Public Class formService
             If Not String.IsNullOrEmpty(txtMyPassword.Text) And Not String.IsNullOrEmpty(txtMyIdent.Text) Then
                 ' The SMS carries the encoded password from modServiceEncode.Encode, not the typed
                 ' password. That is why both password and ident must be present.
-                Dim tmp As String = modServiceEncode.Encode(txtMyPassword.Text, txtMyIdent.Text)
-                txtCriptoPsw.Text = tmp
+                txtCriptoPsw.Text = modServiceEncode.Encode(txtMyPassword.Text, txtMyIdent.Text)
             Else
                 txtModem.Text = vbCrLf & "*** ATTENZIONE: PARAMETRI DI COSTRUZIONE SMS INCOMPLETI! ***"
                 Exit Sub

@@ -98,7 +98,6 @@ Namespace SollaVo
                                                       ByVal devId As String, _
                                                       ByVal devPac As String, _
                                                       ByVal cliId As String) As Integer
-            Dim Ris As Integer  ' 0=OK
             Dim cmd As String
             cmd = String.Format("-nd:{0},{1},{2},{3}", sn, devId, devPac, cliId)
             ' Doubles backslashes before quotes and escapes the quotes, then doubles trailing
@@ -106,8 +105,7 @@ Namespace SollaVo
             ' becomes a\\.
             cmd = Regex.Replace(Regex.Replace(cmd, "(\\*)""", "$1$1\"""), "(\\+)$", "$1$1")
             cmd = """" & cmd & """"
-            Ris = SigFoxApi_Command(cmd, 10000)
-            Return Ris
+            Return SigFoxApi_Command(cmd, 10000)  ' 0=OK
         End Function
 
     End Class
