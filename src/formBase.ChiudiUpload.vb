@@ -20,7 +20,7 @@ Partial Public Class formBase
         RemoveHandler TimerTOUpLoad.Elapsed, AddressOf TimerTOUpLoad_Elapsed
 
         CloseUpLoadFW()
-        caseStatusIO = 0
+        caseStatusIO = clsEnum.stateIDLE
         OnOffProgressBar(False, 1)
 
     End Sub

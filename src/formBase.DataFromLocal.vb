@@ -165,7 +165,7 @@ Partial Public Class formBase
                         ' is warned.
                         If caseStatusIO = 37 AndAlso (caseStatusUpLoad = 4 Or caseStatusUpLoad = 14) AndAlso Not TimerTOUpLoad.Enabled Then
                             buf = Nothing
-                            caseStatusIO = 0
+                            caseStatusIO = clsEnum.stateIDLE
                             modInvoke.SetThreadSafeProperty(lblWarnUpLoad, Function() lblWarnUpLoad.Text, "PROCEDURA DI UPLOAD FIRMWARE INTERROTTA." & vbCrLf & "...RIPROVARE...")
                             Exit Sub
                         End If

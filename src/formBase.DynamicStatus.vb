@@ -474,15 +474,15 @@ Partial Public Class formBase
                   ' One byte carries areas A, B and C in bits 0 to 2. All three are reset above so
                   ' that a cleared bit shows the area as not active. A value of 6 activates B and
                   ' C.
-                  If ((tstatus And 1) > 0) Then
+                  If ((tstatus And clsEnum.areaA) > 0) Then
                     LabelA.BackColor = ColorTranslator.FromHtml(active)
                     par1.StatusAreaA = True
                   End If
-                  If ((tstatus And 2) > 0) Then
+                  If ((tstatus And clsEnum.areaB) > 0) Then
                     LabelB.BackColor = ColorTranslator.FromHtml(active)
                     par1.StatusAreaB = True
                   End If
-                  If ((tstatus And 4) > 0) Then
+                  If ((tstatus And clsEnum.areaC) > 0) Then
                     LabelC.BackColor = ColorTranslator.FromHtml(active)
                     par1.StatusAreaC = True
                   End If
@@ -520,15 +520,15 @@ Partial Public Class formBase
                   If (section > 0) Then
                     ' These bits are inverted: a clear bit means enabled. A byte of &H02 enables
                     ' the internal siren and the relay and leaves the external siren disabled.
-                    If ((par1.memoDynamic(memoryStart) And 1) = 0) Then
+                    If ((par1.memoDynamic(memoryStart) And clsEnum.sirenINTeneable) = 0) Then
                       SetThreadSafeProperty(lblSirIntAb, Function() lblSirIntAb.Text, "Abilitata")
                       ParDOWN.EnabledSirInt = True
                     End If
-                    If ((par1.memoDynamic(memoryStart) And 2) = 0) Then
+                    If ((par1.memoDynamic(memoryStart) And clsEnum.sirenEXTeneable) = 0) Then
                       SetThreadSafeProperty(lblSirExtAb, Function() lblSirExtAb.Text, "Abilitata")
                       ParDOWN.EnabledSirExt = True
                     End If
-                    If ((par1.memoDynamic(memoryStart) And 4) = 0) Then
+                    If ((par1.memoDynamic(memoryStart) And clsEnum.relayINTeneable) = 0) Then
                       SetThreadSafeProperty(lblRelAb, Function() lblRelAb.Text, "Abilitato")
                       ParDOWN.EnabledRelay = True
                     End If

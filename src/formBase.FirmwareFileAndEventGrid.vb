@@ -341,7 +341,7 @@ Partial Public Class formBase
 		pnlUpLoad.Visible = False
 		Panel40.Enabled = True
 		pnlSelectService.Enabled = True
-		caseStatusIO = 0
+		caseStatusIO = clsEnum.stateIDLE
 		lblWarnUpLoad.Text = ""
 		UpLoadOn = False
 		OnOffProgressBar(False, 1)

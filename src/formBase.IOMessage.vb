@@ -1196,7 +1196,7 @@ esciREad:                       buf = Nothing
                             cPaC = "R"
                             ' Reads the dynamic targets 200..endDynTarget; fl1 makes the send step
                             ' below use this frame as built.
-                            bExeCmd = mComm.CreaMsg(laMEMO, huMEMO, cPaC, enHostType.headGenericHost, hCODE, connIDENT, connKOWN, connKREM, mgOffs, 200, clsMyTarget.endDynTarget, Nothing, Nothing, StrId3)
+                            bExeCmd = mComm.CreaMsg(laMEMO, huMEMO, cPaC, enHostType.headGenericHost, hCODE, connIDENT, connKOWN, connKREM, mgOffs, clsMyTarget.startDynTarget, clsMyTarget.endDynTarget, Nothing, Nothing, StrId3)
                             subCaseIo = 26
                             fl1 = True
                         Case 13, 14, 15, 16

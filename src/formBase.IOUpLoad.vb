@@ -449,7 +449,7 @@ Partial Public Class formBase
                                         RemoveHandler TimerTOUpLoad.Elapsed, AddressOf TimerTOUpLoad_Elapsed
                                         buf = Nothing
                                         CloseUpLoadFW()
-                                        caseStatusIO = 0
+                                        caseStatusIO = clsEnum.stateIDLE
                                         OnOffProgressBar(False, 1) ' ON/OFF PROGRESS BAR x IO
                                     End If
                                 End With

@@ -64,7 +64,7 @@ Partial Public Class formBase
             If ReadOK = False Then
                 ' The warning appears only when an exchange was in progress. The state is reset
                 ' whenever ReadOK is false.
-                If caseStatusIO <> 0 Then
+                If caseStatusIO <> clsEnum.stateIDLE Then
                     If connLocal Then
                         WrWarn("SCAMBIO NON RIUSCITO O PARZIALE - Controllare la connessione." & vbCrLf & "Se la periferica è sconnessa premere il pulsante RESET per 5 secondi." & vbCrLf & _
                         "Se il tipo è ""RALRINIA-4G"" accertarsi di usare il configuratore adatto")
@@ -74,7 +74,7 @@ Partial Public Class formBase
                     OnOffProgressBar(False, 1)
                     OnOffProgressBar(False, 2)
                 End If
-                caseStatusIO = 0
+                caseStatusIO = clsEnum.stateIDLE
             End If
         Else
             RaiseEvent evIOMessage(Nothing, 0, Nothing, memoLastIPEnd, memoLastID)
@@ -128,7 +128,7 @@ Partial Public Class formBase
     ''' Removing a handler that is not attached does nothing, so this can run in any state.
     ''' </summary>
     Private Sub RestoreIoStatus()
-        caseStatusIO = 0
+        caseStatusIO = clsEnum.stateIDLE
         TimeOut = False
         RemoveHandler TimerTO.Elapsed, AddressOf TimerTO_Elapsed
         RemoveHandler TimerWait.Elapsed, AddressOf TimerWait_Elapsed

@@ -359,7 +359,7 @@ Partial Public Class formBase
                 Exit Sub
             End If
             caseStatusIO = 21
-            nxtStatusIO = 0
+            nxtStatusIO = clsEnum.stateIDLE
             SetHandlerIO(1000)
         End If
 

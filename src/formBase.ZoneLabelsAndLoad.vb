@@ -777,7 +777,7 @@ Partial Public Class formBase
             Exit Sub
         End If
         caseStatusIO = 30
-        nxtStatusIO = 0
+        nxtStatusIO = clsEnum.stateIDLE
         If Not WebSelect Then
             nxtStatusIO = 61
         End If
