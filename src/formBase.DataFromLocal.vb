@@ -163,7 +163,7 @@ Partial Public Class formBase
                         ' A short message during firmware upload steps 4 or 14, with the upload
                         ' timeout stopped, ends the upload: the IO state returns to 0 and the user
                         ' is warned.
-                        If caseStatusIO = 37 AndAlso (caseStatusUpLoad = 4 Or caseStatusUpLoad = 14) AndAlso Not TimerTOUpLoad.Enabled Then
+                        If caseStatusIO = 37 AndAlso (caseStatusUpLoad = myGlobal.stUp.upAckBlk Or caseStatusUpLoad = myGlobal.stUp.upRemAckBlk) AndAlso Not TimerTOUpLoad.Enabled Then
                             buf = Nothing
                             caseStatusIO = clsEnum.stateIDLE
                             modInvoke.SetThreadSafeProperty(lblWarnUpLoad, Function() lblWarnUpLoad.Text, "PROCEDURA DI UPLOAD FIRMWARE INTERROTTA." & vbCrLf & "...RIPROVARE...")

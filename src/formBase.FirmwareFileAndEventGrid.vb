@@ -11,7 +11,7 @@ Partial Public Class formBase
 	''' UpLoadOn, so the session must be prepared again before Start can send.
 	''' </summary>
 	Private Sub btnSelectFIle_Click(sender As Object, e As EventArgs) Handles btnSelectFIle.Click
-		If caseStatusUpLoad = 0 Then
+		If caseStatusUpLoad = myGlobal.stUp.upNull Then
 			UpLoadOn = False
 			txtFileName.Text = ""
 			Try
@@ -106,7 +106,7 @@ Partial Public Class formBase
 			Catch ex As Exception
 				lblWarnUpLoad.Text = "FILE NON VALIDO"
 				txtFileName.Text = ""
-				caseStatusUpLoad = 0
+				caseStatusUpLoad = myGlobal.stUp.upNull
 			End Try
 		End If
 	End Sub
@@ -200,7 +200,7 @@ Partial Public Class formBase
 		End Try
 	End Function
 	Private Sub btnSendU_Click(sender As Object, e As EventArgs) Handles btnSendU.Click
-		If caseStatusUpLoad <> 0 Then Exit Sub
+		If caseStatusUpLoad <> myGlobal.stUp.upNull Then Exit Sub
 		If CheckPreliminary() = False Then
 			pnlSelectService.Enabled = True
 			Panel40.Enabled = True
@@ -267,14 +267,14 @@ Partial Public Class formBase
 		' when rbID3X is checked.
 		If chkUpLoadForzato.Checked Then
 			caseStatusIO = 37
-			caseStatusUpLoad = 1
+			caseStatusUpLoad = myGlobal.stUp.upSendU
 			TimeOutUpLoad = False
 			' Removing a handler that was never added does nothing, so this is harmless when no
 			' timeout is armed.
 			RemoveHandler TimerTOUpLoad.Elapsed, AddressOf TimerTOUpLoad_Elapsed
 			RaiseEvent evIOUpLoad(Nothing, lpi, memoLastIPEnd, memoLastID)
 		Else
-			caseStatusUpLoad = 7
+			caseStatusUpLoad = myGlobal.stUp.upSendMute
 			caseStatusIO = 37
 			If rbID3X.Checked Then lpi = 3
 			RaiseEvent evIOUpLoad(Nothing, lpi, memoLastIPEnd, memoLastID)
@@ -283,7 +283,7 @@ Partial Public Class formBase
 
 	Private Sub CloseUpLoadFW()
 		RemoveHandler TimerTOUpLoad.Elapsed, AddressOf TimerTOUpLoad_Elapsed
-		caseStatusUpLoad = 0
+		caseStatusUpLoad = myGlobal.stUp.upNull
 
 	End Sub
 	''' <summary>
@@ -321,7 +321,7 @@ Partial Public Class formBase
 			lngBlockRom = 1000
 			SetThreadSafeProperty(Of String)(txtBlockFileUp, Function() txtBlockFileUp.Text, "1000")
 		End Try
-		caseStatusUpLoad = 3
+		caseStatusUpLoad = myGlobal.stUp.upSendBlk
 		SetThreadSafeProperty(Of String)(lblWarnUpLoad, Function() lblWarnUpLoad.Text, "UPLOAD FIRMWARE IN CORSO." & vbCrLf &
 		"ATTENDERE IL COMPLETAMENTO DELLA PROCEDURA. IL TEMPO NECESSARIO DIPENDEDA" &
 		"LLA CONNESSIONE UTILIZZATA: pochi secondi via USB/LAN, 3 minuti ca. via rete " &
@@ -337,7 +337,7 @@ Partial Public Class formBase
 
 	Private Sub btnCloseUpLoad_Click(sender As Object, e As EventArgs) Handles btnCloseUpLoad.Click
 		RemoveHandler TimerTOUpLoad.Elapsed, AddressOf TimerTOUpLoad_Elapsed
-		caseStatusUpLoad = 0
+		caseStatusUpLoad = myGlobal.stUp.upNull
 		pnlUpLoad.Visible = False
 		Panel40.Enabled = True
 		pnlSelectService.Enabled = True

@@ -173,7 +173,7 @@ Partial Public Class formBase
                         ' 900. During upload step 8 the value is forced to 300. A non-numeric
                         ' field throws and is reported by the outer handler.
                         tmpl = tmpl * 60UI
-                        If caseStatusUpLoad = 8 Then
+                        If caseStatusUpLoad = myGlobal.stUp.upWaitMute Then
                             tmpl = 5 * 60
                         End If
                         [cByte] = New Byte(3) {}

@@ -30,7 +30,7 @@ Partial Public Class formBase
         ' message and closes the upload; a packet that cannot be parsed is dropped.
         Try
             Select Case caseStatusUpLoad   ' verifica stato operazione
-                Case 7  ' Invio comando "MUTE"
+                Case myGlobal.stUp.upSendMute  ' Invio comando "MUTE"
                     Dim xDt() As Byte = New Byte(0 To 1024) {}  '1024
                     Dim ixDt As Integer = 0
                     Dim connCodeU32 As UInt32 = BitConverter.ToUInt32(connCODE, 0)
@@ -40,7 +40,7 @@ Partial Public Class formBase
 
                     cmd = System.Text.Encoding.ASCII.GetBytes("MUTE")
                     ParamB = BitConverter.GetBytes(300UI)
-                    caseStatusUpLoad = 8
+                    caseStatusUpLoad = myGlobal.stUp.upWaitMute
                     If Crea.CreaMsg(xDt, ixDt, "W"c, 0, connCodeU32, connIDENT, connKOWN, connKREM, mgOffs, 0, 0, cmd, ParamB, Nothing, Nothing, 0, 1) Then
                         WrWarn("Comando Inviato!")
                         ReDim Preserve xDt(0 To ixDt + 3)  ' Allinea dimensione buffer
@@ -50,7 +50,7 @@ Partial Public Class formBase
                         buf = Nothing
                         CloseUpLoadFW()
                     End If
-                Case 8   '   lettura risposta del comando "MUTE"
+                Case myGlobal.stUp.upWaitMute   '   lettura risposta del comando "MUTE"
                     Dim myCDC As Byte()
                     If Not IsNothing(buf) Then
                         ' Packets that do not start with 22 or 233, or that fail the CRC, are
@@ -81,8 +81,8 @@ Partial Public Class formBase
                                 displayForDebug(buf, vect, myGlobal.info.DatiRicevuti)
                                 ' Invio comando "Muting" eseguito correttamente.
                                 If CrcOk Then
-                                    caseStatusUpLoad = 1
-                                    If WebSelect = True Then caseStatusUpLoad = 9
+                                    caseStatusUpLoad = myGlobal.stUp.upSendU
+                                    If WebSelect = True Then caseStatusUpLoad = myGlobal.stUp.upRemSendUU
                                     ' TimeOutUpLoad is cleared and the timer handler removed
                                     ' before the next step. This way a timeout left over from the
                                     ' MUTE wait is not seen by later steps that test
@@ -103,7 +103,7 @@ Partial Public Class formBase
                             SetThreadSafeProperty(lblWarnUpLoad, Function() lblWarnUpLoad.Text, "ATTENZIONE" + vbCrLf + vbCrLf + "PROCEDURA DI UPLOAD NON ESEGUIBILE PER PROBLEMI DI COMUNICAZIONE" + vbCrLf + "CON LA PERIFERICA. VERIFICARE IL COLLEGAMENTO!")
                         End If
                     End If
-                Case 1, 9   ' Invia comando "Request To Load"
+                Case myGlobal.stUp.upSendU, myGlobal.stUp.upRemSendUU   ' Invia comando "Request To Load"
                     UpLoadOn = False
                     Dim CCRC() As Byte = New Byte(0 To 3) {}
                     Dim inDt() As Byte = New Byte(0 To 6) {}
@@ -122,7 +122,7 @@ Partial Public Class formBase
                             inDt(3) = CCRC(2)
                             inDt(4) = CCRC(1)
                             inDt(5) = CCRC(0)
-                            caseStatusUpLoad = 2
+                            caseStatusUpLoad = myGlobal.stUp.upAckU
                             ix = 6
                         End With
                     Else            ' presente da WEB->Unisci
@@ -143,11 +143,11 @@ Partial Public Class formBase
                         ' resized array. The resize and the length must change together.
                         ReDim Preserve inDt(0 To ix + 3)   'Tronca dati in eccesso
                         ix += 4                            'protocollo
-                        caseStatusUpLoad = 10
+                        caseStatusUpLoad = myGlobal.stUp.upRemAckUU
                     End If
                     SendMsg(inDt, ix, myGlobal.Vector.none, IPEndpoint, sessID)
                     '       Comando inviato (2° step)
-                Case 2, 10, 12   ' verifica risposta check "AliveCheck"
+                Case myGlobal.stUp.upAckU, myGlobal.stUp.upRemAckUU, myGlobal.stUp.upRemAckTO   ' verifica risposta check "AliveCheck"
                     Dim myCDC As Byte()
                     ' test se è la risposta del centrale al comando
                     Dim myEsito As Boolean = False
@@ -188,14 +188,14 @@ Partial Public Class formBase
                                         ' leads to state 11, which sends the timeout command. Only
                                         ' the reply to that command (state 12) marks the device
                                         ' ready.
-                                        If caseStatusUpLoad = 12 Then
+                                        If caseStatusUpLoad = myGlobal.stUp.upRemAckTO Then
                                             WrWarn("Write To OK")
                                             myRisp = True
                                         Else
                                             WrWarn("Write <UU> OK")
                                             buf = Nothing
                                             CloseUpLoadFW()
-                                            caseStatusUpLoad = 11
+                                            caseStatusUpLoad = myGlobal.stUp.upRemSendTO
                                             RaiseEvent evIOUpLoad(Nothing, mgOffs, IPEndpoint, sessID)
                                         End If
                                     End If
@@ -208,7 +208,7 @@ Partial Public Class formBase
                             ' State 0 matches no case, so later calls do nothing until
                             ' caseStatusUpLoad is set again. UpLoadOn is True only from this point
                             ' until the end reply or a new request.
-                            caseStatusUpLoad = 0
+                            caseStatusUpLoad = myGlobal.stUp.upNull
                             UpLoadOn = True
                             SetThreadSafeProperty(lblWarnUpLoad, Function() lblWarnUpLoad.Text, "PERIFERICA PRONTA." + vbCrLf + "Click su <Avvia Upload>")
                         End If
@@ -227,7 +227,7 @@ Partial Public Class formBase
                             CloseUpLoadFW()
                         End If
                     End If
-                Case 11
+                Case myGlobal.stUp.upRemSendTO
                     Dim xDt() As Byte = New Byte(0 To 100) {}
                     Dim ixDt As Integer = 0
                     Dim connCodeU32 As UInt32 = BitConverter.ToUInt32(connCODE, 0)
@@ -248,10 +248,10 @@ Partial Public Class formBase
                     CMD(3) = ParamB(2)
                     CMD(4) = ParamB(3)
                     Crea.CreaMsg(xDt, ixDt, Chr(TypeUpload), 0, connCodeU32, connIDENT, connKOWN, connKREM, mgOffs, 0, 0, Nothing, CMD, Nothing, Nothing, 0, 1)
-                    caseStatusUpLoad = 12
+                    caseStatusUpLoad = myGlobal.stUp.upRemAckTO
                     ReDim Preserve xDt(0 To ixDt + 3)
                     SendMsg(xDt, ixDt + 4, myGlobal.Vector.none, IPEndpoint, sessID)
-                Case 3, 13   ' Invia comando "Download"
+                Case myGlobal.stUp.upSendBlk, myGlobal.stUp.upRemSendBlk   ' Invia comando "Download"
 
                     Dim xDt() As Byte = New Byte(0 To 1100) {}  '1100, Buffer per trasmettere il programma
                     Dim ixDt As Integer = 0
@@ -299,7 +299,7 @@ Partial Public Class formBase
                             xDt(ASize + 1) = CCRC(2)
                             xDt(ASize + 2) = CCRC(1)
                             xDt(ASize + 3) = CCRC(0)
-                            caseStatusUpLoad = 4
+                            caseStatusUpLoad = myGlobal.stUp.upAckBlk
                             ixDt = ASize + 4
                             If ContaBlocchi = 169 Then
                                 ContaBlocchi = ContaBlocchi
@@ -337,7 +337,7 @@ Partial Public Class formBase
                         Crea.CreaMsg(xDt, ixDt, Chr(TypeUpload), 0, connCodeU32, connIDENT, connKOWN, connKREM, mgOffs, 0, 0, Nothing, xxDt, Nothing, Nothing, 0, 1)
                         ReDim Preserve xDt(0 To ixDt + 3)                                 'Tronca dati in eccesso
                         ixDt += 4                                                          'protocollo
-                        caseStatusUpLoad = 14
+                        caseStatusUpLoad = myGlobal.stUp.upRemAckBlk
                     End If
                     ' The offset box shows the start address of the block about to be sent,
                     ' including when it is a resend.
@@ -347,19 +347,19 @@ Partial Public Class formBase
                     End If
                     SendMsg(xDt, ixDt, myGlobal.Vector.none, IPEndpoint, sessID)
                 '       Messaggio inviato con comando "Write To" (3° passo)
-                Case 4, 14  ' verifica risposta "Download"
+                Case myGlobal.stUp.upAckBlk, myGlobal.stUp.upRemAckBlk  ' verifica risposta "Download"
                     Dim myEsito As Boolean = False
                     Dim vect As myGlobal.Vector = myGlobal.Vector.usb       '   proviene dal canale USB
                     ' The timeout flag is tested before buf. A reply that arrives once
                     ' TimeOutUpLoad is set is dropped, and handling passes to CheckTipoTimeOut.
                     If TimeOutUpLoad = True Then    ' se superato TO invia alla gestione la CallBack
                         TimeOutUpLoad = False
-                        If caseStatusUpLoad = 14 Then vect = myGlobal.Vector.web     '   proviene dal canale WEB
+                        If caseStatusUpLoad = myGlobal.stUp.upRemAckBlk Then vect = myGlobal.Vector.web     '   proviene dal canale WEB
                         buf = Nothing
                         CheckTipoTimeOut(Nothing, vect, mgOffs, IPEndpoint, sessID)
                     Else        ' non ho intercettato un TO
                         If Not IsNothing(buf) Then
-                            If caseStatusUpLoad = 14 Then
+                            If caseStatusUpLoad = myGlobal.stUp.upRemAckBlk Then
                                 Dim myCDC As Byte()
                                 ' test se è la risposta del centrale al comando
                                 ' Ricava un msg possibile risposta
@@ -435,9 +435,9 @@ Partial Public Class formBase
                                                 SetThreadSafeProperty(lblDebug, Function() lblDebug.Text, "-----")       ' ripete invio pkt
                                             End If
 
-                                            caseStatusUpLoad = 13
+                                            caseStatusUpLoad = myGlobal.stUp.upRemSendBlk
                                         Else
-                                            caseStatusUpLoad = 15
+                                            caseStatusUpLoad = myGlobal.stUp.upRemSendX
                                         End If
                                         vect = myGlobal.Vector.web     '   proviene dal canale WEB
                                         myEsito = True
@@ -465,11 +465,11 @@ Partial Public Class formBase
                                     SetThreadSafeProperty(txtNumBlocco, Function() txtNumBlocco.Text, ContaBlocchi.ToString)
                                     If nxtAddRom < SizeFileRead Then
                                         ixAddRom = nxtAddRom
-                                        caseStatusUpLoad = 3
+                                        caseStatusUpLoad = myGlobal.stUp.upSendBlk
                                         SetThreadSafeProperty(lblDebug, Function() lblDebug.Text, " OK a Blocco " + ixAddRom.ToString)
                                         OnOffProgressBar(True, 1) ' ON/OFF PROGRESS BAR x IO
                                     Else
-                                        caseStatusUpLoad = 5
+                                        caseStatusUpLoad = myGlobal.stUp.upSendX
                                     End If
                                     myEsito = True
                                 End If
@@ -488,7 +488,7 @@ Partial Public Class formBase
                             End If
                         End If
                     End If
-                Case 5, 15
+                Case myGlobal.stUp.upSendX, myGlobal.stUp.upRemSendX
                     Dim myCDC() As Byte = New Byte(0 To 3) {}
                     ' Same layout as the request frame in state 1, but with TypeXUp. Here inDt has
                     ' exactly six bytes.
@@ -504,7 +504,7 @@ Partial Public Class formBase
                             inDt(3) = myCDC(2)
                             inDt(4) = myCDC(1)
                             inDt(5) = myCDC(0)
-                            caseStatusUpLoad = 6
+                            caseStatusUpLoad = myGlobal.stUp.upAckX
                         End With
                     Else            ' presente da WEB->Unisci
                         ' In inDt adesso c'è solo il primo parametro...
@@ -519,10 +519,10 @@ Partial Public Class formBase
                         Crea.CreaMsg(inDt, ix, Chr(TypeUpload), 0, connCodeU32, connIDENT, connKOWN, connKREM, mgOffs, 0, 0, Nothing, para, Nothing, Nothing, 0, 1)
                         ReDim Preserve inDt(0 To ix + 3)   'Tronca dati in eccesso
                         ix += 4                            'protocollo
-                        caseStatusUpLoad = 16
+                        caseStatusUpLoad = myGlobal.stUp.upRemAckX
                     End If
                     SendMsg(inDt, ix, myGlobal.Vector.none, IPEndpoint, sessID)
-                Case 6, 16   '   attesa Check x test EOF
+                Case myGlobal.stUp.upAckX, myGlobal.stUp.upRemAckX   '   attesa Check x test EOF
                     Dim myCDC As Byte()
                     Dim myEsito As Boolean = False
                     ' test se è la risposta del centrale al comando

@@ -18,11 +18,11 @@ Partial Public Class formBase
 
             ' State 4 is the USB path and restarts at 3. Any other state is taken as the web path
             ' and restarts at 13.
-            If caseStatusUpLoad = 4 Then
-                caseStatusUpLoad = 3 ' rinizio il blocco
+            If caseStatusUpLoad = myGlobal.stUp.upAckBlk Then
+                caseStatusUpLoad = myGlobal.stUp.upSendBlk ' rinizio il blocco
                 vectused = myGlobal.Vector.usb
             Else
-                caseStatusUpLoad = 13 ' rinizio il blocco
+                caseStatusUpLoad = myGlobal.stUp.upRemSendBlk ' rinizio il blocco
                 vectused = myGlobal.Vector.web
             End If
             ' caseStatusUpLoad is saved and put back around CloseUpLoadFW, so the evIOUpLoad
@@ -34,11 +34,11 @@ Partial Public Class formBase
         ElseIf Not ProvaRetryPkt2 Then
             ProvaRetryPkt2 = True
             SetThreadSafeProperty(Of String)(lblDebug, Function() lblDebug.Text, "RETRY-2 BLK: " & Me.ContaBlocchi.ToString)
-            If caseStatusUpLoad = 4 Then
-                caseStatusUpLoad = 3 ' rinizio il blocco
+            If caseStatusUpLoad = myGlobal.stUp.upAckBlk Then
+                caseStatusUpLoad = myGlobal.stUp.upSendBlk ' rinizio il blocco
                 vectused = myGlobal.Vector.usb
             Else
-                caseStatusUpLoad = 13 ' rinizio il blocco
+                caseStatusUpLoad = myGlobal.stUp.upRemSendBlk ' rinizio il blocco
                 vectused = myGlobal.Vector.web
             End If
             Dim saveStatus As Integer = caseStatusUpLoad
@@ -46,7 +46,7 @@ Partial Public Class formBase
             caseStatusUpLoad = saveStatus
             RaiseEvent evIOUpLoad(Nothing, mgOffs, IPEndpoint, sessID)
         Else ' BLACK-OUT: non devo cancellare nulla pk ho spento la centrale
-            If caseStatusUpLoad = 4 Then
+            If caseStatusUpLoad = myGlobal.stUp.upAckBlk Then
                 vectused = myGlobal.Vector.usb
             Else
                 vectused = myGlobal.Vector.web
@@ -56,11 +56,11 @@ Partial Public Class formBase
             ' size, go to state 15 to drop the last block. Otherwise count the block as written,
             ' move ixAddRom to nxtAddRom and resume with the next block.
             If Me.nxtAddRom >= Me.SizeFileRead Then
-                Me.caseStatusUpLoad = 15 'cancello ultimo blocco
+                Me.caseStatusUpLoad = myGlobal.stUp.upRemSendX 'cancello ultimo blocco
             Else
                 SetThreadSafeProperty(Of String)(lblDebug, Function() lblDebug.Text, "SIMULA OK BLK: " & (Me.ContaBlocchi - 1).ToString)
                 ixAddRom = nxtAddRom
-                caseStatusUpLoad = 13 ' rinizio il blocco
+                caseStatusUpLoad = myGlobal.stUp.upRemSendBlk ' rinizio il blocco
                 OnOffProgressBar(True, 1) ' forzo un step progress bar avanti
             End If
             Dim saveStatus As Integer = caseStatusUpLoad
