@@ -134,7 +134,7 @@ Partial Public Class formBase
                 myUsb.LockReceive = False 'Libera il flusso.
                 ' An exactly 6-byte message outside state 37 is either a spontaneous message or a
                 ' standard RTS/CTS answer, and the current state decides which.
-                If Lng = 6 And caseStatusIO <> 37 Then
+                If Lng = 6 And caseStatusIO <> evIO.ComUpLoadFirmware Then
                     ' This is a bitwise Or over the six bytes, so it is nonzero when any byte is
                     ' nonzero, and an all-null message is dropped.
                     If buf(0) Or buf(1) Or buf(2) Or buf(3) Or buf(4) Or buf(5) Then
@@ -159,11 +159,11 @@ Partial Public Class formBase
                 Else
                     ' Short messages are kept only in states 37 and 112; in any other state they
                     ' are discarded.
-                    If caseStatusIO = 37 Or caseStatusIO = 112 Then
+                    If caseStatusIO = evIO.ComUpLoadFirmware Or caseStatusIO = 112 Then
                         ' A short message during firmware upload steps 4 or 14, with the upload
                         ' timeout stopped, ends the upload: the IO state returns to 0 and the user
                         ' is warned.
-                        If caseStatusIO = 37 AndAlso (caseStatusUpLoad = myGlobal.stUp.upAckBlk Or caseStatusUpLoad = myGlobal.stUp.upRemAckBlk) AndAlso Not TimerTOUpLoad.Enabled Then
+                        If caseStatusIO = evIO.ComUpLoadFirmware AndAlso (caseStatusUpLoad = myGlobal.stUp.upAckBlk Or caseStatusUpLoad = myGlobal.stUp.upRemAckBlk) AndAlso Not TimerTOUpLoad.Enabled Then
                             buf = Nothing
                             caseStatusIO = clsEnum.stateIDLE
                             modInvoke.SetThreadSafeProperty(lblWarnUpLoad, Function() lblWarnUpLoad.Text, "PROCEDURA DI UPLOAD FIRMWARE INTERROTTA." & vbCrLf & "...RIPROVARE...")

@@ -266,7 +266,7 @@ Partial Public Class formBase
 		' A forced upload skips CheckStatusUp and always passes 0 as lpi. The normal path passes 3
 		' when rbID3X is checked.
 		If chkUpLoadForzato.Checked Then
-			caseStatusIO = 37
+			caseStatusIO = evIO.ComUpLoadFirmware
 			caseStatusUpLoad = myGlobal.stUp.upSendU
 			TimeOutUpLoad = False
 			' Removing a handler that was never added does nothing, so this is harmless when no
@@ -275,7 +275,7 @@ Partial Public Class formBase
 			RaiseEvent evIOUpLoad(Nothing, lpi, memoLastIPEnd, memoLastID)
 		Else
 			caseStatusUpLoad = myGlobal.stUp.upSendMute
-			caseStatusIO = 37
+			caseStatusIO = evIO.ComUpLoadFirmware
 			If rbID3X.Checked Then lpi = 3
 			RaiseEvent evIOUpLoad(Nothing, lpi, memoLastIPEnd, memoLastID)
 		End If

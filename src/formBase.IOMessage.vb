@@ -62,7 +62,7 @@ Partial Public Class formBase
                     ' The state and TimeOut are set before sending. The reply is then handled by
                     ' state 2, and a TimeOut left from an earlier exchange cannot end the wait at
                     ' once.
-                    caseStatusIO = 2
+                    caseStatusIO = evIO.ComStartRemoteConnect
                     TimeOut = False
                     TimerWait.Interval = 2000
                     TimerWait.Enabled = True

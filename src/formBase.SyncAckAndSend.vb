@@ -458,7 +458,7 @@ Partial Public Class formBase
 
         ' State 37 is timed by TimerTOUpLoad and every other state by TimerTO. The handler is
         ' always removed before being added, so it is never attached twice.
-        If caseStatusIO = 37 Then
+        If caseStatusIO = evIO.ComUpLoadFirmware Then
             RemoveHandler TimerTOUpLoad.Elapsed, AddressOf TimerTOUpLoad_Elapsed
             AddHandler TimerTOUpLoad.Elapsed, AddressOf TimerTOUpLoad_Elapsed
             TimerTOUpLoad.Interval = timeOutMs
