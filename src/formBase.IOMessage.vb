@@ -15,7 +15,7 @@ Partial Public Class formBase
     ''' a frame; it is 3 for the E9 framing detected in state 2, else 0. Chained steps raise
     ''' evIOMessage, whose handlers run before RaiseEvent returns.
     ''' </summary>
-    Private Sub IOMessage(Optional ByRef buf As Byte() = Nothing, Optional mgOffs As Integer = 0, Optional vector As myGlobal.Vector = 0, Optional IPEndpoint As Net.IPEndPoint = Nothing, Optional sessID As Integer = 0)
+    Private Sub IOMessage(Optional ByRef buf As Byte() = Nothing, Optional mgOffs As Integer = 0, Optional vector As myGlobal.Vector = myGlobal.Vector.none, Optional IPEndpoint As Net.IPEndPoint = Nothing, Optional sessID As Integer = 0)
         Dim i As Integer = 0
         Try
             Select Case caseStatusIO
@@ -110,17 +110,17 @@ Partial Public Class formBase
                             If nxtStatusIO = 21 Then
                                 caseStatusIO = 21
                                 nxtStatusIO = 3
-                                RaiseEvent evIOMessage(Nothing, mgOffs, 0, IPEndpoint, sessID)
+                                RaiseEvent evIOMessage(Nothing, mgOffs, myGlobal.Vector.none, IPEndpoint, sessID)
                             ElseIf nxtStatusIO = 60 Then
                                 caseStatusIO = 60
-                                RaiseEvent evIOMessage(Nothing, mgOffs, 0, IPEndpoint, sessID)
+                                RaiseEvent evIOMessage(Nothing, mgOffs, myGlobal.Vector.none, IPEndpoint, sessID)
                             ElseIf nxtStatusIO = 40 Then
                                 caseStatusIO = 40
-                                RaiseEvent evIOMessage(Nothing, mgOffs, 0, IPEndpoint, sessID)
+                                RaiseEvent evIOMessage(Nothing, mgOffs, myGlobal.Vector.none, IPEndpoint, sessID)
                             ElseIf nxtStatusIO = 15 Then
                                 caseStatusIO = 15
                                 nxtStatusIO = nLabelMix
-                                RaiseEvent evIOMessage(Nothing, mgOffs, 0, IPEndpoint, sessID)
+                                RaiseEvent evIOMessage(Nothing, mgOffs, myGlobal.Vector.none, IPEndpoint, sessID)
                             Else
                                 nxtStatusIO = stateIDLE
                                 EnableUpload()
@@ -353,7 +353,7 @@ Partial Public Class formBase
                                             ' advanced gBlockEvent.
                                             caseStatusIO = 38
                                             buf = Nothing
-                                            RaiseEvent evIOMessage(Nothing, mgOffs, 0, IPEndpoint, sessID)
+                                            RaiseEvent evIOMessage(Nothing, mgOffs, myGlobal.Vector.none, IPEndpoint, sessID)
                                         End If
                                     End With
                                 Else
@@ -409,7 +409,7 @@ Partial Public Class formBase
                                     caseStatusIO = 29
                                     nxtStatusIO = stateIDLE
                                 End If
-                                RaiseEvent evIOMessage(Nothing, mgOffs, 0, IPEndpoint, sessID)
+                                RaiseEvent evIOMessage(Nothing, mgOffs, myGlobal.Vector.none, IPEndpoint, sessID)
                                 If caseStatusIO = stateIDLE Then
                                     EnableUpload()
                                 End If
@@ -433,7 +433,7 @@ Partial Public Class formBase
                                 ' read, which now starts at block 0.
                                 If nxtStatusIO = 3 Then
                                     caseStatusIO = 3
-                                    RaiseEvent evIOMessage(Nothing, mgOffs, 0, IPEndpoint, sessID)
+                                    RaiseEvent evIOMessage(Nothing, mgOffs, myGlobal.Vector.none, IPEndpoint, sessID)
                                 Else
                                     caseStatusIO = stateIDLE
                                     nxtStatusIO = stateIDLE
@@ -442,7 +442,7 @@ Partial Public Class formBase
                                 ' A good WSID acknowledgement is followed by WSLk.
                                 caseStatusIO = 70
                                 nxtStatusIO = stateIDLE
-                                RaiseEvent evIOMessage(Nothing, mgOffs, 0, IPEndpoint, sessID)
+                                RaiseEvent evIOMessage(Nothing, mgOffs, myGlobal.Vector.none, IPEndpoint, sessID)
                             ElseIf caseStatusIO = 34 Then
                                 buf = Nothing
                                 RestoreIoStatus()
@@ -744,7 +744,7 @@ esciREad:                       buf = Nothing
                                     If caseStatusIO = stateIDLE Then
                                         EnableUpload()
                                     Else
-                                        RaiseEvent evIOMessage(Nothing, mgOffs, 0, IPEndpoint, sessID)
+                                        RaiseEvent evIOMessage(Nothing, mgOffs, myGlobal.Vector.none, IPEndpoint, sessID)
                                     End If
                                 Else
                                     WrWarn("Errore Blocco " & numBLK)
@@ -941,7 +941,7 @@ esciREad:                       buf = Nothing
                                     ' (state 108) starts at once.
                                     caseStatusIO = 108
                                     IoTTRANSPARENTON = True
-                                    RaiseEvent evIOMessage(Nothing, mgOffs, 0, IPEndpoint, sessID)
+                                    RaiseEvent evIOMessage(Nothing, mgOffs, myGlobal.Vector.none, IPEndpoint, sessID)
                                 Else
                                     If caseStatusIO = 28 Then
                                         WrWarn("WRITE OK")
@@ -1059,7 +1059,7 @@ esciREad:                       buf = Nothing
                                     TextIoT = ""
                                     caseStatusIO = 109
                                     IoTTRANSPARENTON = True
-                                    RaiseEvent evIOMessage(Nothing, mgOffs, 0, IPEndpoint, sessID)
+                                    RaiseEvent evIOMessage(Nothing, mgOffs, myGlobal.Vector.none, IPEndpoint, sessID)
                                     Exit Sub
                                 Else
                                     txtIDPACK.BeginInvoke(New dWrite(AddressOf sdWrite), txtIDPACK, IoTPACkCODE)
@@ -1166,7 +1166,7 @@ esciREad:                       buf = Nothing
                             Dim sttwx As Integer = caseStatusIO
                             RestoreIoStatus()
                             caseStatusIO = sttwx
-                            RaiseEvent evIOMessage(Nothing, mgOffs, 0, IPEndpoint, sessID)
+                            RaiseEvent evIOMessage(Nothing, mgOffs, myGlobal.Vector.none, IPEndpoint, sessID)
                         End If
                     ElseIf TimeOut Then
                         WrWarn("Time Out! Procedura di scrittura parametri non completata.")
@@ -1547,13 +1547,13 @@ esciREad:                       buf = Nothing
                                 If subCaseIo = 10 Then
                                     caseStatusIO = 60
                                     subCaseIo = 25
-                                    RaiseEvent evIOMessage(Nothing, mgOffs, 0, IPEndpoint, sessID)
+                                    RaiseEvent evIOMessage(Nothing, mgOffs, myGlobal.Vector.none, IPEndpoint, sessID)
                                 End If
                                 ' With the "?" debug target, each control reply is followed by a
                                 ' new query through state 100.
                                 If DebugTARGET = "?" Then
                                     caseStatusIO = 100
-                                    RaiseEvent evIOMessage(Nothing, mgOffs, 0, IPEndpoint, sessID)
+                                    RaiseEvent evIOMessage(Nothing, mgOffs, myGlobal.Vector.none, IPEndpoint, sessID)
                                 End If
                             End If
                         ElseIf TimeOut Then

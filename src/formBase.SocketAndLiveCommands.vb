@@ -80,7 +80,7 @@ Partial Public Class formBase
                 Panel26.Enabled = False
 
                 If rbT.Checked Then
-                    WebProtocol = 2
+                    WebProtocol = myGlobal.Vector.webTcp
                     Try
                         sPortDevice = CInt(txtPortDevice.Text)
 
@@ -117,7 +117,7 @@ Partial Public Class formBase
                         Return
                     End Try
                 Else
-                    WebProtocol = 3
+                    WebProtocol = myGlobal.Vector.webUdp
                     Try
                         listenUdpPort = CInt(txtPortDevice.Text)
                         myListenUDP.portadd = listenUdpPort

@@ -245,7 +245,7 @@ Partial Public Class formBase
                             If WebSelect = False Or connLocal = True Then
                                 WrWarn("RX Keep Alive (USB)")
                             Else
-                                If WebProtocol = 3 Then
+                                If WebProtocol = myGlobal.Vector.webUdp Then
                                     WrWarn("RX Keep Alive (UDP)")
                                 Else
                                     WrWarn("RX Keep Alive (TCP)")

@@ -479,9 +479,9 @@ Partial Public Class formBase
         If sender Is btnWeb_Gray Then
 
             btnWeb_Color.BringToFront()
-            WebProtocol = 2
+            WebProtocol = myGlobal.Vector.webTcp
             ' WebProtocol is 2, or 3 when cmbCentrale entry 1 is chosen.
-            If cmbCentrale.SelectedIndex = 1 Then WebProtocol = 3
+            If cmbCentrale.SelectedIndex = 1 Then WebProtocol = myGlobal.Vector.webUdp
 
             WrWarn("SERVICE TRAMITE CONNESSIONE REMOTA VIA WEB" & vbCrLf &
                        "Attivare il Server di service ed attendere che la periferica si presenti via Web")
