@@ -41,7 +41,7 @@ Partial Public Class formBase
                     cmd = System.Text.Encoding.ASCII.GetBytes("MUTE")
                     ParamB = BitConverter.GetBytes(300UI)
                     caseStatusUpLoad = myGlobal.stUp.upWaitMute
-                    If Crea.CreaMsg(xDt, ixDt, "W"c, 0, connCodeU32, connIDENT, connKOWN, connKREM, mgOffs, 0, 0, cmd, ParamB, Nothing, Nothing, 0, 1) Then
+                    If Crea.CreaMsg(xDt, ixDt, "W"c, clsEnum.enHostType.headGenericHost, connCodeU32, connIDENT, connKOWN, connKREM, mgOffs, 0, 0, cmd, ParamB, Nothing, Nothing, 0, 1) Then
                         WrWarn("Comando Inviato!")
                         ReDim Preserve xDt(0 To ixDt + 3)  ' Allinea dimensione buffer
                         SendMsg(xDt, ixDt + 4, myGlobal.Vector.none, IPEndpoint, sessID)
@@ -138,7 +138,7 @@ Partial Public Class formBase
                         ' On the web link every command goes out with Chr(TypeUpload) as the
                         ' command character. The parameter bytes select the operation: TypeUpload
                         ' here, TypeXUp for the end command, and the block frame for data.
-                        Crea.CreaMsg(inDt, ix, Chr(TypeUpload), 0, connCodeU32, connIDENT, connKOWN, connKREM, mgOffs, 0, 0, Nothing, para, Nothing, Nothing, 0, 1)
+                        Crea.CreaMsg(inDt, ix, Chr(TypeUpload), clsEnum.enHostType.headGenericHost, connCodeU32, connIDENT, connKOWN, connKREM, mgOffs, 0, 0, Nothing, para, Nothing, Nothing, 0, 1)
                         ' SendMsg gets ix + 4 bytes, which is exactly indices 0 to ix + 3 of the
                         ' resized array. The resize and the length must change together.
                         ReDim Preserve inDt(0 To ix + 3)   'Tronca dati in eccesso
@@ -247,7 +247,7 @@ Partial Public Class formBase
                     CMD(2) = ParamB(1)
                     CMD(3) = ParamB(2)
                     CMD(4) = ParamB(3)
-                    Crea.CreaMsg(xDt, ixDt, Chr(TypeUpload), 0, connCodeU32, connIDENT, connKOWN, connKREM, mgOffs, 0, 0, Nothing, CMD, Nothing, Nothing, 0, 1)
+                    Crea.CreaMsg(xDt, ixDt, Chr(TypeUpload), clsEnum.enHostType.headGenericHost, connCodeU32, connIDENT, connKOWN, connKREM, mgOffs, 0, 0, Nothing, CMD, Nothing, Nothing, 0, 1)
                     caseStatusUpLoad = myGlobal.stUp.upRemAckTO
                     ReDim Preserve xDt(0 To ixDt + 3)
                     SendMsg(xDt, ixDt + 4, myGlobal.Vector.none, IPEndpoint, sessID)
@@ -334,7 +334,7 @@ Partial Public Class formBase
                         ' ASize is now 7 + count, so the payload keeps only the header and the
                         ' data.
                         ReDim Preserve xxDt(0 To ASize - 1)         'Tronca dati in eccesso
-                        Crea.CreaMsg(xDt, ixDt, Chr(TypeUpload), 0, connCodeU32, connIDENT, connKOWN, connKREM, mgOffs, 0, 0, Nothing, xxDt, Nothing, Nothing, 0, 1)
+                        Crea.CreaMsg(xDt, ixDt, Chr(TypeUpload), clsEnum.enHostType.headGenericHost, connCodeU32, connIDENT, connKOWN, connKREM, mgOffs, 0, 0, Nothing, xxDt, Nothing, Nothing, 0, 1)
                         ReDim Preserve xDt(0 To ixDt + 3)                                 'Tronca dati in eccesso
                         ixDt += 4                                                          'protocollo
                         caseStatusUpLoad = myGlobal.stUp.upRemAckBlk
@@ -516,7 +516,7 @@ Partial Public Class formBase
                         ' Crea messaggio x la periferica
                         Dim para() As Byte = New Byte(0 To 0) {}
                         para(0) = TypeXUp
-                        Crea.CreaMsg(inDt, ix, Chr(TypeUpload), 0, connCodeU32, connIDENT, connKOWN, connKREM, mgOffs, 0, 0, Nothing, para, Nothing, Nothing, 0, 1)
+                        Crea.CreaMsg(inDt, ix, Chr(TypeUpload), clsEnum.enHostType.headGenericHost, connCodeU32, connIDENT, connKOWN, connKREM, mgOffs, 0, 0, Nothing, para, Nothing, Nothing, 0, 1)
                         ReDim Preserve inDt(0 To ix + 3)   'Tronca dati in eccesso
                         ix += 4                            'protocollo
                         caseStatusUpLoad = myGlobal.stUp.upRemAckX

@@ -144,7 +144,7 @@ Partial Public Class formBase
             Dim val As UInteger = BitConverter.ToUInt32(connCODE, 0)
             Dim m As New clsMsg
 
-            tmpAck = m.CreaMsg(tmp, poutLen, ChrW(&H2B), 0, val, connIDENT, connKOWN, connKREM, locproto,
+            tmpAck = m.CreaMsg(tmp, poutLen, ChrW(&H2B), clsEnum.enHostType.headGenericHost, val, connIDENT, connKOWN, connKREM, locproto,
                                       0, 0, Nothing, Nothing, Nothing, kRx, 0, 1)
 
             ' The buffer is resized to poutLen+4 and that many bytes are sent. For example poutLen
