@@ -287,13 +287,13 @@ Public Class clsComPort
 
 
         ' Set the port's settings
-        Dim moneycontrollerPort As New SerialPort()
-        moneycontrollerPort.PortName = port
+        Dim probePort As New SerialPort()
+        probePort.PortName = port
 
 
         ' Check if the port can we opened
         Try
-            moneycontrollerPort.Open()
+            probePort.Open()
 
         Catch ex As UnauthorizedAccessException
             Return False
@@ -304,7 +304,7 @@ Public Class clsComPort
 
         End Try
         ' Close the port
-        moneycontrollerPort.Close()
+        probePort.Close()
 
         Return True
     End Function

@@ -403,7 +403,7 @@ Public Class clsOleDB
         Dim oleConn = New OleDbConnection(connString)
         Dim oleCmd = New OleDbCommand
         Dim oleReader As OleDbDataReader
-        Dim ece As Boolean
+        Dim found As Boolean
 
         Try
             oleCmd.Parameters.Clear()
@@ -421,19 +421,19 @@ Public Class clsOleDB
 
             oleReader = oleCmd.ExecuteReader()
 
-            ece = False
+            found = False
             ' With several matching rows, myID ends up holding the ID of the last row read. With
             ' no rows it keeps its previous value and the result is False.
             While oleReader.Read()
                 myID = oleReader("ID")
-                ece = True
+                found = True
             End While
 
             oleReader.Close()
 
             oleConn.Close()
 
-            Return ece
+            Return found
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "9-Errore nella ricerca record!")
@@ -451,7 +451,7 @@ Public Class clsOleDB
         Dim oleConn = New OleDbConnection(connString)
         Dim oleCmd = New OleDbCommand
         Dim oleReader As OleDbDataReader
-        Dim ece As Boolean
+        Dim found As Boolean
 
         Try
             oleCmd.Parameters.Clear()
@@ -469,20 +469,20 @@ Public Class clsOleDB
 
             oleReader = oleCmd.ExecuteReader()
 
-            ece = False
+            found = False
             ' The last matching row wins. A null Parametri makes GetString throw, which ends in
             ' the message box and a False result.
             While oleReader.Read()
                 Dim Columnid = oleReader.GetOrdinal("Parametri")
                 strPara = oleReader.GetString(Columnid)
-                ece = True
+                found = True
             End While
 
             oleReader.Close()
 
             oleConn.Close()
 
-            Return ece
+            Return found
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "10-Errore nella lettura del record!")
@@ -496,7 +496,7 @@ Public Class clsOleDB
         Dim oleConn = New OleDbConnection(connString)
         Dim oleCmd = New OleDbCommand
         Dim oleReader As OleDbDataReader
-        Dim ece As Boolean
+        Dim found As Boolean
 
         Try
             oleCmd.Parameters.Clear()
@@ -514,18 +514,18 @@ Public Class clsOleDB
 
             oleReader = oleCmd.ExecuteReader()
 
-            ece = False
+            found = False
             ' The last matching row wins. A null Eventi makes GetString throw, which ends in the
             ' message box and a False result.
             While oleReader.Read()
                 Dim Columnid = oleReader.GetOrdinal("Eventi")
                 strPara = oleReader.GetString(Columnid)
-                ece = True
+                found = True
             End While
 
             oleReader.Close()
             oleConn.Close()
-            Return ece
+            Return found
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "11-Errore nella lettura del record!")
             Return Nothing

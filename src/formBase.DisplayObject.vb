@@ -22,7 +22,7 @@ Partial Public Class formBase
             ' below runs its delegate inline. The lock on the form makes any other code locking
             ' the form wait for the whole fill.
             SyncLock Me
-                Dim addPort As UInt32
+                Dim permanentSeconds As UInt32
                 Dim myMyParam As MyParam = mypar
 
                 ' The 2G/4G choice is made only at startup. If the tool is already in 4G mode and
@@ -111,10 +111,10 @@ Partial Public Class formBase
                     ' 86400. Below 3600 s, for example 32800 giving 330, both boxes fall back to
                     ' 12 hours ("12" and 43200).
                     If myMyParam.timMaxConnection(1) > 32767 Then
-                        addPort = (myMyParam.timMaxConnection(1) - 32767) * 10
-                        If addPort >= 3600 Then
-                            SetThreadSafeProperty(txtMaxGprsData, Function() txtMaxGprsData.Text, CType(addPort \ 3600, UInt16).ToString)
-                            SetThreadSafeProperty(txtNoGprsData, Function() txtNoGprsData.Text, addPort.ToString)
+                        permanentSeconds = (myMyParam.timMaxConnection(1) - 32767) * 10
+                        If permanentSeconds >= 3600 Then
+                            SetThreadSafeProperty(txtMaxGprsData, Function() txtMaxGprsData.Text, CType(permanentSeconds \ 3600, UInt16).ToString)
+                            SetThreadSafeProperty(txtNoGprsData, Function() txtNoGprsData.Text, permanentSeconds.ToString)
                         Else
                             SetThreadSafeProperty(txtMaxGprsData, Function() txtMaxGprsData.Text, "12")
                             SetThreadSafeProperty(txtNoGprsData, Function() txtNoGprsData.Text, "43200")

@@ -462,9 +462,9 @@ Partial Public Class formBase
                         ' caseStatusIO is saved and put back around RestoreIoStatus, so whatever
                         ' RestoreIoStatus does to it, the state chosen above is kept. Elsewhere it
                         ' is called on its own when the state should be dropped.
-                        Dim sttwx As Integer = caseStatusIO
+                        Dim savedState As Integer = caseStatusIO
                         RestoreIoStatus()
-                        caseStatusIO = sttwx
+                        caseStatusIO = savedState
                     ElseIf TimeOut Then
                         WrWarn("Time Out!")
                         buf = Nothing
@@ -738,9 +738,9 @@ Partial Public Class formBase
 esciREad:                       buf = Nothing
                                 If ret Then
                                     WrWarn("Read Blocco " & numBLK & " OK" & nomeBlock)
-                                    Dim sttwx As Integer = caseStatusIO
+                                    Dim savedState As Integer = caseStatusIO
                                     RestoreIoStatus()
-                                    caseStatusIO = sttwx
+                                    caseStatusIO = savedState
                                     If caseStatusIO = stateIDLE Then
                                         EnableUpload()
                                     Else
@@ -1163,9 +1163,9 @@ esciREad:                       buf = Nothing
                             buf = Nothing
                             ' The write goes back to state 15 for the next target.
                             caseStatusIO = 15
-                            Dim sttwx As Integer = caseStatusIO
+                            Dim savedState As Integer = caseStatusIO
                             RestoreIoStatus()
-                            caseStatusIO = sttwx
+                            caseStatusIO = savedState
                             RaiseEvent evIOMessage(Nothing, mgOffs, myGlobal.Vector.none, IPEndpoint, sessID)
                         End If
                     ElseIf TimeOut Then
