@@ -190,11 +190,11 @@ Partial Public Class formBase
                 End Select
 
                 Select Case myStrct(i).inImp
-                    Case infn.fn0 : .InputFunction(i) = 0
-                    Case infn.fn1 : .InputFunction(i) = 1
-                    Case infn.fn2 : .InputFunction(i) = 2
-                    Case infn.fn3 : .InputFunction(i) = 3
-                    Case infn.fn4 : .InputFunction(i) = 4
+                    Case infn.fn0 : .InputFunction(i) = InputFunctNONE
+                    Case infn.fn1 : .InputFunction(i) = InputFunct24
+                    Case infn.fn2 : .InputFunction(i) = InputFunctKEYA
+                    Case infn.fn3 : .InputFunction(i) = InputFunctKEYB
+                    Case infn.fn4 : .InputFunction(i) = InputFuncPANI
                 End Select
 
                 .timFiltraOn(i) = myStrct(i).tOn
@@ -431,11 +431,11 @@ Partial Public Class formBase
                 End Select
 
                 Select Case .InputFunction(i)
-                    Case 0 : myStrct(i).inImp = infn.fn0
-                    Case 1 : myStrct(i).inImp = infn.fn1
-                    Case 2 : myStrct(i).inImp = infn.fn2
-                    Case 3 : myStrct(i).inImp = infn.fn3
-                    Case 4 : myStrct(i).inImp = infn.fn4
+                    Case InputFunctNONE : myStrct(i).inImp = infn.fn0
+                    Case InputFunct24 : myStrct(i).inImp = infn.fn1
+                    Case InputFunctKEYA : myStrct(i).inImp = infn.fn2
+                    Case InputFunctKEYB : myStrct(i).inImp = infn.fn3
+                    Case InputFuncPANI : myStrct(i).inImp = infn.fn4
                     Case Else : myStrct(i).inImp = infn.fn1
                 End Select
 

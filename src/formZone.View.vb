@@ -98,9 +98,9 @@ Partial Public Class formZone
                 lblSOSname_array(k).BackColor = nullAreaColor
                 ' Function 1 colours the 24 ORE label and function 4 colours the SOS label. Both
                 ' skip the area A/B/C colouring.
-                If .InputFunction(idxPar) = 1 Then
+                If .InputFunction(idxPar) = InputFunct24 Then
                     lbl24name_array(k).BackColor = Area24OnColor
-                ElseIf .InputFunction(idxPar) = 4 Then
+                ElseIf .InputFunction(idxPar) = InputFuncPANI Then
                     lblSOSname_array(k).BackColor = Area24OnColor
                 Else
                     If .maskAreaA(idxPar) = .valInOr Then
