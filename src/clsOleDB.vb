@@ -597,7 +597,6 @@ Public Class clsOleDB
             While oleReader.Read()
                 count += 1
             End While
-            oleConn.Close()
             Return count
         Finally
             If oleReader IsNot Nothing Then oleReader.Close()
