@@ -143,6 +143,7 @@ Partial Public Class formBase
                             'Solo se non è una risposta standard.
                             ReDim Preserve buf(Lng - 1) 'Copia il buffer originario in uno adeguato.
                             RaiseEvent evSpontanee(buf, IsTcpIP, source, IPEndPoint, sessID)
+                            Exit Sub
                         Else
                             'Risposta standard a RTS/CTS.
                             'Riliscia sul buffer.
@@ -260,9 +261,8 @@ Partial Public Class formBase
         Else
             Dim lng As Integer = atbuf.Length
             Dim buf(lng) As Char
-            ' bbuf refers to the same array as atbuf, so the zero bytes turned into 46 (".") also
-            ' change the caller's buffer.
-            Dim bbuf() As Byte = atbuf   'Copya tutto.
+            ' bbuf is a copy, so the zero bytes turned into 46 (".") leave the caller's buffer as it came.
+            Dim bbuf() As Byte = CType(atbuf.Clone(), Byte())   'Copya tutto.
             en.GetChars(atbuf, 0, lng, buf, 0) 'Decodifica
             For i = 0 To (atbuf.Length - 1)
                 If (bbuf(i) = 0) Then
@@ -286,7 +286,7 @@ Partial Public Class formBase
         Else
             Dim lng As Integer = okbuf.Length
             Dim buf(lng) As Char
-            Dim bbuf() As Byte = okbuf   'Copya tutto.
+            Dim bbuf() As Byte = CType(okbuf.Clone(), Byte())   'Copya tutto.
             Dim s As String
             en.GetChars(okbuf, 0, lng, buf, 0) 'Decodifica
             For i = 0 To (okbuf.Length - 1)

@@ -191,10 +191,10 @@ Partial Public Class formBase
                                 Next
 
                                 ' One flag byte per phone, starting at the payload. The pointer
-                                ' moves by the unclamped count, so flag bytes for phones beyond
+                                ' moves by the payload length, so flag bytes for phones beyond
                                 ' nTelServer are stepped over.
                                 indice = ptrVoce
-                                ptrVoce += nVoci
+                                ptrVoce += lenValori
                                 If nVoci > .nTelServer Then nVoci = .nTelServer
 
                                 If lenValori > 0 Then

@@ -76,8 +76,8 @@ Partial Public Class formZone
                 End Select
             Case "lblAname"
                 SetInfoZone(sender, e, False)
-                ' Cycle: OR to AND to none to OR. Putting a zone in an area turns off its 24h and
-                ' panic labels, because those functions exclude areas.
+                ' Cycle: OR to AND to none to OR. Putting a zone in an area turns off its 24h or
+                ' panic function, because those functions exclude areas.
                 Select Case lblAname_Array(labTag).BackColor
                     Case AreaOrColor
                         lblAname_Array(labTag).BackColor = AreaAndColor
@@ -92,6 +92,7 @@ Partial Public Class formZone
                         lbl24name_array(labTag).BackColor = nullAreaColor
                         locPAR.maskAreaA(labTag - 1) = locPAR.valInOr
                         lblSOSname_array(labTag).BackColor = nullAreaColor
+                        If locPAR.InputFunction(labTag - 1) = locPAR.Hour24 Or locPAR.InputFunction(labTag - 1) = locPAR.Panic Then locPAR.InputFunction(labTag - 1) = locPAR.Classic
                     Case Else
 
                 End Select
@@ -113,6 +114,7 @@ Partial Public Class formZone
                         lbl24name_array(labTag).BackColor = nullAreaColor
                         locPAR.maskAreaB(labTag - 1) = locPAR.valInOr
                         lblSOSname_array(labTag).BackColor = nullAreaColor
+                        If locPAR.InputFunction(labTag - 1) = locPAR.Hour24 Or locPAR.InputFunction(labTag - 1) = locPAR.Panic Then locPAR.InputFunction(labTag - 1) = locPAR.Classic
                     Case Else
 
                 End Select
@@ -134,6 +136,7 @@ Partial Public Class formZone
                         lbl24name_array(labTag).BackColor = nullAreaColor
                         locPAR.maskAreaC(labTag - 1) = locPAR.valInOr
                         lblSOSname_array(labTag).BackColor = nullAreaColor
+                        If locPAR.InputFunction(labTag - 1) = locPAR.Hour24 Or locPAR.InputFunction(labTag - 1) = locPAR.Panic Then locPAR.InputFunction(labTag - 1) = locPAR.Classic
                     Case Else
 
                 End Select
@@ -142,7 +145,7 @@ Partial Public Class formZone
             Case "lbl24name"
                 SetInfoZone(sender, e, False)
                 ' 24h and panic share Area24OnColor and one InputFunction value. Turning either on
-                ' blanks the area labels and the other function's label.
+                ' takes the zone out of its areas and blanks the other function's label.
                 Select Case lbl24name_array(labTag).BackColor
                     Case Area24OnColor
                         lbl24name_array(labTag).BackColor = nullAreaColor
@@ -155,6 +158,9 @@ Partial Public Class formZone
                         lblCname_Array(labTag).BackColor = nullAreaColor
                         lblSOSname_array(labTag).BackColor = nullAreaColor
                         locPAR.InputFunction(labTag - 1) = locPAR.Hour24
+                        locPAR.maskAreaA(labTag - 1) = locPAR.valNot
+                        locPAR.maskAreaB(labTag - 1) = locPAR.valNot
+                        locPAR.maskAreaC(labTag - 1) = locPAR.valNot
                     Case Else
                 End Select
                 lbl24Color_Array(labTag) = lbl24name_array(labTag).BackColor
@@ -173,6 +179,9 @@ Partial Public Class formZone
                         lblCname_Array(labTag).BackColor = nullAreaColor
                         lbl24name_array(labTag).BackColor = nullAreaColor
                         locPAR.InputFunction(labTag - 1) = locPAR.Panic
+                        locPAR.maskAreaA(labTag - 1) = locPAR.valNot
+                        locPAR.maskAreaB(labTag - 1) = locPAR.valNot
+                        locPAR.maskAreaC(labTag - 1) = locPAR.valNot
                     Case Else
                 End Select
                 lblSOSColor_Array(labTag) = lblSOSname_array(labTag).BackColor
@@ -318,11 +327,10 @@ Partial Public Class formZone
                 txtSensorName.Text = Mid(txtSensorName.Text, 1, 16)
             End If
 
-            ' Val("") is 0 and passes the checks, but CUShort("") throws. The Catch then leaves
-            ' txtChanged True, and fields after the failing one keep their old values.
-            locPAR.timFiltraOff(ix) = CUShort(txtTimeOFF.Text)
-            locPAR.timFiltraOn(ix) = CUShort(txtTimeON.Text)
-            locPAR.InputAnded(ix) = CByte(txtSensorAnd.Text)
+            ' Val("") is 0 and passes the checks, and an empty field is stored as 0 the same way.
+            locPAR.timFiltraOff(ix) = CUShort(Val(txtTimeOFF.Text))
+            locPAR.timFiltraOn(ix) = CUShort(Val(txtTimeON.Text))
+            locPAR.InputAnded(ix) = CByte(Val(txtSensorAnd.Text))
             locPAR.ContactId(ix) = CUShort(txtSensorCode.Text)
             locPAR.ZoneName(ix) = txtSensorName.Text
             txtChanged = False
@@ -366,9 +374,9 @@ Partial Public Class formZone
     Private Sub btnLearn_Click(sender As Object, e As EventArgs) Handles btnLearn.Click
         Dim GoApprendimentoLauncher As Boolean = False
         If IsNumeric(txtNumberDevice.Text) Then
-            Dim tmpByte As Byte = CByte(txtNumberDevice.Text)
+            Dim tmpByte As Integer = CInt(txtNumberDevice.Text)
             ' Zones below StartWire are wired only. Accepted numbers run from StartWire to
-            ' MaxZone, and the stored globNumber is zero-based. CByte throws above 255.
+            ' MaxZone, and the stored globNumber is zero-based.
             If tmpByte > (StartWire - 1) And tmpByte < (MaxZone + 1) Then
                 formBase.globNumber = CByte(tmpByte - 1)
                 formBase.globDeviceLearnCancel = 1

@@ -64,9 +64,17 @@ Public Class BoardJobsTests
     <InlineData(True)>
     Public Sub ReadAllShowsTheBoardsValues(tipo2G As Boolean)
         Using b = NewBoard(tipo2G)
+            ' The phones' flags padded past their count; a keep-alive just before the first answer.
+            b.Records("TELF") = {2, 0, 0, 0, 0, 0, 0, 0}
+            b.BeforeRead = Sub()
+                               b.BeforeRead = Nothing
+                               b.Send({&HAA, 1, 2, 3, 4, &H55})
+                               Threading.Thread.Sleep(400)
+                           End Sub
             OnUsb(Sub(f)
                       Assert.True(Read(f), f.lbl_Warning.Text)
                       Assert.Equal("MUTE", b.NextReq().Tag)
+                      Assert.True(f.chkSms1.Checked)
                       Assert.Equal("+393331112222", f.txtPhone1.Text)
                       Assert.Equal("ibox.tim.it", f.txtApn.Text)
                       Assert.Equal(inmod.md1, f.dgw1.Rows(0).Cells(2).Value)

@@ -167,6 +167,23 @@ Public Class SecondaryFormsTests
                End Sub)
     End Sub
 
+    ''' <summary>After a read: zones 2-4 on, 2 in area A, 3 on 24 hours, 4 SOS; zone 1 off.</summary>
+    Private Shared Sub ZonesAfterARead(f As formBase)
+        With f.ParDOWN
+            .InputMode(0) = CByte(.Disabled)
+            For i = 1 To 3
+                .InputMode(i) = CByte(.NormalClose)
+            Next
+            .InputFunction(1) = CByte(.Classic)
+            .maskAreaA(1) = CByte(.valInOr)
+            .maskAreaB(1) = CByte(.valNot)
+            .InputFunction(2) = CByte(.Hour24)
+            .InputFunction(3) = CByte(.Panic)
+            .timFiltraOn(1) = 7
+        End With
+        f.ParUP = CType(f.ParDOWN.Clone(), MyParam)
+    End Sub
+
     <Fact>
     Public Sub ZoneShowsTheBoardZonesAndSendsTheChangedOnesOnOk()
         WithZone(Sub(f, b, z)
@@ -208,22 +225,7 @@ Public Class SecondaryFormsTests
                      Ui.Click(z.btnClose)
                      Assert.True(f.Panel38.Enabled)
                  End Sub,
-                 Sub(f)
-                     ' After a read: zones 2-4 on, 2 in area A, 3 on 24 hours, 4 SOS; zone 1 off.
-                     With f.ParDOWN
-                         .InputMode(0) = CByte(.Disabled)
-                         For i = 1 To 3
-                             .InputMode(i) = CByte(.NormalClose)
-                         Next
-                         .InputFunction(1) = CByte(.Classic)
-                         .maskAreaA(1) = CByte(.valInOr)
-                         .maskAreaB(1) = CByte(.valNot)
-                         .InputFunction(2) = CByte(.Hour24)
-                         .InputFunction(3) = CByte(.Panic)
-                         .timFiltraOn(1) = 7
-                     End With
-                     f.ParUP = CType(f.ParDOWN.Clone(), MyParam)
-                 End Sub)
+                 AddressOf ZonesAfterARead)
     End Sub
 
     <Fact>
@@ -234,6 +236,8 @@ Public Class SecondaryFormsTests
                      Assert.Single(Modal(Function(m) DialogResult.OK, Sub() Ui.Click(z.btnLearn)))
                      Assert.Equal("", z.txtNumberDevice.Text)
                      Assert.Null(b.NextReq(500))
+                     Type(z.txtNumberDevice, "300")
+                     Assert.Single(Modal(Function(m) DialogResult.OK, Sub() Ui.Click(z.btnLearn)))
 
                      Type(z.txtNumberDevice, "12")
                      Ui.Click(z.btnLearn)
@@ -254,14 +258,23 @@ Public Class SecondaryFormsTests
     <Fact>
     Public Sub ZoneConfirmKeepsTheChangesInParUpOnly()
         WithZone(Sub(f, b, z)
+                     ' Zone 2 (area A) put on 24 hours leaves its areas; zone 3 (24 hours) put in area A is no longer 24 hours.
+                     Raise(z.lbl24name_array(2), "OnDoubleClick", EventArgs.Empty)
+                     Raise(z.lblAname_Array(3), "OnDoubleClick", EventArgs.Empty)
+                     Assert.Equal(z.lblBname_Array(3).BackColor, z.lbl24name_array(3).BackColor)
+                     Assert.NotEqual(z.lblBname_Array(3).BackColor, z.lblAname_Array(3).BackColor)
+                     ' Zone 1 with an empty time: the other fields are kept all the same.
+                     Ui.Click(z.lblZname_Array(1))
+                     z.txtTimeOFF.Text = ""
                      Type(z.txtSensorName, "Cucina")
                      Ui.Click(z.btnConferma)
+                     Assert.Equal({CByte(f.ParUP.valNot), CByte(f.ParUP.Classic)}, {f.ParUP.maskAreaA(1), f.ParUP.InputFunction(2)})
                      Assert.Equal("Cucina", f.ParUP.ZoneName(0))
                      Assert.NotEqual("Cucina", f.ParDOWN.ZoneName(0))
                      Assert.Null(b.NextReq(500))
                      ' The Contact-ID codes.
                      Ui.Click(z.Button6)
                      Assert.Single(Application.OpenForms.OfType(Of formCODICI)())
-                 End Sub)
+                 End Sub, AddressOf ZonesAfterARead)
     End Sub
 End Class

@@ -146,6 +146,7 @@ Friend Class TestBoard
             Return
         End If
         If r.Cmd = "R"c Then
+            BeforeRead?.Invoke()
             Send(Seal("R"c, ReadBody(f, ofs, Function(tag As String, i As Integer, ByRef n As Integer) Record(tag)), ofs))
         Else
             Dim l = f(13 + ofs) + 256 * f(14 + ofs)
@@ -216,6 +217,8 @@ Friend Class TestBoard
     Public OnText As Func(Of Byte(), Byte())
     ''' <summary>The answer to a loader frame on the web link: 'O', unless a test refuses some ('F').</summary>
     Public LoaderAnswer As Func(Of Req, Char) = Function(r) "O"c
+    ''' <summary>Run before the answer to an 'R' frame (e.g. a frame the board sends first).</summary>
+    Public BeforeRead As Action
 
     Function Record(tag As String) As Byte()
         Dim q As ConcurrentQueue(Of Byte()) = Nothing, d As Byte() = Nothing
