@@ -374,11 +374,11 @@ Partial Public Class formZone
     Private Sub btnLearn_Click(sender As Object, e As EventArgs) Handles btnLearn.Click
         Dim GoApprendimentoLauncher As Boolean = False
         If IsNumeric(txtNumberDevice.Text) Then
-            Dim tmpByte As Integer = CInt(txtNumberDevice.Text)
+            Dim deviceNumber As Integer = CInt(txtNumberDevice.Text)
             ' Zones below StartWire are wired only. Accepted numbers run from StartWire to
             ' MaxZone, and the stored globNumber is zero-based.
-            If tmpByte > (StartWire - 1) And tmpByte < (MaxZone + 1) Then
-                formBase.globNumber = CByte(tmpByte - 1)
+            If deviceNumber > (StartWire - 1) And deviceNumber < (MaxZone + 1) Then
+                formBase.globNumber = CByte(deviceNumber - 1)
                 formBase.globDeviceLearnCancel = 1
                 formBase.globTxItem = 1
                 formBase.globTxix = 0
